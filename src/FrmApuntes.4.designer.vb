@@ -1,0 +1,49 @@
+Partial Class frmApuntes
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MediumToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LargeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents XlargeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents XxlargeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SmallToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents XsmallToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LargerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator52 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator51 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator43 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents XxsmallToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator53 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SmallerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripComboOtrosSimbolos As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ToolStripSeparator54 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator55 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator56 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SaltoDeLíneaBRToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EspacioEnBlancoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LíneaHorizontalHRToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents CortarToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopiarToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PegarToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ColorToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InsertarTablaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator57 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ClassToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StyleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents IdToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EnlaceAUnArchivoCSSToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents ToolStripSeparator58 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BordeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents M2BorderCSS As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents CódlaseCSSToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ColorToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BackgroundToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents M2BackCSS As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents FontToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents M2FontCSS As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents PaddingToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents M2PaddingCSS As System.Windows.Forms.ToolStripComboBox
+End Class

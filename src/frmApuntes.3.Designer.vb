@@ -1,0 +1,50 @@
+Partial Class frmApuntes
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripButton33 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PárrafoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator48 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton34 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator49 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TiposParaListasDesordenadasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CírculoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CuadradoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DiscoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator50 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents IToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents IToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripDropDownButton4 As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents LetrasGriegasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripComboBox1 As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents OperadoresMatemáticosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripComboOperMath As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents RelacionesMatemáticasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FlechasYCorchetesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MásSimbolosMatemáticosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OtrosSímbolosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TamañoDeLaFuenteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem8 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem9 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem10 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem11 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem12 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem13 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem14 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripComboRelMath As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ToolStripComboFlechas As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ToolStripComboPlusMath As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ToolStripDropDownButton5 As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents ImageToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EnlaceToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EstiloCSSToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MarqueeToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ComentarioToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator27 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TamañoDeLaFuenteCSSToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

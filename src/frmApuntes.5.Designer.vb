@@ -1,0 +1,50 @@
+Partial Class frmApuntes
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents AuralToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents M2AuralCSS As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents PageToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents M2PageCSS As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents TextToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents M2TextCSS As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents SpeechToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents M2SpeechCSS As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ToolStripSeparator60 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BigToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SmallToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator61 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ColoresPorDefectoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ColoresEnNegativoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator62 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CajaRedondeadaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripButton20 As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents AyudaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ActivarLaVentanaEdiciónDeCódigoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ActivarLaVentanaDeVistaPreliminarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator63 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BlockquoteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator64 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ControlesDeFormularioToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ButtonToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TextBoxToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RadioButtonToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CheckboxToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TextAreaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripButton24 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator66 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolTipToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolTipOnClickToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OptionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OptionGroupToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator67 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CampoDeOpcionesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LABELToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BUTTONToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents QToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator68 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AcrónimoToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AbreviaturaToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RubyTextToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InternetExplorerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,50 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents InformaciónToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TimerServer As System.Windows.Forms.Timer
+    Friend WithEvents ColorDialog1 As System.Windows.Forms.ColorDialog
+    Friend WithEvents FontDialog1 As System.Windows.Forms.FontDialog
+    Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator19 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents InsertarFormulaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator20 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ListadoDeProblemasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TempToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator21 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents NuevoExamenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EnvíaResultadosDelExamenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FinDelExamenCHATToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator22 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents OpcionesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ApuntesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents IntroducirApunteToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BorrarApunteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator24 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CrearUnEstiloParaLosApuntesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator25 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripComboBox3 As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ToolStripSeparator26 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator27 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents NoMostrarControlesDeNavegaciónEnLasPáginasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VerApuntesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MostrarSóloLosApuntesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InsertarGráficoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UsuaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator23 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PantallaGrandeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChatToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator28 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator29 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents EstadísticasDeExámenesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EmoticonesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Emoticon1ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Emoticon2ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class
