@@ -1,0 +1,4 @@
+' PLACEHOLDER until: Notes editor and style editors: the missing dialogs and handlers
+Public Class frmInsertarLink
+    Inherits System.Windows.Forms.Form
+End Class
