@@ -718,4 +718,47 @@ Partial Public Class frmApuntes
         ' dialog opens.
         Call AddProblemasSuplementarios()
     End Sub
+
+    Private Sub EditarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EditarToolStripMenuItem.Click
+        Dim customFrm As New frmGestionProbSuple
+        Dim Mode As Integer = 0
+        Try
+            If PROBSUPLE_NumItems(MatUsuarios(UserActual - 1)) > 0 Then
+                TextGrafCHAT = "editprobsuple"
+                customFrm.StartPosition = FormStartPosition.CenterParent
+                customFrm.ShowDialog(Me)
+                customFrm.Dispose()
+
+                If CancelGrafCHAT = 1 And (TextGrafCHAT <> "") Then
+                    PROBSUPLE_Cargar(MatUsuarios(UserActual - 1), TextGrafCHAT, Mode)
+                    If Mode = 0 Then Call AddProblemasSuplementarios()
+                End If
+            End If
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub EliminarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EliminarToolStripMenuItem.Click
+        Dim customFrm As New frmGestionProbSuple
+        Dim Mode As Integer = 0
+        Dim eliminaP As Integer
+        Try
+            If PROBSUPLE_NumItems(MatUsuarios(UserActual - 1)) > 0 Then
+                TextGrafCHAT = "deleteprobsuple"
+                customFrm.StartPosition = FormStartPosition.CenterParent
+                customFrm.ShowDialog(Me)
+                customFrm.Dispose()
+
+                If CancelGrafCHAT = 1 And (TextGrafCHAT <> "") Then
+                    eliminaP = MsgBox(My.Resources.Texte308 & " " & TextGrafCHAT & "?", MsgBoxStyle.YesNo, My.Resources.Texte316)
+                    If eliminaP = MsgBoxResult.Yes Then
+                        PROBSUPLE_Eliminar(MatUsuarios(UserActual - 1), TextGrafCHAT, Mode)
+                    End If
+                End If
+            End If
+        Catch ex As Exception
+
+        End Try
+    End Sub
 End Class

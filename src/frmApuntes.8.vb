@@ -548,4 +548,17 @@ Partial Public Class frmApuntes
     Private Sub VectorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VectorToolStripMenuItem.Click
         InsertarVector(0)
     End Sub
+
+    Private Sub ToolStripButtonVector_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonVector.Click
+        InsertarVector(0)
+    End Sub
+
+    Private Sub ToolStripButtonVector_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ToolStripButtonVector.MouseDown
+        Try
+            If e.Button = MouseButtons.Right Then
+                InsertarVector(1)
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
 End Class
