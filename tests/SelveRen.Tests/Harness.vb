@@ -14,11 +14,13 @@ Public Module Harness
     Public Ventana As frmMain
     Public ReadOnly Dialogs As New List(Of String)
     Private Pont As Control
+    Private Fallada As Exception
     Private ReadOnly Bloqueig As New Object
     Private Const Tots As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static
 
     Public Function Inicia() As frmMain
         SyncLock Bloqueig
+            If Fallada IsNot Nothing Then Throw New Exception("Harness: " & Fallada.ToString())
             If Pont IsNot Nothing Then Return Ventana
             Dim llest As New ManualResetEvent(False)
             Dim errada As Exception = Nothing
@@ -37,7 +39,7 @@ Public Module Harness
             fil.IsBackground = True
             fil.Start()
             llest.WaitOne()
-            If errada IsNot Nothing Then Throw New Exception("Harness: " & errada.ToString())
+            If errada IsNot Nothing Then Fallada = errada : Throw New Exception("Harness: " & errada.ToString())
             Return Ventana
         End SyncLock
     End Function
@@ -117,14 +119,9 @@ Public Module Harness
     End Function
 
     Private Function CarpetaDades() As String
-        Dim d As String = Path.GetDirectoryName(GetType(frmMain).Assembly.Location)
-        Do While d IsNot Nothing
-            For Each c As String In {Path.Combine(d, "dataapp"), Path.Combine(d, "src", "dataapp")}
-                If File.Exists(Path.Combine(c, "config.dat")) Then Return c
-            Next
-            d = Path.GetDirectoryName(d)
-        Loop
-        Throw New DirectoryNotFoundException("dataapp")
+        Dim c As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "dataapp")
+        If File.Exists(Path.Combine(c, "config.dat")) Then Return c
+        Throw New DirectoryNotFoundException(c)
     End Function
 
     Private Sub Copia(ByVal desde As String, ByVal cap As String)
