@@ -94,7 +94,7 @@ Public Module Harness
         Dim rellotge As New Windows.Forms.Timer With {.Interval = 100}
         AddHandler rellotge.Tick, Sub()
                                       For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                          If f Is Ventana OrElse vistos.Contains(f) OrElse Not f.Visible Then Continue For
+                                          If TypeOf f Is frmMain OrElse vistos.Contains(f) OrElse Not f.Visible Then Continue For
                                           vistos.Add(f)
                                           SyncLock Dialogs
                                               Dialogs.Add(Descriu(f))
