@@ -127,7 +127,7 @@ Public Class frmInsertarIMGApp
 
         Try
             NomIMG = Me.ListBox1.SelectedItem.ToString
-            Me.pictIMG.BackgroundImage = Image.FromFile(DirIMG & NomIMG)
+            Me.pictIMG.BackgroundImage = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(DirIMG & NomIMG)))
             ImgWidth = Me.pictIMG.BackgroundImage.Width
             ImgHeight = Me.pictIMG.BackgroundImage.Height
             TextBox1.Text = ImgWidth

@@ -1,0 +1,410 @@
+Imports SelveRen
+
+''' <summary>Notes editor (frmApuntes), its dialogs and the CSS style editors.</summary>
+Public Class ApuntesTests
+    Implements IDisposable
+
+    Private Shared ReadOnly Property Usuari As String
+        Get
+            Return MatUsuarios(UserActual - 1)
+        End Get
+    End Property
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        SyncLock Dialogs
+            Dialogs.Clear()
+        End SyncLock
+    End Sub
+
+    ''' <summary>A dialog of type T gets the action; any other form (message boxes) is answered
+    ''' with its accept button, typing the text first when there is a text box (InputBox).
+    ''' The answer is posted, so the watcher also sees a dialog that the answer opens.</summary>
+    Private Shared Function Amb(Of T As Form)(ByVal accio As Action(Of T), Optional ByVal texto As String = Nothing) As Action(Of Form)
+        Return Sub(f)
+                   If TypeOf f Is T Then
+                       f.BeginInvoke(New MethodInvoker(Sub() accio(CType(f, T))))
+                   Else
+                       Accepta(f, texto)
+                   End If
+               End Sub
+    End Function
+
+    Private Shared Sub Accepta(ByVal f As Form, Optional ByVal texto As String = Nothing)
+        f.BeginInvoke(New MethodInvoker(Sub()
+                                            Dim caixa = f.Controls.OfType(Of TextBox)().FirstOrDefault()
+                                            If texto IsNot Nothing AndAlso caixa IsNot Nothing Then caixa.Text = texto
+                                            If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
+                                        End Sub))
+    End Sub
+
+    ''' <summary>The notes editor of page 3, open (modeless) as the default instance the find
+    ''' and replace windows work on.</summary>
+    Private Shared Function Editor() As frmApuntes
+        Return UI(Function()
+                      Dim a As frmApuntes = Global.SelveRen.My.MyProject.Forms.frmApuntes
+                      If Not a.Visible Then
+                          IndexPagAct = 3 : ApuntesDefaultUser = 1
+                          a.Show()
+                      End If
+                      Return a
+                  End Function, Sub(f) If Not TypeOf f Is frmApuntes Then f.Close())
+    End Function
+
+    ''' <summary>Puts text in the editor, selects part of it, runs the job and returns the text
+    ''' (less the line feeds that Mono's RTF recolouring appends).</summary>
+    Private Shared Function Edita(ByVal text As String, ByVal selIni As Integer, ByVal selLon As Integer, ByVal accio As Action(Of frmApuntes), Optional ByVal dialeg As Action(Of Form) = Nothing) As String
+        Dim a As frmApuntes = Editor()
+        UI(Sub()
+               a.txtCodi.Text = text
+               a.txtCodi.Select(selIni, selLon)
+               accio(a)
+           End Sub, If(dialeg, New Action(Of Form)(Sub(f) Accepta(f))))
+        Return UI(Function() a.txtCodi.Text).TrimEnd(ChrW(10))
+    End Function
+
+    Private Shared Sub Tanca()
+        UI(Sub()
+               For Each f As frmApuntes In Application.OpenForms.OfType(Of frmApuntes)().ToArray()
+                   f.Close()
+               Next
+           End Sub, AddressOf Accepta)
+    End Sub
+
+    Private Shared Function Png(ByVal carpeta As String, ByVal nom As String) As String
+        Dim ruta As String = (carpeta & nom).Replace("\", "/")
+        Using b As New Drawing.Bitmap(4, 3)
+            b.Save(ruta, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Return ruta
+    End Function
+
+    ' ---------- open, edit, save and delete the note of a theory page ----------
+
+    <Fact>
+    Public Sub NotaDeUnaPagina_AbrirEditarGuardarYBorrar()
+        Inicia()
+        Tanca()
+        UI(Sub()
+               IndexPagAct = 4 : ApuntesDefaultUser = 1
+               Ventana.IntroducirApunteToolStripMenuItem1.PerformClick()
+           End Sub, Amb(Of frmApuntes)(Sub(ap)
+                                           ap.txtCodi.Text = "<p>Mi nota</p>"
+                                           ap.btnAceptar.PerformClick()
+                                       End Sub))
+        Assert.Equal("<p>Mi nota</p>", Mostrar_Apunte(Usuari, 4))
+        Dim abierta As String = Nothing
+        UI(Sub() Ventana.IntroducirApunteToolStripMenuItem1.PerformClick(),
+           Amb(Of frmApuntes)(Sub(ap)
+                                  abierta = ap.txtCodi.Text
+                                  ap.btnCancel.PerformClick()
+                              End Sub))
+        Assert.Contains("Mi nota", abierta)
+        UI(Sub() Ventana.BorrarApunteToolStripMenuItem.PerformClick(), AddressOf Accepta)
+        Assert.Equal("", Mostrar_Apunte(Usuari, 4))
+    End Sub
+
+    ' ---------- insert through each dialog ----------
+
+    <Fact>
+    Public Sub InsertarImagenDelDisco()
+        Inicia()
+        Dim ruta As String = Png(DirectoriTemp, "disco.png")
+        Dim t = Edita("", 0, 0, Sub(a) a.ImageToolStripMenuItem.PerformClick(),
+                      Amb(Of frmInsertarIMG)(Sub(d)
+                                                 d.GetType().GetField("RutaGrafFons", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(d, ruta)
+                                                 d.TextBox3.Text = "alt<>"
+                                                 d.btnOK.PerformClick()
+                                             End Sub))
+        Assert.StartsWith("<img src=""" & ruta & """ ", t)
+        Assert.Contains("alt=""alt""", t)
+    End Sub
+
+    <Theory>
+    <InlineData("imagen", "$rutaimgapp$trayectoria.gif")>
+    <InlineData("problema", "$rutaimgprob$prob01.gif")>
+    <InlineData("ecuacion", "$rutaecuacionesapp$ecuacion01.gif")>
+    <InlineData("formula", "$rutaformulasapp$formula01.gif")>
+    Public Sub InsertarImagenEcuacionYFormulaDelPrograma(ByVal que As String, ByVal src As String)
+        Inicia()
+        Dim nom As String = src.Substring(src.LastIndexOf("$") + 1)
+        Dim t = Edita("sel", 0, 3, Sub(a)
+                                       Select Case que
+                                           Case "imagen" : a.InsertarUnaImagenDelProgramaToolStripMenuItem1.PerformClick()
+                                           Case "problema" : a.InsertarUnaImagenDeLosProblemasToolStripMenuItem.PerformClick()
+                                           Case "ecuacion" : a.InsertarUnaEcuaciónDelProgramaToolStripMenuItem.PerformClick()
+                                           Case Else : a.InsertarUnaFórmulaDelProgramaToolStripMenuItem.PerformClick()
+                                       End Select
+                                   End Sub,
+                      Amb(Of frmInsertarIMGApp)(Sub(d)
+                                                    d.ListBox1.SelectedItem = nom
+                                                    d.TextBox4.Text = "t"
+                                                    d.Button1.PerformClick()
+                                                End Sub))
+        Dim tag As String = "<img src=""" & src & """ width=""120"" height=""80"" alt="""" title=""t"" align="""" border="""">"
+        Assert.Equal(If(que = "imagen" Or que = "problema", tag, "sel" & tag), t)
+    End Sub
+
+    <Fact>
+    Public Sub InsertarImagenDelPrograma_CancelarNoInsertaNada()
+        Inicia()
+        Dim t = Edita("abc", 1, 1, Sub(a) a.InsertarUnaImagenDelProgramaToolStripMenuItem1.PerformClick(),
+                      Amb(Of frmInsertarIMGApp)(Sub(d) d.Button2.PerformClick()))
+        Assert.Equal("abc", t)
+    End Sub
+
+    <Fact>
+    Public Sub InsertarEnlace()
+        Inicia()
+        Dim t = Edita("ver web", 4, 3, Sub(a) a.EnlaceToolStripMenuItem1.PerformClick(),
+                      Amb(Of frmInsertarLink)(Sub(d)
+                                                  d.txtHref.Text = "http://ejemplo.es/"
+                                                  d.ComboTarget.SelectedItem = "_blank"
+                                                  d.Button1.PerformClick()
+                                              End Sub))
+        Assert.Equal("ver <a href='http://ejemplo.es/' target='_blank'>web</a>", t)
+        Assert.Equal("x", Edita("x", 0, 1, Sub(a) a.EnlaceToolStripMenuItem1.PerformClick(),
+                                Amb(Of frmInsertarLink)(Sub(d) d.Button2.PerformClick())))
+    End Sub
+
+    <Fact>
+    Public Sub InsertarEnlaceAOtraPaginaDeTeoria()
+        Inicia()
+        Dim t = Edita("", 0, 0, Sub(a) a.InsertarUnEnlaceAOtraPáginaToolStripMenuItem1.PerformClick(), Sub(f) Accepta(f, "7"))
+        Assert.Contains("<a href='$LinktoPage$7'>", t)
+    End Sub
+
+    <Fact>
+    Public Sub InsertarLineaHorizontal()
+        Inicia()
+        Dim t = Edita("", 0, 0, Sub(a) a.LíneaHorizontalHRToolStripMenuItem.PerformClick(),
+                      Amb(Of frmHR)(Sub(d)
+                                        d.ComboAncho.SelectedIndex = 5
+                                        d.NumSize.Value = 2
+                                        d.ComboAlign.SelectedIndex = 1
+                                        d.CheckNoShade.Checked = True
+                                        d.cmdAceptar.PerformClick()
+                                    End Sub))
+        Assert.Equal("<hr width='50%' size='2' align='left' noshade>", t)
+    End Sub
+
+    <Fact>
+    Public Sub InsertarTablaMarqueeParrafoSombraCajaYAudioVideo()
+        Inicia()
+        Assert.StartsWith("<table", Edita("", 0, 0, Sub(a) a.InsertarTablaToolStripMenuItem.PerformClick(), Amb(Of frmInsertarTabla)(Sub(d) d.cmdAceptar.PerformClick())))
+        Assert.Equal("<marquee width='200'>m</marquee>", Edita("m", 0, 1, Sub(a) a.MarqueeToolStripMenuItem1.PerformClick(),
+                                                                 Amb(Of frmMarquee)(Sub(d)
+                                                                                        d.txtWidth.Text = "200"
+                                                                                        d.Button1.PerformClick()
+                                                                                    End Sub)))
+        Assert.Contains("class='xcss1'", Edita("p", 0, 1, Sub(a) a.PárrafoToolStripMenuItem.PerformClick(), Amb(Of frmParrafo)(Sub(d) d.Button1.PerformClick())))
+        Assert.Contains("Shadow(", Edita("s", 0, 1, Sub(a) a.SombraToolStripMenuItem1.PerformClick(), Amb(Of frmSombra)(Sub(d) d.Button1.PerformClick())))
+        Assert.Contains("cajaround1", Edita("c", 0, 1, Sub(a) a.CajaRedondeadaToolStripMenuItem.PerformClick(), Amb(Of frmCajaRedondeada)(Sub(d) d.Button1.PerformClick())))
+        Assert.Contains("<OBJECT", Edita("", 0, 0, Sub(a) a.ToolStripMenuItem4.PerformClick(), Amb(Of frmAddAudioVideo)(Sub(d) d.btnAccept.PerformClick())), StringComparison.OrdinalIgnoreCase)
+    End Sub
+
+    <Fact>
+    Public Sub InsertarEstiloCSSDelEditorDeEstilos()
+        Inicia()
+        Dim t = Edita("e", 0, 1, Sub(a) a.EstiloCSSToolStripMenuItem1.PerformClick(),
+                      Amb(Of frmEditorEstilosCSS)(Sub(d) d.cmdSortir.PerformClick()))
+        Assert.Contains("<style type='text/css'>" & vbCrLf & ".xcss1 {", t)
+        Assert.Contains("<div class='xcss1'>e</div>", t)
+    End Sub
+
+    ' ---------- find and replace ----------
+
+    <Fact>
+    Public Sub BuscarYReemplazar()
+        Inicia()
+        Dim a As frmApuntes = Editor()
+        Edita("uno dos Uno", 0, 0, Sub(x) x.BuscarToolStripMenuItem.PerformClick())
+        Dim b As frmBuscar = UI(Function() Application.OpenForms.OfType(Of frmBuscar)().Last())
+        UI(Sub()
+               b.txtTexto.Text = "uno"
+               b.btnBuscar.PerformClick()
+           End Sub)
+        Assert.Equal(0, UI(Function() a.txtCodi.SelectionStart))
+        UI(Sub() b.btnBuscarSig.PerformClick())
+        Assert.Equal(8, UI(Function() a.txtCodi.SelectionStart))
+        UI(Sub()
+               b.chkMayMin.Checked = True
+               b.btnBuscar.PerformClick()
+               b.txtTexto.Text = "tres"
+               b.btnBuscar.PerformClick()
+               b.Close()
+           End Sub, AddressOf Accepta)
+        Assert.Contains(Dialogs, Function(d) d.Contains("No se encuentra el texto 'tres'"))
+        UI(Sub() a.ReemplazarToolStripMenuItem.PerformClick())
+        UI(Sub()
+               Dim r As frmReemplaza = Application.OpenForms.OfType(Of frmReemplaza)().Last()
+               r.txtTexto.Text = "dos"
+               r.txTextoNuevo.Text = "2"
+               r.btnReemplazarTodo.PerformClick()
+               r.Close()
+           End Sub)
+        Assert.Contains("uno 2 Uno", UI(Function() a.txtCodi.Text))
+    End Sub
+
+    ' ---------- wrap the selection, snippet menus and templates from config.dat ----------
+
+    <Fact>
+    Public Sub EnvolverSeleccionEnTags()
+        Inicia()
+        Assert.Equal("a<b>bc</b>", Edita("abc", 1, 2, Sub(a) a.NegritaToolStripMenuItem.PerformClick()))
+        Assert.Equal("<ruby><rb>v</rb><rt><FONT FACE=""Symbol"">&#174;</FONT></rt></ruby>", Edita("v", 0, 1, Sub(a) a.ToolStripButtonVector.PerformClick()))
+        Assert.Equal("<ruby><b>v</b><rt><FONT FACE=""Symbol"">&#174;</FONT></ruby>",
+                     Edita("v", 0, 1, Sub(a) Crida(a, "ToolStripButtonVector_MouseDown", a.ToolStripButtonVector, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))))
+    End Sub
+
+    <Fact>
+    Public Sub FragmentosYPlantillasDeConfig()
+        Inicia()
+        Assert.Contains("&nbsp;", Edita("", 0, 0, Sub(a) a.EspacioEnBlancoToolStripMenuItem.PerformClick()))
+        Assert.Contains(Trim(Modul("modAccess").GetMethod("GetEstilosTeoria").Invoke(Nothing, {1})), Edita("", 0, 0, Sub(a) a.TítuloToolStripMenuItem.PerformClick()))
+        Dim tip As String = Edita("", 0, 0, Sub(a) a.ToolTipToolStripMenuItem.PerformClick())
+        Assert.Contains("mToolTip1", tip)
+        Assert.DoesNotContain("cdNum", tip)
+        Assert.Contains("CSSEcuacion01", Edita("", 0, 0, Sub(a) a.NormalToolStripMenuItem.PerformClick()))
+        Dim test As String = Edita("", 0, 0, Sub(a) a.OpcionesToolStripMenuItem.PerformClick())
+        Assert.True(test.Length > 10)
+        Assert.DoesNotContain("idXX", test)
+    End Sub
+
+    ' ---------- user files: add, list, insert, remove ----------
+
+    <Fact>
+    Public Sub ArchivosDelUsuario()
+        Inicia()
+        Dim ruta As String = Png(DirectoriTemp, "mio.png")
+        Dim a As frmApuntes = Editor()
+        Edita("", 0, 0, Sub(x) x.AñadirUnArchivoAEsteUsuarioToolStripMenuItem1.PerformClick(),
+              Amb(Of frmInsertarIMG)(Sub(d)
+                                         Dim fl = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+                                         d.GetType().GetField("RutaGrafFons", fl).SetValue(d, ruta)
+                                         d.GetType().GetField("NomGrafFons", fl).SetValue(d, "mio.png")
+                                         d.btnOK.PerformClick()
+                                     End Sub))
+        Assert.Equal(1, NumInsertARX)
+        Assert.Equal("mio.png", NomsInsertARX(0))
+        Dim nav = Sub(url As String) Crida(a, "webCodi_Navigating", a.webCodi, New WebBrowserNavigatingEventArgs(New Uri(url), ""))
+        Dim t = Edita("", 0, 0, Sub(x) nav("http://www.jcm_insertararx1_jcm.com/"), Amb(Of frmInsertarIMG)(Sub(d) d.btnOK.PerformClick()))
+        Assert.Contains("<img src=""$rutaimguser$mio.png""", t)
+        UI(Sub() nav("http://www.jcm_quitararx1_jcm.com/"))
+        Assert.Equal(0, NumInsertARX)
+    End Sub
+
+    ' ---------- widgets: create, insert, delete ----------
+
+    <Fact>
+    Public Sub Widgets_CrearInsertarEliminar()
+        Inicia()
+        Edita("<b>mi widget</b>", 0, 0, Sub(a) a.CrearWidgetToolStripMenuItem.PerformClick(), Sub(f) Accepta(f, "W1"))
+        Assert.Equal(1, WidgetCHAT_NumItems(Usuari))
+        Dim elegido As String = Nothing
+        Dim t = Edita("", 0, 0, Sub(a) a.InsertarWidgetToolStripMenuItem.PerformClick(),
+                      Amb(Of frmWidgetCHAT)(Sub(d)
+                                                elegido = d.ComboUsuario.Text & "/" & d.ComboId.Text
+                                                d.Button1.PerformClick()
+                                            End Sub))
+        Assert.Equal(Usuari & "/W1", elegido)
+        Assert.Contains("<b>mi widget</b>", t)
+        Edita("", 0, 0, Sub(a) a.EliminarWidgetToolStripMenuItem.PerformClick(), Amb(Of frmWidgetCHAT)(Sub(d) d.Button1.PerformClick()))
+        Assert.Equal(0, WidgetCHAT_NumItems(Usuari))
+    End Sub
+
+    ' ---------- supplementary problems: create, edit, delete ----------
+
+    <Fact>
+    Public Sub ProblemasSuplementarios_CrearEditarEliminar()
+        Inicia()
+        Dim rellena = Amb(Of frmAddUserProblem)(Sub(d)
+                                                    d.txtId.Text = "123456"
+                                                    d.txtTitle.Text = "Tiro"
+                                                    d.txtQuestion.Text = "¿Altura?"
+                                                    d.txtAnswerA.Text = "1" : d.txtAnswerB.Text = "2" : d.txtAnswerC.Text = "3" : d.txtAnswerD.Text = "4"
+                                                    d.txtValue.Text = "1" : d.txtTime.Text = "5"
+                                                    d.btnFor.PerformClick() : d.btnFor.PerformClick() : d.btnFor.PerformClick()
+                                                    d.btnCrear.PerformClick()
+                                                    d.Close()
+                                                End Sub)
+        Edita("", 0, 0, Sub(a) a.CrearToolStripMenuItem.PerformClick(), rellena)
+        Assert.Equal(1, PROBSUPLE_NumItems(Usuari))
+        Dim titol As String = Nothing
+        Edita("", 0, 0, Sub(a) a.EditarToolStripMenuItem.PerformClick(),
+              Sub(f)
+                  If TypeOf f Is frmGestionProbSuple Then
+                      CType(f, frmGestionProbSuple).Button1.PerformClick()
+                  ElseIf TypeOf f Is frmAddUserProblem Then
+                      titol = CType(f, frmAddUserProblem).txtTitle.Text
+                      f.Close()
+                  Else
+                      Accepta(f)
+                  End If
+              End Sub)
+        Assert.Equal("Tiro", titol)
+        Edita("", 0, 0, Sub(a) a.EliminarToolStripMenuItem.PerformClick(), Amb(Of frmGestionProbSuple)(Sub(d) d.Button1.PerformClick()))
+        Assert.Equal(0, PROBSUPLE_NumItems(Usuari))
+    End Sub
+
+    ' ---------- my styles ----------
+
+    <Fact>
+    Public Sub MisEstilos()
+        Inicia()
+        Edita("", 0, 0, Sub(a) a.ToolStripButton24.PerformClick(),
+              Amb(Of frmEditorMisEstilos)(Sub(d)
+                                              d.txtCSS.Text = ".mio { background: url($rutaimgapp$logo.gif); }"
+                                              d.btnAceptar.PerformClick()
+                                          End Sub))
+        Assert.Equal(".mio { background: url($rutaimgapp$logo.gif); }", TornaMisEstilos(Usuari))
+        Assert.Contains(".mio { background: url(" & DirectoriIMG & "logo.gif); }", File.ReadAllText((DirectoriDataUSR & "MisEstilos.css").Replace("\", "/")))
+    End Sub
+
+    ' ---------- the theory and notes style editors ----------
+
+    ''' <summary>Theory styles: change the box zoom, save a style file and open it again after
+    ''' another change, edit the Selector text (Cancelar keeps it, Aceptar changes it), leave
+    ''' with Salir; frmMain then stores the profile's CSS. Notes styles: Salir stores the notes CSS.</summary>
+    <Fact>
+    Public Sub EditorDeEstilosDeTeoriaYDeApuntes()
+        Inicia()
+        Tanca()
+        Dim est As String = (DirectoriTemp & "mio.est").Replace("\", "/")
+        Dim selector As Integer = 0
+        Dim dialeg = Sub(f As Form)
+                         f.BeginInvoke(New MethodInvoker(
+                             Sub()
+                                 If TypeOf f Is frmEditorEstilosCSS Then
+                                     Dim d = CType(f, frmEditorEstilosCSS)
+                                     If QUIEditorEstils = 1 Then
+                                         d.cTextZoomCaja.Text = "150%"
+                                         Crida(d, "Guardar_Estilo_CSS_TXT", est)
+                                         d.cTextZoomCaja.Text = "90%"
+                                         Crida(d, "Abrir_Estilo_CSS_TXT", est)
+                                         d.SelectorToolStripMenuItem.PerformClick()
+                                         d.SelectorToolStripMenuItem.PerformClick()
+                                     End If
+                                     d.cmdSortir.PerformClick()
+                                 ElseIf TypeOf f Is frmIntroTXT Then
+                                     Dim s = CType(f, frmIntroTXT)
+                                     selector += 1
+                                     s.TextBox1.Text &= vbCrLf & ".miSelector" & selector & " { color: red; }"
+                                     If selector = 1 Then s.Button2.PerformClick() Else s.Button1.PerformClick()
+                                 Else
+                                     f.AcceptButton.PerformClick()
+                                 End If
+                             End Sub))
+                     End Sub
+        UI(Sub() Ventana.ToolStripMenuItem4.PerformClick(), dialeg)
+        Dim css As String = TornaEstilUsuari(Usuari, VersioAccesible)
+        Assert.Contains("zoom:150%", css)
+        Assert.DoesNotContain(".miSelector1", css)
+        Assert.Contains(".miSelector2 { color: red; }", css)
+        UI(Sub()
+               IndexPagAct = 3 : ApuntesDefaultUser = 1
+               Ventana.CrearUnEstiloParaLosApuntesToolStripMenuItem.PerformClick()
+           End Sub, dialeg)
+        Assert.Contains(".CSSCajaApunte", TornaEstilUsuariApunte(Usuari, VersioAccesible))
+    End Sub
+
+End Class
