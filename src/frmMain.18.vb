@@ -178,7 +178,7 @@ Partial Public Class frmMain
                     ' At slot 100 the history is full: the new entry is written into slot 100 and
                     ' both counters stay pinned there.
                     If MatHistorial(IndexPagHis).TipusPag <> 8 Or MatHistorial(IndexPagHis).NumPag <> 1 Then
-                        For Index = 99 To 1 Step -1
+                        For Index = 1 To 99
                             MatHistorial(Index).TipusPag = MatHistorial(Index + 1).TipusPag
                             MatHistorial(Index).NumPag = MatHistorial(Index + 1).NumPag
                         Next
@@ -388,7 +388,7 @@ Partial Public Class frmMain
                     End If
                 Else
                     If MatHistorial(IndexPagHis).TipusPag <> 6 Or MatHistorial(IndexPagHis).NumPag <> 1 Then
-                        For Index = 99 To 1 Step -1
+                        For Index = 1 To 99
                             MatHistorial(Index).TipusPag = MatHistorial(Index + 1).TipusPag
                             MatHistorial(Index).NumPag = MatHistorial(Index + 1).NumPag
                         Next
@@ -482,6 +482,10 @@ Partial Public Class frmMain
 
     Private Sub OpineSobreElProgramaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpineSobreElProgramaToolStripMenuItem.Click
         ShowFormularioEnviarComents()
+    End Sub
+
+    Private Sub DudasSobreLaTeoríaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DudasSobreLaTeoríaToolStripMenuItem.Click
+        ShowFormularioEnviarDudas()
     End Sub
 
 End Class

@@ -170,7 +170,7 @@ Partial Public Class frmMain
     Private Sub ctrlWEB_Navigated(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserNavigatedEventArgs) Handles ctrlWEB.Navigated
         Dim mWebDoc As HtmlDocument = Me.ctrlWEB.Document
         Try
-            If Not (mWebDoc Is Nothing) And Not (String.IsNullOrEmpty(mWebDoc.Title)) Then
+            If Not (mWebDoc Is Nothing) AndAlso Not (String.IsNullOrEmpty(mWebDoc.Title)) Then
 
 
                 ' The page title is shown unless only notes are shown and this is past page 1. The

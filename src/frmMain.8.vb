@@ -351,7 +351,7 @@ Partial Public Class frmMain
                     ' at 100.
                     If MatHistorial(IndexPagHis).TipusPag <> 1 Or MatHistorial(IndexPagHis).NumPag <> 1 Then
 
-                        For a = 99 To 1 Step -1
+                        For a = 1 To 99
                             MatHistorial(a).TipusPag = MatHistorial(a + 1).TipusPag
                             MatHistorial(a).NumPag = MatHistorial(a + 1).NumPag
                         Next a
@@ -431,7 +431,7 @@ Partial Public Class frmMain
 
                     If MatHistorial(IndexPagHis).TipusPag <> 1 Or MatHistorial(IndexPagHis).NumPag <> 2 Then
 
-                        For a = 99 To 1 Step -1
+                        For a = 1 To 99
                             MatHistorial(a).TipusPag = MatHistorial(a + 1).TipusPag
                             MatHistorial(a).NumPag = MatHistorial(a + 1).NumPag
                         Next a
