@@ -30,6 +30,7 @@ Public Class MainWindowTests
                d.Controls.OfType(Of TextBox)().First().Text = "7"
                CType(d.AcceptButton, Button).PerformClick()
            End Sub)
+        Dialogs.Clear()
         Assert.Equal(7, IndexPagAct)
     End Sub
 
@@ -184,6 +185,7 @@ Public Class MainWindowTests
                    UserActual = 1 : MatUsuarios = usuarios : MatUsuariosFile = arxius : ArxiuXML = arxiu
                    Inicia_SelContent()
                End Sub)
+            Dialogs.Clear()
         End Try
     End Sub
 
