@@ -1428,7 +1428,7 @@ Partial Class frmMain
         Me.ToolStripButtonIrExamen.Enabled = False
         Me.ToolStripButtonIrExamen.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.ToolStripButtonIrExamen.Name = "ToolStripButtonIrExamen"
-        Me.ToolStripButtonIrExamen.Text = "Ir al examen"
+        Me.ToolStripButtonIrExamen.Text = "Ir"
         Me.ToolStripButtonIrExamen.ToolTipText = "Ir al examen"
         '
         'ToolStripButtonEntregarExamen
@@ -1443,7 +1443,7 @@ Partial Class frmMain
         '
         Me.ToolStripButtonESTAD.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.ToolStripButtonESTAD.Name = "ToolStripButtonESTAD"
-        Me.ToolStripButtonESTAD.Text = "Estadísticas"
+        Me.ToolStripButtonESTAD.Text = "Estad."
         Me.ToolStripButtonESTAD.ToolTipText = "Estadísticas de exámenes"
         '
         'ToolStripSeparator43
@@ -1454,7 +1454,7 @@ Partial Class frmMain
         '
         Me.ToolStripButtonFullScreen.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.ToolStripButtonFullScreen.Name = "ToolStripButtonFullScreen"
-        Me.ToolStripButtonFullScreen.Text = "Pantalla completa"
+        Me.ToolStripButtonFullScreen.Text = "Pantalla"
         Me.ToolStripButtonFullScreen.ToolTipText = "Pantalla completa"
         '
         'ToolStripSeparator44
@@ -1465,7 +1465,7 @@ Partial Class frmMain
         '
         Me.ToolStripButtonCalc.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.ToolStripButtonCalc.Name = "ToolStripButtonCalc"
-        Me.ToolStripButtonCalc.Text = "Calculadora"
+        Me.ToolStripButtonCalc.Text = "Calc."
         Me.ToolStripButtonCalc.ToolTipText = "Calculadora"
         '
         'ToolStripSeparator48
