@@ -303,6 +303,7 @@ Module modAccess
                         ' Any window.close call in the user's note text no longer names the
                         ' window, so the note cannot close the window showing the page.
                         TextoApunte = Replace(TextoApunte, "window.close", "windov.close")
+                        TextoApunte = Replace(TextoApunte, "$LinktoPage$", "http://www.valdavio_linkintern_valdavio.com/")
 
                         ' Only a non-empty note gets the box and spacer. An empty note removes
                         ' cdApunte with nothing in its place.

@@ -281,7 +281,7 @@ Partial Module modExamen
                     Problemas(i).htmlTABLESol = sTemp
                     sProb = sProb & Problemas(i).htmlTABLESol
                     sProb = sProb & "<div style='font-family: courier; font-size: xx-small; " & _
-                            "text-align: center;'><a href='http://www.jcm_errorprob" & i & "_jcm.com/'>" & _
+                            "text-align: center;'><a href='http://www.valdavio_errorprob" & i & "_valdavio.com/'>" & _
                             My.Resources.Texte50 & "</a></div>"
                     sProb = sProb & "<p class='breakhere'><br>"
                 Next i

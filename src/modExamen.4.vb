@@ -21,7 +21,7 @@ Partial Module modExamen
             End If
             total = Replace(total, "cdTitulo", My.Resources.Texte07 & " " & NumP)
             textllistaproblemes = "<tr><td></td>" & _
-                                "<td><p align='center'class='listprob'><a href='http:\\www.jcm_showlistprob_jcm.com\'>" & My.Resources.Texte06 & "</a></span><p></td><td></td></tr>"
+                                "<td><p align='center'class='listprob'><a href='http:\\www.valdavio_showlistprob_valdavio.com\'>" & My.Resources.Texte06 & "</a></span><p></td><td></td></tr>"
             total = Replace(total, "cdControls", textllistaproblemes)
             textllistaproblemes = ""
             ' The cdCAPExamen placeholder is always replaced with an empty string on this page.

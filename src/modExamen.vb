@@ -205,7 +205,7 @@ ErrConv:
                                         ' lists.
                                         SubTipoProb = Int(2 * Rnd()) + 1
                                     Case 1, 6
-                                        SubTipoProb = Int(3 * Rnd()) + 1
+                                        SubTipoProb = Int(NumProblemes * Rnd()) + 1
                                     Case 4, 15
                                         SubTipoProb = Int(4 * Rnd()) + 1
                                     Case Else
@@ -246,7 +246,7 @@ ErrConv:
                                                 Case 2, 7, 8, 11, 12, 14, 16
                                                     SubTipoProb = Int(2 * Rnd()) + 1
                                                 Case 1, 6
-                                                    SubTipoProb = Int(3 * Rnd()) + 1
+                                                    SubTipoProb = Int(NumProblemes * Rnd()) + 1
                                                 Case 4, 15
                                                     SubTipoProb = Int(4 * Rnd()) + 1
                                                 Case Else
