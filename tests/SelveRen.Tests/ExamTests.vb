@@ -125,6 +125,18 @@ Public Class ExamTests
     End Sub
 
     <Fact>
+    Public Sub UnTipoDeProblemaSinGeneradorDaError01YNoEmpiezaElExamen()
+        Reinicia()
+        Dim html As String = "x"
+        Fes(Sub()
+                NumProbTotal = 1
+                html = Prepara_Examen(NumProblemes + 1)
+            End Sub, Nothing, Caixa("GarvaTia Física") & R.Error01)
+        Assert.Equal("", html)
+        Assert.Equal(0, ExamenEnCurso)
+    End Sub
+
+    <Fact>
     Public Sub UnProblemaSuplementarioSaleYSuEntregaNoSeGuarda()
         Reinicia()
         Dim d As New XmlDocument
