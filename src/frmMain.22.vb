@@ -28,6 +28,7 @@ Partial Public Class frmMain
                     connx = Replace(connx, "cdCiudad", FormComents.Ciudad)
                     connx = Replace(connx, "cdPais", FormComents.Pais)
                     connx = Replace(connx, "VALUE='selapart" & FormComents.Apartado & "'", "VALUE='selapart" & FormComents.Apartado & "' selected")
+                    connx = Replace(connx, "VALUE='selval" & FormComents.Valoracion & "'", "VALUE='selval" & FormComents.Valoracion & "' selected")
                 Catch exr01 As Exception
                 End Try
                 If VersioAccesible = 1 Then
@@ -81,6 +82,12 @@ Partial Public Class frmMain
                         FormComents.ApartadosHTML = objDoc.All.Item("selapartado").InnerHtml
                     Catch exr As Exception
                     End Try
+                Catch ex As Exception
+                    MsgBox(ex.Message, vbExclamation, "GarvaTia Física")
+                End Try
+                Try
+                    FormComents.Valoracion = Replace(objDoc.All.Item("selvaloracion").GetAttribute("value"), "selval", "")
+                    FormComents.Sugerencia = objDoc.All.Item("idsugerencia").GetAttribute("value")
                 Catch ex As Exception
                     MsgBox(ex.Message, vbExclamation, "GarvaTia Física")
                 End Try
@@ -143,6 +150,7 @@ Partial Public Class frmMain
                         result = result & "<iden>" & vIDENINSTAL & "</iden>"
                     End If
                     result = result & "<apartado><![CDATA[" & FormComents.Apartado & "]]></apartado>"
+                    result = result & "<valoracion><![CDATA[" & FormComents.Valoracion & "]]></valoracion>"
                     If CAS = 0 Then
                         result = result & "<apartadoshtml><![CDATA[" & FormComents.ApartadosHTML & "]]></apartadoshtml>"
                     End If

@@ -247,7 +247,7 @@ Partial Module modXML
             For Each FitxerTrobat As String In My.Computer.FileSystem.GetFiles(DirectoriUsers)
                 Try
 
-                    Position = FitxerTrobat.LastIndexOf("\") ' obtenim nom usuari de la ruta
+                    Position = FitxerTrobat.LastIndexOfAny(New Char() {"\"c, "/"c}) ' obtenim nom usuari de la ruta
                     NomFitxerActual = FitxerTrobat.Substring(Position + 1)
 
                     ' The extension check ignores case. GetFiles searches only the top level, so
