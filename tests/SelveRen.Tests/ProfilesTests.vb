@@ -318,9 +318,11 @@ Public Class ProfilesTests
         Assert.Equal(-6, IndexPagAct)
         Assert.Contains(Global.SelveRen.My.Resources.Texte164, Dialogs.Last())
 
+        Dim ncom As String = (DirectoriSystem & "ncom.dat").Replace("\", "/")
+        File.Delete(ncom)
         UI(Sub() Navega("http://www.valdavio_enviarcoments_valdavio.com/"))
         Assert.Equal("", UI(Function() CStr(Crida(Ventana, "EnviarFormularioOpinion", 0))))
-        Assert.False(File.Exists((DirectoriSystem & "ncom.dat").Replace("\", "/")))
+        Assert.False(File.Exists(ncom))
         UI(Sub() Crida(Ventana, "Visita_Inici"))
     End Sub
 
