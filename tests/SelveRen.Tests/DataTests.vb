@@ -7,7 +7,7 @@ Public Class DataTests
     <Fact>
     Public Sub ElInicioLeeEstilosUsuariosYPagina1SinMensajes()
         Inicia()
-        Assert.Empty(Dialogs)
+        Assert.Empty(DialegsInici)
         Assert.Equal(4, NumEstils)
         Assert.Equal({"Clásico", "Cielo", "Pizarra", "Papel"}, NomEstils.Skip(1).ToArray())
         Assert.Equal({"Alto contraste", "Amarillo sobre azul", "Letra grande", "Sencillo"}, NomEstilsAcc.Skip(1).ToArray())

@@ -13,6 +13,7 @@ Public Module Harness
     Public Root As String
     Public Ventana As frmMain
     Public ReadOnly Dialogs As New List(Of String)
+    Public ReadOnly DialegsInici As New List(Of String)
     Private Pont As Control
     Private Fallada As Exception
     Private ReadOnly Bloqueig As New Object
@@ -40,6 +41,7 @@ Public Module Harness
             fil.Start()
             llest.WaitOne()
             If errada IsNot Nothing Then Fallada = errada : Throw New Exception("Harness: " & errada.ToString())
+            DialegsInici.AddRange(Dialogs) : Dialogs.Clear()
             Return Ventana
         End SyncLock
     End Function
