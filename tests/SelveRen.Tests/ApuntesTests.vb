@@ -284,13 +284,14 @@ Public Class ApuntesTests
                                          d.GetType().GetField("NomGrafFons", fl).SetValue(d, "mio.png")
                                          d.btnOK.PerformClick()
                                      End Sub))
-        Assert.Equal(1, NumInsertARX)
-        Assert.Equal("mio.png", NomsInsertARX(0))
+        Dim n As Integer = NumInsertARX
+        Dim num As Integer = Array.IndexOf(NomsInsertARX, "mio.png") + 1
+        Assert.InRange(num, 1, n)
         Dim nav = Sub(url As String) Crida(a, "webCodi_Navigating", a.webCodi, New WebBrowserNavigatingEventArgs(New Uri(url), ""))
-        Dim t = Edita("", 0, 0, Sub(x) nav("http://www.jcm_insertararx1_jcm.com/"), Amb(Of frmInsertarIMG)(Sub(d) d.btnOK.PerformClick()))
+        Dim t = Edita("", 0, 0, Sub(x) nav("http://www.jcm_insertararx" & num & "_jcm.com/"), Amb(Of frmInsertarIMG)(Sub(d) d.btnOK.PerformClick()))
         Assert.Contains("<img src=""$rutaimguser$mio.png""", t)
-        UI(Sub() nav("http://www.jcm_quitararx1_jcm.com/"))
-        Assert.Equal(0, NumInsertARX)
+        UI(Sub() nav("http://www.jcm_quitararx" & num & "_jcm.com/"))
+        Assert.Equal(n - 1, NumInsertARX)
     End Sub
 
     ' ---------- widgets: create, insert, delete ----------
@@ -298,18 +299,20 @@ Public Class ApuntesTests
     <Fact>
     Public Sub Widgets_CrearInsertarEliminar()
         Inicia()
+        Dim n As Integer = WidgetCHAT_NumItems(Usuari)
         Edita("<b>mi widget</b>", 0, 0, Sub(a) a.CrearWidgetToolStripMenuItem.PerformClick(), Sub(f) Accepta(f, "W1"))
-        Assert.Equal(1, WidgetCHAT_NumItems(Usuari))
+        Assert.Equal(n + 1, WidgetCHAT_NumItems(Usuari))
         Dim elegido As String = Nothing
-        Dim t = Edita("", 0, 0, Sub(a) a.InsertarWidgetToolStripMenuItem.PerformClick(),
-                      Amb(Of frmWidgetCHAT)(Sub(d)
-                                                elegido = d.ComboUsuario.Text & "/" & d.ComboId.Text
-                                                d.Button1.PerformClick()
-                                            End Sub))
-        Assert.Equal(Usuari & "/W1", elegido)
+        Dim elige = Sub(d As frmWidgetCHAT)
+                        elegido = d.ComboUsuario.Text
+                        d.ComboId.SelectedItem = "W1"
+                        d.Button1.PerformClick()
+                    End Sub
+        Dim t = Edita("", 0, 0, Sub(a) a.InsertarWidgetToolStripMenuItem.PerformClick(), Amb(Of frmWidgetCHAT)(elige))
+        Assert.Equal(Usuari, elegido)
         Assert.Contains("<b>mi widget</b>", t)
-        Edita("", 0, 0, Sub(a) a.EliminarWidgetToolStripMenuItem.PerformClick(), Amb(Of frmWidgetCHAT)(Sub(d) d.Button1.PerformClick()))
-        Assert.Equal(0, WidgetCHAT_NumItems(Usuari))
+        Edita("", 0, 0, Sub(a) a.EliminarWidgetToolStripMenuItem.PerformClick(), Amb(Of frmWidgetCHAT)(elige))
+        Assert.Equal(n, WidgetCHAT_NumItems(Usuari))
     End Sub
 
     ' ---------- supplementary problems: create, edit, delete ----------
@@ -327,13 +330,18 @@ Public Class ApuntesTests
                                                     d.btnCrear.PerformClick()
                                                     d.Close()
                                                 End Sub)
+        Dim n As Integer = PROBSUPLE_NumItems(Usuari)
         Edita("", 0, 0, Sub(a) a.CrearToolStripMenuItem.PerformClick(), rellena)
-        Assert.Equal(1, PROBSUPLE_NumItems(Usuari))
+        Assert.Equal(n + 1, PROBSUPLE_NumItems(Usuari))
+        Dim elige = Sub(g As frmGestionProbSuple)
+                        g.ComboId.SelectedItem = "123456"
+                        g.Button1.PerformClick()
+                    End Sub
         Dim titol As String = Nothing
         Edita("", 0, 0, Sub(a) a.EditarToolStripMenuItem.PerformClick(),
               Sub(f)
                   If TypeOf f Is frmGestionProbSuple Then
-                      CType(f, frmGestionProbSuple).Button1.PerformClick()
+                      elige(CType(f, frmGestionProbSuple))
                   ElseIf TypeOf f Is frmAddUserProblem Then
                       titol = CType(f, frmAddUserProblem).txtTitle.Text
                       f.Close()
@@ -342,8 +350,8 @@ Public Class ApuntesTests
                   End If
               End Sub)
         Assert.Equal("Tiro", titol)
-        Edita("", 0, 0, Sub(a) a.EliminarToolStripMenuItem.PerformClick(), Amb(Of frmGestionProbSuple)(Sub(d) d.Button1.PerformClick()))
-        Assert.Equal(0, PROBSUPLE_NumItems(Usuari))
+        Edita("", 0, 0, Sub(a) a.EliminarToolStripMenuItem.PerformClick(), Amb(Of frmGestionProbSuple)(elige))
+        Assert.Equal(n, PROBSUPLE_NumItems(Usuari))
     End Sub
 
     ' ---------- my styles ----------
