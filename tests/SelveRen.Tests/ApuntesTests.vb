@@ -370,9 +370,9 @@ Public Class ApuntesTests
 
     ' ---------- the theory and notes style editors ----------
 
-    ''' <summary>Theory styles: change the box zoom, save a style file and open it again after
+    ''' <summary>Theory styles: open example 5, change the box zoom, save a style file and open it again after
     ''' another change, edit the Selector text (Cancelar keeps it, Aceptar changes it), leave
-    ''' with Salir; frmMain then stores the profile's CSS. Notes styles: Salir stores the notes CSS.</summary>
+    ''' with Salir, which keeps the state in dataapp\estilos\actteoria.est; frmMain then stores the profile's CSS. Notes styles: Salir stores the notes CSS.</summary>
     <Fact>
     Public Sub EditorDeEstilosDeTeoriaYDeApuntes()
         Inicia()
@@ -385,6 +385,7 @@ Public Class ApuntesTests
                                  If TypeOf f Is frmEditorEstilosCSS Then
                                      Dim d = CType(f, frmEditorEstilosCSS)
                                      If QUIEditorEstils = 1 Then
+                                         d.Ejemplo5ToolStripMenuItem.PerformClick()
                                          d.cTextZoomCaja.Text = "150%"
                                          Crida(d, "Guardar_Estilo_CSS_TXT", est)
                                          d.cTextZoomCaja.Text = "90%"
@@ -403,8 +404,12 @@ Public Class ApuntesTests
                                  End If
                              End Sub))
                      End Sub
+        Dim act As String = (DirectoriData & "estilos\actteoria.est").Replace("\", "/")
+        File.Delete(act)
         UI(Sub() Ventana.ToolStripMenuItem4.PerformClick(), dialeg)
+        Assert.True(File.Exists(act))
         Dim css As String = TornaEstilUsuari(Usuari, VersioAccesible)
+        Assert.Contains("background-color:#1E1E2E", css)
         Assert.Contains("zoom:150%", css)
         Assert.DoesNotContain(".miSelector1", css)
         Assert.Contains(".miSelector2 { color: red; }", css)
