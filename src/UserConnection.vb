@@ -1,15 +1,146 @@
-' PLACEHOLDER until: Chat: the tutor's server side and the connection class
+Imports System.Net.Sockets
+Imports System.Text
+Imports System.IO
+
 Public Class UserConnection
-    Public Event LineReceived(ByVal sender As UserConnection, ByVal Data As String)
+
+    Public Delegate Sub LineReceivedEventHandler(ByVal sender As UserConnection, ByVal Data As String)
+
+    Private Const READ_BUFFER_SIZE As Integer = 255
+
+    Private client As TcpClient
+    Private readBuffer(READ_BUFFER_SIZE) As Byte
+    Private Decodificador As Decoder = New UTF8Encoding(False).GetDecoder()
+    Private LiniaParcial As New StringBuilder
+    Private LiniesRebudes As New Queue(Of String)
+    Private Receptors As LineReceivedEventHandler
+    Private Tancada As Boolean = False
+    Private BloqueigCua As New Object
+    Private BloqueigLliurament As New Object
+    Private BloqueigEscriptura As New Object
+
     Public Name As String
-    Public Sub New(ByVal client As System.Net.Sockets.TcpClient)
+
+    Public Custom Event LineReceived As LineReceivedEventHandler
+        AddHandler(ByVal value As LineReceivedEventHandler)
+            SyncLock BloqueigCua
+                Receptors = CType([Delegate].Combine(Receptors, value), LineReceivedEventHandler)
+            End SyncLock
+            Lliura_Linies()
+        End AddHandler
+        RemoveHandler(ByVal value As LineReceivedEventHandler)
+            SyncLock BloqueigCua
+                Receptors = CType([Delegate].Remove(Receptors, value), LineReceivedEventHandler)
+            End SyncLock
+        End RemoveHandler
+        RaiseEvent(ByVal sender As UserConnection, ByVal Data As String)
+            Dim R As LineReceivedEventHandler = Receptors
+            If R IsNot Nothing Then R.Invoke(sender, Data)
+        End RaiseEvent
+    End Event
+
+    Public Sub New(ByVal client As TcpClient)
+        Me.client = client
+        Try
+            Me.client.GetStream().BeginRead(readBuffer, 0, READ_BUFFER_SIZE, AddressOf StreamReceiver, Nothing)
+        Catch ex As Exception
+            Tancada = True
+        End Try
     End Sub
+
+    Private Sub StreamReceiver(ByVal ar As IAsyncResult)
+        Dim BytesRead As Integer
+        Dim Caracters() As Char
+        Dim NumCaracters As Integer
+        Dim i As Integer
+
+        Try
+            BytesRead = client.GetStream().EndRead(ar)
+        Catch ex As Exception
+            BytesRead = 0
+        End Try
+
+        If BytesRead < 1 Then
+            Tancada = True
+            Exit Sub
+        End If
+
+        Try
+            ReDim Caracters(Decodificador.GetCharCount(readBuffer, 0, BytesRead) - 1)
+            NumCaracters = Decodificador.GetChars(readBuffer, 0, BytesRead, Caracters, 0)
+            SyncLock BloqueigCua
+                For i = 0 To NumCaracters - 1
+                    If Caracters(i) = vbCr Or Caracters(i) = vbLf Then
+                        If LiniaParcial.Length > 0 Then LiniesRebudes.Enqueue(LiniaParcial.ToString())
+                        LiniaParcial.Length = 0
+                    Else
+                        LiniaParcial.Append(Caracters(i))
+                    End If
+                Next
+            End SyncLock
+        Catch ex As Exception
+        End Try
+
+        Lliura_Linies()
+
+        Try
+            client.GetStream().BeginRead(readBuffer, 0, READ_BUFFER_SIZE, AddressOf StreamReceiver, Nothing)
+        Catch ex As Exception
+            Tancada = True
+        End Try
+    End Sub
+
+    Private Sub Lliura_Linies()
+        Dim R As LineReceivedEventHandler
+        Dim Linia As String
+
+        SyncLock BloqueigLliurament
+            Do
+                SyncLock BloqueigCua
+                    R = Receptors
+                    If R Is Nothing OrElse LiniesRebudes.Count = 0 Then Exit Do
+                    Linia = LiniesRebudes.Dequeue()
+                End SyncLock
+                Try
+                    RaiseEvent LineReceived(Me, Linia)
+                Catch ex As Exception
+                End Try
+            Loop
+        End SyncLock
+    End Sub
+
     Public Sub SendData(ByVal Data As String)
+        Dim Bytes() As Byte
+
+        SyncLock BloqueigEscriptura
+            If Tancada Then Throw New IOException()
+            Try
+                Bytes = New UTF8Encoding(False).GetBytes(Data & vbCrLf)
+                client.GetStream().Write(Bytes, 0, Bytes.Length)
+                client.GetStream().Flush()
+            Catch ex As Exception
+                Tancada = True
+                Throw
+            End Try
+        End SyncLock
     End Sub
+
     Public Sub Desconnecta()
+        Tancada = True
+        Try
+            client.GetStream().Close()
+        Catch ex As Exception
+        End Try
+        Try
+            client.Close()
+        Catch ex As Exception
+        End Try
     End Sub
+
 End Class
 
-Public Enum Estat_Connexio
+Public Enum Estat_Connexio As Integer
+    NoConnectat = 0
     Connectat = 1
+    ConnectatClient = 2
 End Enum

@@ -836,6 +836,7 @@ Partial Public Class frmMain
             Try
                 'Try to connect to server, change the IP/NETTUTORIP
                 client = New TcpClient(NETUserIPServ, PORT_NUM_Client)
+                readBuffer = New Byte(READ_BUFFER_SIZE) {}
 
                 'Read from the client
                 client.GetStream().BeginRead(readBuffer, 0, READ_BUFFER_SIZE, AddressOf DoRead, Nothing)
@@ -852,6 +853,7 @@ Partial Public Class frmMain
             'MODE SERVER
 
             Try
+                clients = New Hashtable
                 listenerThread = New Thread(New ThreadStart(AddressOf DoListen))
                 listenerThread.Start()
 
