@@ -10,8 +10,7 @@ Public Class UserConnection
 
     Private client As TcpClient
     Private readBuffer(READ_BUFFER_SIZE) As Byte
-    Private Decodificador As Decoder = New UTF8Encoding(False).GetDecoder()
-    Private LiniaParcial As New StringBuilder
+    Private LiniaParcial As New List(Of Byte)
     Private LiniesRebudes As New Queue(Of String)
     Private Receptors As LineReceivedEventHandler
     Private Tancada As Boolean = False
@@ -50,8 +49,6 @@ Public Class UserConnection
 
     Private Sub StreamReceiver(ByVal ar As IAsyncResult)
         Dim BytesRead As Integer
-        Dim Caracters() As Char
-        Dim NumCaracters As Integer
         Dim i As Integer
 
         Try
@@ -66,15 +63,13 @@ Public Class UserConnection
         End If
 
         Try
-            ReDim Caracters(Decodificador.GetCharCount(readBuffer, 0, BytesRead) - 1)
-            NumCaracters = Decodificador.GetChars(readBuffer, 0, BytesRead, Caracters, 0)
             SyncLock BloqueigCua
-                For i = 0 To NumCaracters - 1
-                    If Caracters(i) = vbCr Or Caracters(i) = vbLf Then
-                        If LiniaParcial.Length > 0 Then LiniesRebudes.Enqueue(LiniaParcial.ToString())
-                        LiniaParcial.Length = 0
+                For i = 0 To BytesRead - 1
+                    If readBuffer(i) = 13 Or readBuffer(i) = 10 Then
+                        If LiniaParcial.Count > 0 Then LiniesRebudes.Enqueue(Encoding.UTF8.GetString(LiniaParcial.ToArray()))
+                        LiniaParcial.Clear()
                     Else
-                        LiniaParcial.Append(Caracters(i))
+                        LiniaParcial.Add(readBuffer(i))
                     End If
                 Next
             End SyncLock
