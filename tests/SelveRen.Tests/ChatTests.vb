@@ -1,0 +1,138 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Text
+Imports System.Threading
+
+Public Class ChatTests
+
+    ''' <summary>A student (or tutor) on the other end of the loopback, speaking the protocol:
+    ''' writes lines ending in CR as the program's client does, reads lines ending in CRLF.</summary>
+    Private Class Extrem
+        Implements IDisposable
+        Public C As TcpClient
+        Private S As NetworkStream
+        Private ReadOnly Pendent As New List(Of Byte)
+        Public ReadOnly Rebudes As New List(Of String)
+
+        Public Sub New(ByVal c As TcpClient)
+            Me.C = c : S = c.GetStream() : S.ReadTimeout = 300
+        End Sub
+
+        Public Shared Function Connecta(ByVal port As Integer) As Extrem
+            Dim fi As Date = Now.AddSeconds(5)
+            Do
+                Try
+                    Return New Extrem(New TcpClient("127.0.0.1", port))
+                Catch ex As SocketException
+                    If Now > fi Then Throw
+                    Thread.Sleep(50)
+                End Try
+            Loop
+        End Function
+
+        Public Sub Envia(ByVal linia As String, Optional ByVal fi As String = vbCr)
+            Dim b() As Byte = New UTF8Encoding(False).GetBytes(linia & fi)
+            S.Write(b, 0, b.Length)
+        End Sub
+
+        ''' <summary>The next line starting with prefix (others are kept in Rebudes), or Nothing.</summary>
+        Public Function Espera(ByVal prefix As String, Optional ByVal segons As Integer = 10) As String
+            Dim fi As Date = Now.AddSeconds(segons)
+            Do
+                Dim i As Integer = -1
+                For k As Integer = 0 To Pendent.Count - 2
+                    If Pendent(k) = 13 AndAlso Pendent(k + 1) = 10 Then i = k : Exit For
+                Next
+                If i >= 0 Then
+                    Dim linia As String = Encoding.UTF8.GetString(Pendent.Take(i).ToArray())
+                    Pendent.RemoveRange(0, i + 2)
+                    If linia.StartsWith(prefix) Then Return linia
+                    Rebudes.Add(linia)
+                    Continue Do
+                End If
+                If Now > fi Then Return Nothing
+                Dim b(1023) As Byte
+                Try
+                    Dim n As Integer = S.Read(b, 0, b.Length)
+                    If n = 0 Then Return Nothing
+                    Pendent.AddRange(b.Take(n))
+                Catch ex As IOException
+                End Try
+            Loop
+        End Function
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            C.Close()
+        End Sub
+    End Class
+
+    Private Shared Function PortLliure() As Integer
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start()
+        Dim p As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
+        l.Stop()
+        Return p
+    End Function
+
+    Private Shared Function Chat() As String
+        Return UI(Function() txtHTMLChat)
+    End Function
+
+    ''' <summary>The tutor opens frmConnect from btnConnect and starts the server.</summary>
+    Private Shared Function IniciaTutor() As Integer
+        Inicia()
+        Dim port As Integer = PortLliure()
+        UI(Sub()
+               If ModeChat = 0 Then Ventana.ChatToolStripMenuItem.PerformClick()
+               NoPermitirChat = 0 : ConfirmarEntrades = 0 : UsePassServer = 0
+               NETUserName = "Tutor" : NETUserDesc = "Fisica" : PORT_NUM_Server = port
+               Ventana.btnConnect.PerformClick()
+           End Sub, Sub(f)
+                        If TypeOf f Is frmConnect Then CType(f, frmConnect).btnServidor.PerformClick() Else f.Close()
+                    End Sub)
+        Assert.Equal(1, EstatConnexio)
+        Assert.Equal(0, ModeClient)
+        Return port
+    End Function
+
+    Private Shared Sub Atura()
+        UI(Sub()
+               If EstatConnexio <> 0 Then Ventana.Desconnectar()
+           End Sub)
+    End Sub
+
+    ''' <summary>A student connects as the client does (CONNECT at once, JOINED after JOIN).</summary>
+    Private Shared Function Entra(ByVal port As Integer, ByVal nom As String) As Extrem
+        Dim a As Extrem = Extrem.Connecta(port)
+        a.Envia("CONNECT|" & nom & "|127.0.0.1|blank|fis02es|1.0.0.0|")
+        Assert.Equal("JOIN|Tutor", a.Espera("JOIN"))
+        a.Envia("JOINED|" & nom)
+        Assert.StartsWith("LISTUSERS|", a.Espera("LISTUSERS"))
+        Return a
+    End Function
+
+    Private Shared Function Usuaris() As String()
+        Return UI(Function() Ventana.lstUsers.Items.Cast(Of String)().OrderBy(Function(x) x).ToArray())
+    End Function
+
+    <Fact>
+    Public Sub ElTutorAbreElServidorYLosAlumnosEntranYChatean()
+        Dim port As Integer = IniciaTutor()
+        Try
+            Using ana As Extrem = Entra(port, "Ana"), berta As Extrem = Entra(port, "Berta")
+                Assert.Equal("NEWENTER|Berta", ana.Espera("NEWENTER"))
+                Assert.Equal({"Ana", "Berta"}, ana.Espera("LISTUSERS").Split("|"c).Skip(1).OrderBy(Function(x) x).ToArray())
+                Assert.True(Espera(Function() Usuaris().Length = 2))
+                Assert.Equal({"Ana", "Berta"}, Usuaris())
+                Assert.Contains("Berta" & Global.SelveRen.My.Resources.Chat18, Chat())
+
+                ana.Envia("CHAT|Arial|10|Blue|0|0|0|hola a|todos")
+                Assert.Equal("CHAT|Ana|Arial|10|Blue|0|0|0|hola a|todos", berta.Espera("CHAT|"))
+                Assert.True(Espera(Function() Chat().Contains("hola a|todos")))
+            End Using
+        Finally
+            Atura()
+        End Try
+    End Sub
+
+End Class
