@@ -111,6 +111,17 @@ Public Class ChatTests
         Return a
     End Function
 
+    ''' <summary>Answers an InputBox with "hola Berta".</summary>
+    Private Shared Sub Respon(ByVal f As Form)
+        Dim caixa As TextBox = Controls(f).OfType(Of TextBox)().First()
+        caixa.Text = "hola Berta"
+        f.AcceptButton.PerformClick()
+    End Sub
+
+    Private Shared Function Controls(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(Controls(x)))
+    End Function
+
     Private Shared Function Usuaris() As String()
         Return UI(Function() Ventana.lstUsers.Items.Cast(Of String)().OrderBy(Function(x) x).ToArray())
     End Function
@@ -126,9 +137,55 @@ Public Class ChatTests
                 Assert.Equal({"Ana", "Berta"}, Usuaris())
                 Assert.Contains("Berta" & Global.SelveRen.My.Resources.Chat18, Chat())
 
-                ana.Envia("CHAT|Arial|10|Blue|0|0|0|hola a|todos")
+                ana.Envia("CHAT|Arial|10|Blue|0|0|0|hola a|todos" & vbCr & "CHAT|Arial|10|Blue|0|0|0|dos" & vbCr & "CHAT|Arial|10|Bl", "")
+                Thread.Sleep(100)
+                ana.Envia("ue|0|0|0|tres")
                 Assert.Equal("CHAT|Ana|Arial|10|Blue|0|0|0|hola a|todos", berta.Espera("CHAT|"))
-                Assert.True(Espera(Function() Chat().Contains("hola a|todos")))
+                Assert.Equal("CHAT|Ana|Arial|10|Blue|0|0|0|dos", berta.Espera("CHAT|"))
+                Assert.Equal("CHAT|Ana|Arial|10|Blue|0|0|0|tres", berta.Espera("CHAT|"))
+                Assert.True(Espera(Function() Chat().Contains("tres")))
+                Assert.Contains("hola a|todos", Chat())
+
+                UI(Sub()
+                       Ventana.txtSend.Text = "buenos días"
+                       Ventana.btnSend.PerformClick()
+                   End Sub)
+                Assert.EndsWith("|buenos días", ana.Espera("BROAD|"))
+                Assert.EndsWith("|buenos días", berta.Espera("BROAD|"))
+
+                ana.Envia("CHATTO|Berta|Arial|10|Red|0|0|0|secreto")
+                Assert.Equal("CHATFROM|Ana|Arial|10|Red|0|0|0|secreto", berta.Espera("CHATFROM"))
+                ana.Envia("CHATTO|Nadie|Arial|10|Red|0|0|0|x")
+                Assert.Equal("RETREQINFO|No existe el usuario Nadie", ana.Espera("RETREQINFO"))
+                ana.Envia("CHATTOSERVER|Arial|10|Red|0|0|0|una duda")
+                Assert.True(Espera(Function() Chat().Contains("una duda")))
+                Assert.Contains(Global.SelveRen.My.Resources.Chat14 & "Ana", Chat())
+                UI(Sub()
+                       Ventana.lstUsers.ClearSelected()
+                       Ventana.lstUsers.SetSelected(Array.IndexOf(Usuaris(), "Berta"), True)
+                       Ventana.MensajePrivadoToolStripMenuItem.PerformClick()
+                   End Sub, AddressOf Respon)
+                Assert.EndsWith("|hola Berta", berta.Espera("CHATFROMSERVER|Tutor|"))
+
+                ana.Envia("INFOSERVER")
+                Dim info As String = ana.Espera("INFOSERVER")
+                Assert.StartsWith("INFOSERVER|Tutor|0|", info)
+                Assert.EndsWith("|Fisica", info)
+                ana.Envia("REQINFO|Berta")
+                Assert.Equal("REQINFO|Ana", berta.Espera("REQINFO"))
+                berta.Envia("RETREQINFO|Ana|<b>Nombre:</b> Berta<br>")
+                Assert.Equal("RETREQINFO|<b>Nombre:</b> Berta<br>", ana.Espera("RETREQINFO"))
+                UI(Sub()
+                       Ventana.lstUsers.ClearSelected()
+                       Ventana.lstUsers.SetSelected(Array.IndexOf(Usuaris(), "Ana"), True)
+                       Ventana.InformaciónToolStripMenuItem1.PerformClick()
+                   End Sub)
+                Assert.Equal("SERVREQINFO|Ana", ana.Espera("SERVREQINFO"))
+                ana.Envia("RETSERVREQINFO|<b>Nombre:</b> Ana<br>IP 127.0.0.1")
+                Assert.True(Espera(Function() Chat().Contains("<b>Nombre:</b> Ana<br>IP 127.0.0.1")))
+
+                ana.Envia("REQUESTUSERS")
+                Assert.Equal(2, ana.Espera("LISTUSERS").Split("|"c).Length - 1)
             End Using
         Finally
             Atura()
