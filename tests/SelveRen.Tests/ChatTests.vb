@@ -84,7 +84,7 @@ Public Class ChatTests
         Dim port As Integer = PortLliure()
         UI(Sub()
                If ModeChat = 0 Then Ventana.ChatToolStripMenuItem.PerformClick()
-               NoPermitirChat = 0 : ConfirmarEntrades = 0 : UsePassServer = 0
+               NoPermitirChat = 0 : ConfirmarEntrades = 0 : UsePassServer = 0 : txtPassServer = ""
                NETUserName = "Tutor" : NETUserDesc = "Fisica" : PORT_NUM_Server = port
                Ventana.btnConnect.PerformClick()
            End Sub, Sub(f)
@@ -97,6 +97,7 @@ Public Class ChatTests
 
     Private Shared Sub Atura()
         UI(Sub()
+               If ModeClient = 0 And EstatConnexio <> 0 Then Crida(Ventana, "ProbaConnexions")
                If EstatConnexio <> 0 Then Ventana.Desconnectar()
            End Sub)
     End Sub
@@ -162,7 +163,7 @@ Public Class ChatTests
                 Assert.Contains(Global.SelveRen.My.Resources.Chat14 & "Ana", Chat())
                 UI(Sub()
                        Ventana.lstUsers.ClearSelected()
-                       Ventana.lstUsers.SetSelected(Array.IndexOf(Usuaris(), "Berta"), True)
+                       Ventana.lstUsers.SetSelected(Ventana.lstUsers.Items.IndexOf("Berta"), True)
                        Ventana.MensajePrivadoToolStripMenuItem.PerformClick()
                    End Sub, AddressOf Respon)
                 Assert.EndsWith("|hola Berta", berta.Espera("CHATFROMSERVER|Tutor|"))
@@ -177,7 +178,7 @@ Public Class ChatTests
                 Assert.Equal("RETREQINFO|<b>Nombre:</b> Berta<br>", ana.Espera("RETREQINFO"))
                 UI(Sub()
                        Ventana.lstUsers.ClearSelected()
-                       Ventana.lstUsers.SetSelected(Array.IndexOf(Usuaris(), "Ana"), True)
+                       Ventana.lstUsers.SetSelected(Ventana.lstUsers.Items.IndexOf("Ana"), True)
                        Ventana.InformaciónToolStripMenuItem1.PerformClick()
                    End Sub)
                 Assert.Equal("SERVREQINFO|Ana", ana.Espera("SERVREQINFO"))
@@ -186,6 +187,57 @@ Public Class ChatTests
 
                 ana.Envia("REQUESTUSERS")
                 Assert.Equal(2, ana.Espera("LISTUSERS").Split("|"c).Length - 1)
+            End Using
+        Finally
+            Atura()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PingPruebaDeConexionExpulsionYDesconexionPorAmbosLados()
+        Dim port As Integer = IniciaTutor()
+        Dim R = Global.SelveRen.My.Resources.ResourceManager
+        Try
+            Using ana As Extrem = Entra(port, "Ana"), berta As Extrem = Entra(port, "Berta"), carla As Extrem = Entra(port, "Carla")
+                UI(Sub() Ventana.PingToolStripMenuItem.PerformClick())
+                Assert.Equal("PING", ana.Espera("PING"))
+                ana.Envia("PING")
+                Assert.True(Espera(Function() Chat().Contains("Ana - PING: ")))
+
+                berta.Envia("DISCONNECT")
+                berta.Envia("ENDSESSION")
+                Assert.Equal("USEREXIT|Berta", ana.Espera("USEREXIT"))
+                Assert.True(Espera(Function() Not Usuaris().Contains("Berta")))
+                Thread.Sleep(300)
+                Dim sortida As String = "Berta" & R.GetString("Chat35")
+                Assert.Equal(sortida.Length, Chat().Length - Chat().Replace(sortida, "").Length)
+
+                carla.C.Close()
+                Assert.True(Espera(Function()
+                                       Ventana.ProbarConexionesToolStripMenuItem.PerformClick()
+                                       Return Chat().Contains("Carla" & R.GetString("Chat45"))
+                                   End Function))
+                ana.Envia("REQUESTUSERS")
+                Assert.Equal("LISTUSERS|Ana", ana.Espera("LISTUSERS|Ana"))
+
+                UI(Sub()
+                       Ventana.lstUsers.ClearSelected()
+                       Ventana.lstUsers.SetSelected(Ventana.lstUsers.Items.IndexOf("Ana"), True)
+                       Ventana.ExpulsarToolStripMenuItem.PerformClick()
+                   End Sub)
+                Assert.Equal("EXPULSADO|" & R.GetString("Chat40"), ana.Espera("EXPULSADO"))
+                Assert.Contains("Ana" & R.GetString("Chat20"), Chat())
+                Assert.Empty(Usuaris())
+                ana.Envia("CHAT|Arial|10|Blue|0|0|0|sigo aqui")
+                Thread.Sleep(500)
+                Assert.DoesNotContain("sigo aqui", Chat())
+            End Using
+
+            Using dani As Extrem = Entra(port, "Dani")
+                UI(Sub() Ventana.btnConnect.PerformClick(), Sub(f) CType(f, frmConnect).btnServidor.PerformClick())
+                Assert.Equal("ENDSESSION|" & R.GetString("Chat08"), dani.Espera("ENDSESSION"))
+                Assert.Equal(0, EstatConnexio)
+                Assert.Throws(Of SocketException)(Function() New TcpClient("127.0.0.1", port))
             End Using
         Finally
             Atura()
