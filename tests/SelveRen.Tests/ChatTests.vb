@@ -244,4 +244,122 @@ Public Class ChatTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub GraficosDeAlumnosEmoticonosYBorrarElChat()
+        Dim port As Integer = IniciaTutor()
+        Try
+            Using ana As Extrem = Entra(port, "Ana"), berta As Extrem = Entra(port, "Berta")
+                ana.Envia("GRAF|$rutaecuaciones$|ecuacion01.gif|Arial|10|Blue|0|0|0|mira|esto")
+                Assert.Equal("GRAF|Ana|$rutaecuaciones$|ecuacion01.gif|Arial|10|Blue|0|0|0|mira|esto", berta.Espera("GRAF"))
+                Assert.True(Espera(Function() Chat().Contains("ecuacion01.gif")))
+                Assert.Contains("mira|esto", Chat())
+
+                UI(Sub()
+                       Ventana.txtSend.Text = "hola "
+                       Ventana.txtSend.SelectionStart = 5
+                       Ventana.Emoticon3ToolStripMenuItem.PerformClick()
+                       Assert.Equal("hola $emo3$", Ventana.txtSend.Text)
+                       Ventana.btnSend.PerformClick()
+                   End Sub)
+                Assert.EndsWith("|hola $emo3$", berta.Espera("BROAD"))
+                berta.Envia("CHAT|Arial|10|Blue|0|0|0|genial $emo5$")
+                Assert.True(Espera(Function() Chat().Contains("genial <img src='" & DirectoriEmoticons & "emo05.gif'")))
+                Assert.Contains("emo03.gif", Chat())
+
+                UI(Sub() Ventana.BorrarToolStripMenuItem.PerformClick())
+                Assert.Equal("", Chat())
+                ana.Envia("CHAT|Arial|10|Blue|0|0|0|de nuevo")
+                Assert.True(Espera(Function() Chat().Contains("de nuevo")))
+                Assert.DoesNotContain("genial", Chat())
+            End Using
+        Finally
+            Atura()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub UnaFormulaDelTutorLlegaALosAlumnos()
+        Dim port As Integer = IniciaTutor()
+        Try
+            Using ana As Extrem = Entra(port, "Ana")
+                UI(Sub() Ventana.InsertarFormulaToolStripMenuItem.PerformClick(),
+                   Sub(f)
+                       Dim g As frmFormulaCHAT = CType(f, frmFormulaCHAT)
+                       g.ListBox1.SelectedItem = "formula01.gif"
+                       g.TextBox1.Text = "la velocidad"
+                       g.Button1.PerformClick()
+                   End Sub)
+                Dim graf As String = ana.Espera("GRAF")
+                Assert.StartsWith("GRAF|Tutor|$rutaformulas$|formula01.gif|", graf)
+                Assert.EndsWith("|la velocidad", graf)
+                Assert.Contains(DirectoriFormulas & "formula01.gif", Chat())
+            End Using
+        Finally
+            Atura()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ExamenPorChatDelTutorConResultados()
+        Dim port As Integer = IniciaTutor()
+        Try
+            Using ana As Extrem = Entra(port, "Ana"), berta As Extrem = Entra(port, "Berta")
+                UI(Sub() Ventana.NuevoExamenToolStripMenuItem.PerformClick(),
+                   Sub(f)
+                       Dim x As frmExamen = CType(f, frmExamen)
+                       x.ComboNumProb.SelectedIndex = 1
+                       x.btnAceptar.PerformClick()
+                   End Sub)
+                Dim id As String = CStr(IdExamenCHAT)
+                Assert.StartsWith("OKEXAMEN|" & id & "|0|2|", ana.Espera("OKEXAMEN"))
+                Assert.StartsWith("OKEXAMEN|" & id & "|", berta.Espera("OKEXAMEN"))
+
+                ana.Envia("YESEXAMEN|" & id & "|Ana|127.0.0.1")
+                berta.Envia("NOEXAMEN|" & id & "|Berta|127.0.0.1|0")
+                Assert.True(Espera(Function() Chat().Contains("http://www.valdavio_reproponerexamenchat_valdavio.www/Berta' style='reproposarex'")))
+                Assert.Contains("<a href='http://www.valdavio_iniciarexamenchat_valdavio.www/' style='linkinitex'>", Chat())
+                Assert.Equal(1, NumUsersExamenCHAT)
+                Assert.Equal("Ana", UsersExamenCHAT(1))
+                Assert.Equal("Berta", UsersNOExamenCHAT(1))
+
+                Navega("http://www.valdavio_reproponerexamenchat_valdavio.www/Berta")
+                Assert.StartsWith("OKEXAMEN|" & id & "|", berta.Espera("OKEXAMEN"))
+                berta.Envia("YESEXAMEN|" & id & "|Berta|127.0.0.1")
+                Assert.True(Espera(Function() NumUsersExamenCHAT = 2))
+
+                Navega("http://www.valdavio_iniciarexamenchat_valdavio.www/")
+                Dim ini As String = ana.Espera("INIEXAMEN")
+                Assert.StartsWith("INIEXAMEN|" & id & "|2|", ini)
+                Assert.Equal(4 + 3 * 2, ini.Split("|"c).Length)
+                Assert.StartsWith("INIEXAMEN|" & id & "|2|", berta.Espera("INIEXAMEN"))
+                Assert.DoesNotContain("linkinitex", Chat())
+
+                ana.Envia("INITEX|Ana|" & id)
+                Assert.True(Espera(Function() Chat().Contains("Ana" & Global.SelveRen.My.Resources.Chat75 & " (" & id & ")")))
+                ana.Envia("NOTAEX|" & id & "|1|125|2|7" & SepDecimal & "50|3|4")
+                berta.Envia("NOTAEX|" & id & "|0|30")
+                Assert.True(Espera(Function() ResultsEXCHAT(2).Entregat = "Y" AndAlso ResultsEXCHAT(1).Entregat = "Y"))
+                Dim a As tResultsEXCHAT = ResultsEXCHAT(1)
+                Assert.Equal({"Ana", "N", "7" & SepDecimal & "50", "00:02:05", "3", "4"}, {a.Nom, a.Retirado, a.NotaFinal, a.Tiempo, a.NotaP(1), a.NotaP(2)})
+                Assert.Equal({"Berta", "Y", "00:00:30"}, {ResultsEXCHAT(2).Nom, ResultsEXCHAT(2).Retirado, ResultsEXCHAT(2).Tiempo})
+                Assert.Contains(Global.SelveRen.My.Resources.Texte28, Chat())
+
+                UI(Sub() Ventana.EnvíaResultadosDelExamenToolStripMenuItem.PerformClick())
+                Dim res As String = ana.Espera("RESEXCHAT")
+                Assert.StartsWith("RESEXCHAT|" & id & "|2|2|N|N|Tutor|", res)
+                Assert.Contains("|Y|N|Ana|7" & SepDecimal & "50|00:02:05|2|3|4|Y|Y|Berta|", res)
+
+                UI(Sub() Ventana.FinDelExamenCHATToolStripMenuItem.PerformClick())
+                Assert.Equal("FINEXCHAT|" & id, berta.Espera("FINEXCHAT"))
+            End Using
+        Finally
+            Atura()
+        End Try
+    End Sub
+
+    ''' <summary>Plays the browser's part: a click on a link of the chat page.</summary>
+    Private Shared Sub Navega(ByVal url As String)
+        UI(Sub() Crida(Ventana, "WebChat_Navigating", Ventana.WebChat, New WebBrowserNavigatingEventArgs(New Uri(url), "")))
+    End Sub
+
 End Class
