@@ -6,7 +6,8 @@ Imports System.Threading
 Public Class ChatTests
 
     ''' <summary>A student (or tutor) on the other end of the loopback, speaking the protocol:
-    ''' writes lines ending in CR as the program's client does, reads lines ending in CRLF.</summary>
+    ''' writes lines ending in CR as the program's client does (CRLF as its server does), reads
+    ''' lines ending in CR or LF.</summary>
     Private Class Extrem
         Implements IDisposable
         Public C As TcpClient
@@ -39,13 +40,11 @@ Public Class ChatTests
         Public Function Espera(ByVal prefix As String, Optional ByVal segons As Integer = 10) As String
             Dim fi As Date = Now.AddSeconds(segons)
             Do
-                Dim i As Integer = -1
-                For k As Integer = 0 To Pendent.Count - 2
-                    If Pendent(k) = 13 AndAlso Pendent(k + 1) = 10 Then i = k : Exit For
-                Next
+                Dim i As Integer = Pendent.FindIndex(Function(x) x = 13 OrElse x = 10)
                 If i >= 0 Then
                     Dim linia As String = Encoding.UTF8.GetString(Pendent.Take(i).ToArray())
-                    Pendent.RemoveRange(0, i + 2)
+                    Pendent.RemoveRange(0, i + 1)
+                    If linia = "" Then Continue Do
                     If linia.StartsWith(prefix) Then Return linia
                     Rebudes.Add(linia)
                     Continue Do
@@ -360,6 +359,59 @@ Public Class ChatTests
     ''' <summary>Plays the browser's part: a click on a link of the chat page.</summary>
     Private Shared Sub Navega(ByVal url As String)
         UI(Sub() Crida(Ventana, "WebChat_Navigating", Ventana.WebChat, New WebBrowserNavigatingEventArgs(New Uri(url), "")))
+    End Sub
+
+    <Fact>
+    Public Sub ElAlumnoEntraEnElChatDelTutorChateaRecibeResultadosYSale()
+        Inicia()
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start()
+        Dim port As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
+        Try
+            UI(Sub()
+                   If ModeChat = 0 Then Ventana.ChatToolStripMenuItem.PerformClick()
+                   NoPermitirChat = 0 : txtPassServer = ""
+                   NETUserName = "Eva" : NETUserDesc = "" : NETUserIPServ = "127.0.0.1" : PORT_NUM_Client = port
+                   Ventana.btnConnect.PerformClick()
+               End Sub, Sub(f) CType(f, frmConnect).btnCliente.PerformClick())
+            Assert.True(Espera(Function() l.Pending()))
+            Using tutor As New Extrem(l.AcceptTcpClient())
+                Assert.StartsWith("CONNECT|Eva|", tutor.Espera("CONNECT"))
+                Assert.Equal(1, ModeClient)
+                tutor.Envia("JOIN|Profe", vbCrLf)
+                Assert.Equal("JOINED|Eva", tutor.Espera("JOINED"))
+                Assert.True(Espera(Function() EstatConnexio = 2))
+                Assert.Equal("Profe", UI(Function() Ventana.txtTutorName.Text))
+                tutor.Envia("LISTUSERS|Eva|Pau", vbCrLf)
+                Assert.True(Espera(Function() Usuaris().Length = 2))
+                Assert.Equal({"Eva", "Pau"}, Usuaris())
+
+                tutor.Envia("CHAT|Pau|Arial|10|Blue|0|0|0|hola Eva", vbCrLf)
+                Assert.True(Espera(Function() Chat().Contains("hola Eva")))
+                UI(Sub()
+                       Ventana.txtSend.Text = "hola Pau"
+                       Ventana.btnSend.PerformClick()
+                   End Sub)
+                Assert.EndsWith("|hola Pau", tutor.Espera("CHAT|"))
+                UI(Sub() Ventana.EnviarMensajeToolStripMenuItem.PerformClick(), AddressOf Respon)
+                Assert.EndsWith("|hola Berta", tutor.Espera("CHATTOSERVER|"))
+
+                tutor.Envia("RESEXCHAT|77|1|1|Y|N|Profe|8" & SepDecimal & "00|00:01:00|1|5|Y|N|Eva|6" & SepDecimal & "00|00:02:00|1|3|", vbCrLf)
+                Assert.True(Espera(Function() Chat().Contains(Global.SelveRen.My.Resources.Texte32 & " (77)")))
+                Assert.Equal({"Profe", "Eva"}, ResultsEXCHAT.Select(Function(r) r.Nom).ToArray())
+                Assert.Equal("3", ResultsEXCHAT(1).NotaP(1))
+
+                UI(Sub() Ventana.btnConnect.PerformClick(), Sub(f) CType(f, frmConnect).btnCliente.PerformClick())
+                Assert.Equal("ENDSESSION", tutor.Espera("ENDSESSION"))
+                Assert.Equal(0, EstatConnexio)
+            End Using
+        Finally
+            l.Stop()
+            UI(Sub()
+                   If EstatConnexio <> 0 Then Ventana.Desconnectar()
+                   ModeClient = 0
+               End Sub)
+        End Try
     End Sub
 
 End Class
