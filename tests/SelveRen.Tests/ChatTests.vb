@@ -13,7 +13,6 @@ Public Class ChatTests
         Public C As TcpClient
         Private S As NetworkStream
         Private ReadOnly Pendent As New List(Of Byte)
-        Public ReadOnly Rebudes As New List(Of String)
 
         Public Sub New(ByVal c As TcpClient)
             Me.C = c : S = c.GetStream() : S.ReadTimeout = 300
@@ -36,7 +35,7 @@ Public Class ChatTests
             S.Write(b, 0, b.Length)
         End Sub
 
-        ''' <summary>The next line starting with prefix (others are kept in Rebudes), or Nothing.</summary>
+        ''' <summary>The next line starting with prefix (others are skipped), or Nothing.</summary>
         Public Function Espera(ByVal prefix As String, Optional ByVal segons As Integer = 10) As String
             Dim fi As Date = Now.AddSeconds(segons)
             Do
@@ -46,7 +45,6 @@ Public Class ChatTests
                     Pendent.RemoveRange(0, i + 1)
                     If linia = "" Then Continue Do
                     If linia.StartsWith(prefix) Then Return linia
-                    Rebudes.Add(linia)
                     Continue Do
                 End If
                 If Now > fi Then Return Nothing
