@@ -242,7 +242,7 @@ Public Class ChatTests
     End Sub
 
     <Fact>
-    Public Sub GraficosDeAlumnosEmoticonosYBorrarElChat()
+    Public Sub GraficosWidgetsEmoticonosYBorrarElChat()
         Dim port As Integer = IniciaTutor()
         Try
             Using ana As Extrem = Entra(port, "Ana"), berta As Extrem = Entra(port, "Berta")
@@ -262,6 +262,23 @@ Public Class ChatTests
                 berta.Envia("CHAT|Arial|10|Blue|0|0|0|genial $emo5$")
                 Assert.True(Espera(Function() Chat().Contains("genial <img src='" & DirectoriEmoticons & "emo05.gif'")))
                 Assert.Contains("emo03.gif", Chat())
+
+                Dim err As Integer
+                UI(Sub() WidgetCHAT_Crear(MatUsuarios(UserActual - 1), "Vectores", "<b>suma de vectores</b>", err))
+                Try
+                    UI(Sub() Ventana.InsertarToolStripMenuItem.PerformClick(),
+                       Sub(f)
+                           Dim w As frmWidgetCHAT = CType(f, frmWidgetCHAT)
+                           w.ComboId.SelectedItem = "Vectores"
+                           w.Button1.PerformClick()
+                       End Sub)
+                    Assert.StartsWith("WIDGET|Tutor|Vectores|", ana.Espera("WIDGET"))
+                    berta.Envia("WIDGET|Vectores|Arial|10|Blue|0|0|0|")
+                    Assert.Equal("WIDGET|Berta|Vectores", ana.Espera("WIDGET"))
+                    Assert.True(Espera(Function() Chat().Split({"suma de vectores"}, StringSplitOptions.None).Length = 3))
+                Finally
+                    UI(Sub() WidgetCHAT_Eliminar(MatUsuarios(UserActual - 1), "Vectores", err))
+                End Try
 
                 UI(Sub() Ventana.BorrarToolStripMenuItem.PerformClick())
                 Assert.Equal("", Chat())
