@@ -71,6 +71,18 @@ Public Class ChatTests
         Return p
     End Function
 
+    Private Shared ObertXat As Boolean
+
+    Private Shared Sub ObreXat()
+        ObertXat = (ModeChat = 0)
+        If ObertXat Then Ventana.ChatToolStripMenuItem.PerformClick()
+    End Sub
+
+    Private Shared Sub TancaXat()
+        If ObertXat And ModeChat = 1 Then Ventana.ChatToolStripMenuItem.PerformClick()
+        ObertXat = False
+    End Sub
+
     Private Shared Function Chat() As String
         Return UI(Function() txtHTMLChat)
     End Function
@@ -80,7 +92,7 @@ Public Class ChatTests
         Inicia()
         Dim port As Integer = PortLliure()
         UI(Sub()
-               If ModeChat = 0 Then Ventana.ChatToolStripMenuItem.PerformClick()
+               ObreXat()
                NoPermitirChat = 0 : ConfirmarEntrades = 0 : UsePassServer = 0 : txtPassServer = ""
                NETUserName = "Tutor" : NETUserDesc = "Fisica" : PORT_NUM_Server = port
                Ventana.btnConnect.PerformClick()
@@ -96,6 +108,7 @@ Public Class ChatTests
         UI(Sub()
                If ModeClient = 0 And EstatConnexio <> 0 Then Crida(Ventana, "ProbaConnexions")
                If EstatConnexio <> 0 Then Ventana.Desconnectar()
+               TancaXat()
            End Sub)
     End Sub
 
@@ -346,6 +359,7 @@ Public Class ChatTests
                 Assert.StartsWith("INIEXAMEN|" & id & "|2|", ini)
                 Assert.Equal(4 + 3 * 2, ini.Split("|"c).Length)
                 Assert.StartsWith("INIEXAMEN|" & id & "|2|", berta.Espera("INIEXAMEN"))
+                Assert.Equal("USRINITEX|Tutor|" & id, ana.Espera("USRINITEX"))
                 Assert.DoesNotContain("linkinitex", Chat())
 
                 ana.Envia("INITEX|Ana|" & id)
@@ -384,7 +398,7 @@ Public Class ChatTests
         Dim port As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
         Try
             UI(Sub()
-                   If ModeChat = 0 Then Ventana.ChatToolStripMenuItem.PerformClick()
+                   ObreXat()
                    NoPermitirChat = 0 : txtPassServer = ""
                    NETUserName = "Eva" : NETUserDesc = "" : NETUserIPServ = "127.0.0.1" : PORT_NUM_Client = port
                    Ventana.btnConnect.PerformClick()
@@ -425,6 +439,7 @@ Public Class ChatTests
             UI(Sub()
                    If EstatConnexio <> 0 Then Ventana.Desconnectar()
                    ModeClient = 0
+                   TancaXat()
                End Sub)
         End Try
     End Sub
