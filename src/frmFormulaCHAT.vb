@@ -39,7 +39,7 @@ Public Class frmFormulaCHAT
 
             For Each foundFile As String In My.Computer.FileSystem.GetFiles(DirGrafCHAT)
                 ' With no backslash, NP is -1 and the whole name is kept.
-                NP = foundFile.LastIndexOf("\")
+                NP = foundFile.LastIndexOfAny({"\"c, "/"c})
                 NombreIMG = foundFile.Substring(NP + 1)
                 ' ".JPEG" needs five characters, so it is checked with Right(…, 5). UCase makes
                 ' the match case-insensitive. SWF files are listed but get no preview.
@@ -134,7 +134,7 @@ Public Class frmFormulaCHAT
             Else
                 ' DirGrafCHAT is joined to the file name with no separator, so it must already end
                 ' in one.
-                Me.pictIMG.BackgroundImage = Image.FromFile(DirGrafCHAT & Me.ListBox1.SelectedItem.ToString)
+                Me.pictIMG.BackgroundImage = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(DirGrafCHAT & Me.ListBox1.SelectedItem.ToString)))
 
                 ' The sizes are stored as strings, for example "640" and "480".
                 ImgWidth = Me.pictIMG.BackgroundImage.Width
