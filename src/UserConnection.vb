@@ -135,7 +135,5 @@ Public Class UserConnection
 End Class
 
 Public Enum Estat_Connexio As Integer
-    NoConnectat = 0
     Connectat = 1
-    ConnectatClient = 2
 End Enum
