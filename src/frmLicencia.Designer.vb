@@ -79,7 +79,7 @@ Partial Class frmLicencia
         Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 16.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.btnCancel
-        Me.ClientSize = New System.Drawing.Size(557, 439)
+        Me.ClientSize = New System.Drawing.Size(557, 462)
         Me.ControlBox = False
         Me.Controls.Add(Me.TextInfo)
         Me.Controls.Add(Me.btnOK)

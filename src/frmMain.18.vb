@@ -157,7 +157,8 @@ Partial Public Class frmMain
             ' while that flag is still 1.
             If ExamenEnCurso = 1 And DinsExamenEnCurso = 1 Then Guarda_ExamenEnCurso()
             Try
-                If IndexPagHis < 100 Then
+                If NoSavePagHis <> 0 Then
+                ElseIf IndexPagHis < 100 Then
                     ' A new entry is added only when the current slot is not already this page, so
                     ' repeated visits leave no duplicates.
                     If MatHistorial(IndexPagHis).TipusPag <> 8 Or MatHistorial(IndexPagHis).NumPag <> 1 Then
@@ -188,6 +189,7 @@ Partial Public Class frmMain
                         MatHistorial(IndexPagHis).NumPag = 1
                     End If
                 End If
+                NoSavePagHis = 0
             Catch ex As Exception
             End Try
             DinsExamenEnCurso = 0
@@ -258,10 +260,12 @@ Partial Public Class frmMain
                         Show_Problema_Solucionat(MatHistorial(IndexPagHis + 1).NumPag)
                     Case 5 : 'Resolver Examen en Curso
                     Case 6 : 'Página de Créditos
+                        NoSavePagHis = 1
                         Visita_Credits()
                     Case 7 : 'Página de Teoría Offline
                         Visita_Pagina_Teoria_Fora_Linea_X(MatHistorial(IndexPagHis + 1).NumPag)
                     Case 8 : 'Buscar en la Red 
+                        NoSavePagHis = 1
                         GoBuscarenlaRed()
                     Case 10 : 'Página web remota
                         ctrlWEB.Navigate(MatHistorial(IndexPagHis + 1).sURL)
@@ -294,10 +298,12 @@ Partial Public Class frmMain
                         Show_Problema_Solucionat(MatHistorial(IndexPagHis - 1).NumPag)
                     Case 5 : 'Resolver Examen en Curso
                     Case 6 : 'Página de Créditos
+                        NoSavePagHis = 1
                         Visita_Credits()
                     Case 7 : 'Página de Teoría Offline
                         Visita_Pagina_Teoria_Fora_Linea_X(MatHistorial(IndexPagHis - 1).NumPag)
                     Case 8 : 'Buscar en la Red 
+                        NoSavePagHis = 1
                         GoBuscarenlaRed()
                     Case 10 : 'Pàgina web remota
                         ctrlWEB.Navigate(MatHistorial(IndexPagHis - 1).sURL)
@@ -374,7 +380,8 @@ Partial Public Class frmMain
             ' down.
             If ExamenEnCurso = 1 And DinsExamenEnCurso = 1 Then Guarda_ExamenEnCurso()
             Try
-                If IndexPagHis < 100 Then
+                If NoSavePagHis <> 0 Then
+                ElseIf IndexPagHis < 100 Then
                     ' Nothing is added when the current slot already holds the credits page.
                     If MatHistorial(IndexPagHis).TipusPag <> 6 Or MatHistorial(IndexPagHis).NumPag <> 1 Then
                         IndexPagHis = IndexPagHis + 1
@@ -398,6 +405,7 @@ Partial Public Class frmMain
                         MatHistorial(IndexPagHis).NumPag = 1
                     End If
                 End If
+                NoSavePagHis = 0
             Catch ex As Exception
             End Try
             DinsExamenEnCurso = 0

@@ -9,6 +9,7 @@ Partial Public Class frmMain
 #Region "Descripcions per Invidents Totals"
     Private Sub DescripcionesParaInvidentesTotalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DescripcionesParaInvidentesTotalesToolStripMenuItem.Click
         PosaTotalBlind()
+        Try : Agregar_OpcionesVer(MatUsuarios(UserActual - 1)) : Catch ex As Exception : End Try
     End Sub
     ''' <summary>
     ''' Flips between 0 and 1. Any nonzero value counts as on and becomes 0. The current page is

@@ -136,8 +136,8 @@ Public Class MainWindowTests
     <Fact>
     Public Sub OpcionesDeVerSeGuardanYSeMarcan()
         Dim f = Inicia()
-        Dim items = {f.MostrarSóloLosApuntesToolStripMenuItem, f.NoMostrarControlesDeNavegaciónEnLasPáginasToolStripMenuItem, f.AbrirEnlacesWebEnUnaNuevaVentanaDelNavegadorToolStripMenuItem, f.DescripcionesParaInvidentesTotalesToolStripMenuItem, f.VerApuntesToolStripMenuItem}
-        Dim flags = Function() {iMostrarSOLOApuntes, iNOMostrarMenusNavegacion, iExternalLinksinNewWin, DescripcionsTotalBlind, iNOMostrarApuntes}
+        Dim items = {f.MostrarSóloLosApuntesToolStripMenuItem, f.NoMostrarControlesDeNavegaciónEnLasPáginasToolStripMenuItem, f.AbrirEnlacesWebEnUnaNuevaVentanaDelNavegadorToolStripMenuItem, f.VerApuntesToolStripMenuItem, f.DescripcionesParaInvidentesTotalesToolStripMenuItem}
+        Dim flags = Function() {iMostrarSOLOApuntes, iNOMostrarMenusNavegacion, iExternalLinksinNewWin, iNOMostrarApuntes, DescripcionsTotalBlind}
         UI(Sub()
                For Each it In items : it.PerformClick() : Next
            End Sub)
@@ -199,6 +199,11 @@ Public Class MainWindowTests
         UI(Sub() f.EnlacesÚtilesToolStripMenuItem.PerformClick())
         Assert.Equal(8, MatHistorial(IndexPagHis).TipusPag)
         Assert.Equal(-4, IndexPagAct)
+        Dim h As Integer = IndexPagHis
+        UI(Sub() f.ToolStripButtonBack.PerformClick())
+        Assert.Equal({6, h - 1, h}, {MatHistorial(IndexPagHis).TipusPag, IndexPagHis, NumPagHis})
+        UI(Sub() f.ToolStripButtonForward.PerformClick())
+        Assert.Equal({8, h, h}, {MatHistorial(IndexPagHis).TipusPag, IndexPagHis, NumPagHis})
         Assert.NotEqual("", UI(Function() GetConfigOtros(11)))
     End Sub
 
