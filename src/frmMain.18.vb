@@ -157,8 +157,8 @@ Partial Public Class frmMain
             ' while that flag is still 1.
             If ExamenEnCurso = 1 And DinsExamenEnCurso = 1 Then Guarda_ExamenEnCurso()
             Try
-                If NoSavePagHis <> 0 Then
-                ElseIf IndexPagHis < 100 Then
+                If NoSavePagHis = 0 Then
+                If IndexPagHis < 100 Then
                     ' A new entry is added only when the current slot is not already this page, so
                     ' repeated visits leave no duplicates.
                     If MatHistorial(IndexPagHis).TipusPag <> 8 Or MatHistorial(IndexPagHis).NumPag <> 1 Then
@@ -188,6 +188,7 @@ Partial Public Class frmMain
                         MatHistorial(IndexPagHis).TipusPag = 8
                         MatHistorial(IndexPagHis).NumPag = 1
                     End If
+                End If
                 End If
                 NoSavePagHis = 0
             Catch ex As Exception
@@ -380,8 +381,8 @@ Partial Public Class frmMain
             ' down.
             If ExamenEnCurso = 1 And DinsExamenEnCurso = 1 Then Guarda_ExamenEnCurso()
             Try
-                If NoSavePagHis <> 0 Then
-                ElseIf IndexPagHis < 100 Then
+                If NoSavePagHis = 0 Then
+                If IndexPagHis < 100 Then
                     ' Nothing is added when the current slot already holds the credits page.
                     If MatHistorial(IndexPagHis).TipusPag <> 6 Or MatHistorial(IndexPagHis).NumPag <> 1 Then
                         IndexPagHis = IndexPagHis + 1
@@ -404,6 +405,7 @@ Partial Public Class frmMain
                         MatHistorial(IndexPagHis).TipusPag = 6
                         MatHistorial(IndexPagHis).NumPag = 1
                     End If
+                End If
                 End If
                 NoSavePagHis = 0
             Catch ex As Exception
