@@ -107,7 +107,7 @@ Public Class frmAddUserProblem
 
                     ' The file name is taken after the last backslash. The extension test is
                     ' case-insensitive, and ".JPEG" needs five characters.
-                    Dim iPos As Integer = strFile.LastIndexOf("\")
+                    Dim iPos As Integer = strFile.LastIndexOfAny(New Char() {"\"c, "/"c})
                     strName = strFile.Substring(iPos + 1) 'strName posee el nombre de la imagen
 
                     If UCase(Microsoft.VisualBasic.Right(strName, 4)) = ".GIF" Or _

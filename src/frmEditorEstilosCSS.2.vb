@@ -202,19 +202,19 @@ Partial Public Class frmEditorEstilosCSS
         If Dir$(DirectoriFondos & "fondo" & iNumFondos & ".jpg") = "" Then
             imgFondo.BackgroundImage = Nothing
         Else
-            imgFondo.BackgroundImage = System.Drawing.Image.FromFile(DirectoriFondos & "fondo" & iNumFondos & ".jpg")
+            imgFondo.BackgroundImage = System.Drawing.Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(DirectoriFondos & "fondo" & iNumFondos & ".jpg")))
         End If
 
         If Dir$(DirectoriFondos & "fondo" & iNumFondoAct & ".jpg") = "" Then
             imgFondob.BackgroundImage = Nothing
         Else
-            imgFondob.BackgroundImage = System.Drawing.Image.FromFile(DirectoriFondos & "fondo" & iNumFondoAct & ".jpg")
+            imgFondob.BackgroundImage = System.Drawing.Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(DirectoriFondos & "fondo" & iNumFondoAct & ".jpg")))
         End If
 
         If Dir$(DirectoriFondos & "fondo" & (iNumFondoAct + 1) & ".jpg") = "" Then
             imgFondoc.BackgroundImage = Nothing
         Else
-            imgFondoc.BackgroundImage = System.Drawing.Image.FromFile(DirectoriFondos & "fondo" & (iNumFondoAct + 1) & ".jpg")
+            imgFondoc.BackgroundImage = System.Drawing.Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(DirectoriFondos & "fondo" & (iNumFondoAct + 1) & ".jpg")))
         End If
 
         cmdObrirGrafFons.Visible = False

@@ -26,21 +26,21 @@ Partial Public Class frmEditorEstilosCSS
                 imgFondo.BackgroundImage = Nothing
             Else
                 ' Image.FromFile keeps the file open for as long as the image is alive.
-                imgFondo.BackgroundImage = Image.FromFile(DirectoriFondos & "fondo" & CStr(iNumTemp - 1) & ".jpg")
+                imgFondo.BackgroundImage = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(DirectoriFondos & "fondo" & CStr(iNumTemp - 1) & ".jpg")))
             End If
 
             'actual
             If Dir$(DirectoriFondos & "fondo" & CStr(iNumTemp) & ".jpg") = "" Then
                 imgFondob.BackgroundImage = Nothing
             Else
-                imgFondob.BackgroundImage = Image.FromFile(DirectoriFondos & "fondo" & CStr(iNumTemp) & ".jpg")
+                imgFondob.BackgroundImage = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(DirectoriFondos & "fondo" & CStr(iNumTemp) & ".jpg")))
             End If
 
             'siguiente
             If Dir$(DirectoriFondos & "fondo1.jpg") = "" Then
                 imgFondoc.BackgroundImage = Nothing
             Else
-                imgFondoc.BackgroundImage = Image.FromFile(DirectoriFondos & "fondo1.jpg")
+                imgFondoc.BackgroundImage = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(DirectoriFondos & "fondo1.jpg")))
             End If
 
 
@@ -50,21 +50,21 @@ Partial Public Class frmEditorEstilosCSS
             If Dir$(DirectoriFondos & "fondo" & CStr(iNumFondos) & ".jpg") = "" Then
                 imgFondo.BackgroundImage = Nothing
             Else
-                imgFondo.BackgroundImage = Image.FromFile(DirectoriFondos & "fondo" & CStr(iNumFondos) & ".jpg")
+                imgFondo.BackgroundImage = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(DirectoriFondos & "fondo" & CStr(iNumFondos) & ".jpg")))
             End If
 
             'actual
             If Dir$(DirectoriFondos & "fondo" & CStr(iNumTemp) & ".jpg") = "" Then
                 imgFondob.BackgroundImage = Nothing
             Else
-                imgFondob.BackgroundImage = Image.FromFile(DirectoriFondos & "fondo" & CStr(iNumTemp) & ".jpg")
+                imgFondob.BackgroundImage = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(DirectoriFondos & "fondo" & CStr(iNumTemp) & ".jpg")))
             End If
 
             'siguiente
             If Dir$(DirectoriFondos & "fondo" & CStr(iNumTemp + 1) & ".jpg") = "" Then
                 imgFondoc.BackgroundImage = Nothing
             Else
-                imgFondoc.BackgroundImage = Image.FromFile(DirectoriFondos & "fondo" & CStr(iNumTemp + 1) & ".jpg")
+                imgFondoc.BackgroundImage = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(DirectoriFondos & "fondo" & CStr(iNumTemp + 1) & ".jpg")))
             End If
 
 
@@ -74,21 +74,21 @@ Partial Public Class frmEditorEstilosCSS
             If Dir$(DirectoriFondos & "fondo" & CStr(iNumTemp - 1) & ".jpg") = "" Then
                 imgFondo.BackgroundImage = Nothing
             Else
-                imgFondo.BackgroundImage = Image.FromFile(DirectoriFondos & "fondo" & CStr(iNumTemp - 1) & ".jpg")
+                imgFondo.BackgroundImage = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(DirectoriFondos & "fondo" & CStr(iNumTemp - 1) & ".jpg")))
             End If
 
             'actual
             If Dir$(DirectoriFondos & "fondo" & CStr(iNumTemp) & ".jpg") = "" Then
                 imgFondob.BackgroundImage = Nothing
             Else
-                imgFondob.BackgroundImage = Image.FromFile(DirectoriFondos & "fondo" & CStr(iNumTemp) & ".jpg")
+                imgFondob.BackgroundImage = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(DirectoriFondos & "fondo" & CStr(iNumTemp) & ".jpg")))
             End If
 
             'siguiente
             If Dir$(DirectoriFondos & "fondo" & CStr(iNumTemp + 1) & ".jpg") = "" Then
                 imgFondoc.BackgroundImage = Nothing
             Else
-                imgFondoc.BackgroundImage = Image.FromFile(DirectoriFondos & "fondo" & CStr(iNumTemp + 1) & ".jpg")
+                imgFondoc.BackgroundImage = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(DirectoriFondos & "fondo" & CStr(iNumTemp + 1) & ".jpg")))
             End If
 
         End If
@@ -104,7 +104,7 @@ Partial Public Class frmEditorEstilosCSS
         If Trim(MatEstiloVB(iNumElementoAct).sRutaImgDisco) = "" Then
             picGrafFons.BackgroundImage = Nothing
         Else
-            imgGrafFons.Image = Image.FromFile((Trim(MatEstiloVB(iNumElementoAct).sRutaImgDisco)))
+            imgGrafFons.Image = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes((Trim(MatEstiloVB(iNumElementoAct).sRutaImgDisco)))))
             picGrafFons.BackgroundImage = imgGrafFons.Image
             picGrafFons.BackgroundImageLayout = ImageLayout.Tile
         End If

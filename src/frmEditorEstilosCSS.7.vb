@@ -31,13 +31,13 @@ Partial Public Class frmEditorEstilosCSS
                     If Dir(DirectoriFondos & "fondo1.jpg") = "" Then
                         imgFondoc.BackgroundImage = Nothing
                     Else
-                        imgFondoc.BackgroundImage = Image.FromFile(DirectoriFondos & "fondo1.jpg")
+                        imgFondoc.BackgroundImage = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(DirectoriFondos & "fondo1.jpg")))
                     End If
                 Else
                     If Dir(DirectoriFondos & "fondo" & iNumFondoAct + 1 & ".jpg") = "" Then
                         imgFondoc.BackgroundImage = Nothing
                     Else
-                        imgFondoc.BackgroundImage = Image.FromFile(DirectoriFondos & "fondo" & iNumFondoAct + 1 & ".jpg")
+                        imgFondoc.BackgroundImage = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(DirectoriFondos & "fondo" & iNumFondoAct + 1 & ".jpg")))
                     End If
                 End If
 
@@ -48,24 +48,24 @@ Partial Public Class frmEditorEstilosCSS
                 If Dir(DirectoriFondos & "fondo" & iNumFondoAct - 1 & ".jpg") = "" Then
                     imgFondo.BackgroundImage = Nothing
                 Else
-                    imgFondo.BackgroundImage = Image.FromFile(DirectoriFondos & "fondo" & iNumFondoAct - 1 & ".jpg")
+                    imgFondo.BackgroundImage = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(DirectoriFondos & "fondo" & iNumFondoAct - 1 & ".jpg")))
                 End If
                 If Dir(DirectoriFondos & "fondo" & iNumFondoAct & ".jpg") = "" Then
                     imgFondob.BackgroundImage = Nothing
                 Else
-                    imgFondob.BackgroundImage = Image.FromFile(DirectoriFondos & "fondo" & iNumFondoAct & ".jpg")
+                    imgFondob.BackgroundImage = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(DirectoriFondos & "fondo" & iNumFondoAct & ".jpg")))
                 End If
                 If iNumFondoAct = iNumFondos Then
                     If Dir(DirectoriFondos & "fondo1.jpg") = "" Then
                         imgFondoc.BackgroundImage = Nothing
                     Else
-                        imgFondoc.BackgroundImage = Image.FromFile(DirectoriFondos & "fondo1.jpg")
+                        imgFondoc.BackgroundImage = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(DirectoriFondos & "fondo1.jpg")))
                     End If
                 Else
                     If Dir(DirectoriFondos & "fondo" & iNumFondoAct + 1 & ".jpg") = "" Then
                         imgFondoc.BackgroundImage = Nothing
                     Else
-                        imgFondoc.BackgroundImage = Image.FromFile(DirectoriFondos & "fondo" & iNumFondoAct + 1 & ".jpg")
+                        imgFondoc.BackgroundImage = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(DirectoriFondos & "fondo" & iNumFondoAct + 1 & ".jpg")))
                     End If
                 End If
             End If
@@ -82,13 +82,13 @@ Partial Public Class frmEditorEstilosCSS
                         If Dir(DirectoriFondos & "fondo" & iNumFondos & ".jpg") = "" Then
                             imgFondo.BackgroundImage = Nothing
                         Else
-                            imgFondo.BackgroundImage = Image.FromFile(DirectoriFondos & "fondo" & iNumFondos & ".jpg")
+                            imgFondo.BackgroundImage = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(DirectoriFondos & "fondo" & iNumFondos & ".jpg")))
                         End If
                     Else
                         If Dir(DirectoriFondos & "fondo" & iNumFondoAct - 1 & ".jpg") = "" Then
                             imgFondo.BackgroundImage = Nothing
                         Else
-                            imgFondo.BackgroundImage = Image.FromFile(DirectoriFondos & "fondo" & iNumFondoAct - 1 & ".jpg")
+                            imgFondo.BackgroundImage = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(DirectoriFondos & "fondo" & iNumFondoAct - 1 & ".jpg")))
                         End If
                     End If
 
@@ -100,24 +100,24 @@ Partial Public Class frmEditorEstilosCSS
                     If Dir(DirectoriFondos & "fondo" & iNumFondoAct + 1 & ".jpg") = "" Then
                         imgFondoc.BackgroundImage = Nothing
                     Else
-                        imgFondoc.BackgroundImage = Image.FromFile(DirectoriFondos & "fondo" & iNumFondoAct + 1 & ".jpg")
+                        imgFondoc.BackgroundImage = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(DirectoriFondos & "fondo" & iNumFondoAct + 1 & ".jpg")))
                     End If
                     If Dir(DirectoriFondos & "fondo" & iNumFondoAct & ".jpg") = "" Then
                         imgFondob.BackgroundImage = Nothing
                     Else
-                        imgFondob.BackgroundImage = Image.FromFile(DirectoriFondos & "fondo" & iNumFondoAct & ".jpg")
+                        imgFondob.BackgroundImage = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(DirectoriFondos & "fondo" & iNumFondoAct & ".jpg")))
                     End If
                     If iNumFondoAct = 1 Then
                         If Dir(DirectoriFondos & "fondo" & iNumFondos & ".jpg") = "" Then
                             imgFondo.BackgroundImage = Nothing
                         Else
-                            imgFondo.BackgroundImage = Image.FromFile(DirectoriFondos & "fondo" & iNumFondos & ".jpg")
+                            imgFondo.BackgroundImage = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(DirectoriFondos & "fondo" & iNumFondos & ".jpg")))
                         End If
                     Else
                         If Dir(DirectoriFondos & "fondo" & iNumFondoAct - 1 & ".jpg") = "" Then
                             imgFondo.BackgroundImage = Nothing
                         Else
-                            imgFondo.BackgroundImage = Image.FromFile(DirectoriFondos & "fondo" & iNumFondoAct - 1 & ".jpg")
+                            imgFondo.BackgroundImage = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(DirectoriFondos & "fondo" & iNumFondoAct - 1 & ".jpg")))
                         End If
                     End If
 
@@ -172,7 +172,7 @@ Partial Public Class frmEditorEstilosCSS
                 Dim FirstPartOfPath As Integer
                 ' Keeps only the text after the last backslash, for example "C:\img\a.png" gives
                 ' "a.png". With no backslash, LastIndexOf returns -1, so the whole string is kept.
-                FirstPartOfPath = FilePaths(0).LastIndexOf("\")
+                FirstPartOfPath = FilePaths(0).LastIndexOfAny(New Char() {"\"c, "/"c})
                 NomFitxer = FilePaths(0).Substring(FirstPartOfPath + 1)
             Catch
                 NomFitxer = ""

@@ -107,7 +107,7 @@ Public Class frmInsertarIMG
 
                 Try
                     MyFI_Path = OpenFileDialog1.FileNames
-                    I = MyFI_Path(0).LastIndexOf("\")
+                    I = MyFI_Path(0).LastIndexOfAny(New Char() {"\"c, "/"c})
                     NomGrafFons = MyFI_Path(0).Substring(I + 1)
                 Catch ex As Exception
                     NomGrafFons = ""
@@ -385,7 +385,7 @@ Public Class frmInsertarIMG
                     Try
                         ' DirectoriIMGUser is joined directly to the name, so it must end with a
                         ' path separator.
-                        pictIMG.BackgroundImage = Image.FromFile(DirectoriIMGUser & NomInsertIMG)
+                        pictIMG.BackgroundImage = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(DirectoriIMGUser & NomInsertIMG)))
                         ImgWidth = pictIMG.BackgroundImage.Width
                         ImgHeight = pictIMG.BackgroundImage.Height
 

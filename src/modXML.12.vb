@@ -133,7 +133,7 @@ Partial Module modXML
                         nu = Nothing
                         nu = xNode.SelectSingleNode("typeq")
                         If Not nu Is Nothing Then
-                            PSup_typeq = nu.InnerText
+                            PSup_typeq = CStr(Val(nu.InnerText) - 1)
                         End If
                         nu = Nothing
                         nu = xNode.SelectSingleNode("solution")

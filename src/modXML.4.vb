@@ -436,7 +436,7 @@ Partial Module modXML
             Table3 = Replace(Table3, "cdTotalSize", My.Resources.Texte101 & TotalInsertARX & "Kb")
 
             'Botó per entrar noves imatges
-            Table3 = Replace(Table3, "cdAddOther", "<a href='http://www.valdavio_addother_valdavio.com/'>" & My.Resources.Texte104 & "</a>")
+            Table3 = Replace(Table3, "cdAddOther", "<a href='http://www.jcm_addother_jcm.com/'>" & My.Resources.Texte104 & "</a>")
 
 
             'Table2 -> Contingut
@@ -498,16 +498,16 @@ Partial Module modXML
                         UCase(Right(NomsInsertARX(ImpTABLE1), 5)) = ".JPEG" Or _
                         UCase(Right(NomsInsertARX(ImpTABLE1), 4)) = ".BMP" Then
 
-                        Text2 = Replace(Text2, "cdNomArx", "<a href='http://www.valdavio_mostrararx" & ImpTABLE1 + 1 & "_valdavio.com/'>" & NomsInsertARX(ImpTABLE1) & "</a>")
+                        Text2 = Replace(Text2, "cdNomArx", "<a href='http://www.jcm_mostrararx" & ImpTABLE1 + 1 & "_jcm.com/'>" & NomsInsertARX(ImpTABLE1) & "</a>")
                     Else
                         Text2 = Replace(Text2, "cdNomArx", NomsInsertARX(ImpTABLE1))
                     End If
 
                     Text2 = Replace(Text2, "cdSize", SizeInsertARX(ImpTABLE1))
 
-                    Text2 = Replace(Text2, "cdQuitar", "<a href='http://www.valdavio_quitararx" & ImpTABLE1 + 1 & "_valdavio.com/'>" & My.Resources.Texte102 & "</a>")
+                    Text2 = Replace(Text2, "cdQuitar", "<a href='http://www.jcm_quitararx" & ImpTABLE1 + 1 & "_jcm.com/'>" & My.Resources.Texte102 & "</a>")
 
-                    Text2 = Replace(Text2, "cdInsertar", "<a href='http://www.valdavio_insertararx" & ImpTABLE1 + 1 & "_valdavio.com/'>" & My.Resources.Texte103 & "</a>")
+                    Text2 = Replace(Text2, "cdInsertar", "<a href='http://www.jcm_insertararx" & ImpTABLE1 + 1 & "_jcm.com/'>" & My.Resources.Texte103 & "</a>")
 
                     If Pas = 1 Then
                         Text2 = Replace(Text2, "cdParImp", "odd")

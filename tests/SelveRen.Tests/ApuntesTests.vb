@@ -17,7 +17,8 @@ Public Class ApuntesTests
     End Sub
 
     ''' <summary>A dialog of type T gets the action; any other form (message boxes) is answered
-    ''' with its accept button, typing the text first when there is a text box (InputBox).
+    ''' with its accept button, typing the text first when there is a text box (InputBox) or a
+    ''' file name box (Mono's file dialog).
     ''' The answer is posted, so the watcher also sees a dialog that the answer opens.</summary>
     Private Shared Function Amb(Of T As Form)(ByVal accio As Action(Of T), Optional ByVal texto As String = Nothing) As Action(Of Form)
         Return Sub(f)
@@ -31,7 +32,7 @@ Public Class ApuntesTests
 
     Private Shared Sub Accepta(ByVal f As Form, Optional ByVal texto As String = Nothing)
         f.BeginInvoke(New MethodInvoker(Sub()
-                                            Dim caixa = f.Controls.OfType(Of TextBox)().FirstOrDefault()
+                                            Dim caixa As Control = If(CType(f.Controls.OfType(Of TextBox)().FirstOrDefault(), Control), f.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown))
                                             If texto IsNot Nothing AndAlso caixa IsNot Nothing Then caixa.Text = texto
                                             If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
                                         End Sub))
@@ -111,10 +112,10 @@ Public Class ApuntesTests
         Dim ruta As String = Png(DirectoriTemp, "disco.png")
         Dim t = Edita("", 0, 0, Sub(a) a.ImageToolStripMenuItem.PerformClick(),
                       Amb(Of frmInsertarIMG)(Sub(d)
-                                                 d.GetType().GetField("RutaGrafFons", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(d, ruta)
+                                                 d.Button1.PerformClick()
                                                  d.TextBox3.Text = "alt<>"
                                                  d.btnOK.PerformClick()
-                                             End Sub))
+                                             End Sub, ruta))
         Assert.StartsWith("<img src=""" & ruta & """ ", t)
         Assert.Contains("alt=""alt""", t)
     End Sub
@@ -279,18 +280,19 @@ Public Class ApuntesTests
         Dim a As frmApuntes = Editor()
         Edita("", 0, 0, Sub(x) x.AñadirUnArchivoAEsteUsuarioToolStripMenuItem1.PerformClick(),
               Amb(Of frmInsertarIMG)(Sub(d)
-                                         Dim fl = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
-                                         d.GetType().GetField("RutaGrafFons", fl).SetValue(d, ruta)
-                                         d.GetType().GetField("NomGrafFons", fl).SetValue(d, "mio.png")
+                                         d.Button1.PerformClick()
                                          d.btnOK.PerformClick()
-                                     End Sub))
+                                     End Sub, ruta))
         Dim n As Integer = NumInsertARX
         Dim num As Integer = Array.IndexOf(NomsInsertARX, "mio.png") + 1
         Assert.InRange(num, 1, n)
+        Assert.True(File.Exists((DirectoriIMGUser & "mio.png").Replace("\", "/")))
+        Dim pagina As String = Listar_IMGUser(Usuari, 0)
+        Dim enlace = Function(que As String) Text.RegularExpressions.Regex.Match(pagina, "href='([^']*" & que & "arx" & num & "_[^']*)'").Groups(1).Value
         Dim nav = Sub(url As String) Crida(a, "webCodi_Navigating", a.webCodi, New WebBrowserNavigatingEventArgs(New Uri(url), ""))
-        Dim t = Edita("", 0, 0, Sub(x) nav("http://www.jcm_insertararx" & num & "_jcm.com/"), Amb(Of frmInsertarIMG)(Sub(d) d.btnOK.PerformClick()))
-        Assert.Contains("<img src=""$rutaimguser$mio.png""", t)
-        UI(Sub() nav("http://www.jcm_quitararx" & num & "_jcm.com/"))
+        Dim t = Edita("", 0, 0, Sub(x) nav(enlace("insertar")), Amb(Of frmInsertarIMG)(Sub(d) d.btnOK.PerformClick()))
+        Assert.Contains("<img src=""$rutaimguser$mio.png"" width=""4"" height=""3""", t)
+        UI(Sub() nav(enlace("quitar")))
         Assert.Equal(n - 1, NumInsertARX)
     End Sub
 
@@ -322,6 +324,7 @@ Public Class ApuntesTests
         Inicia()
         Dim rellena = Amb(Of frmAddUserProblem)(Sub(d)
                                                     d.txtId.Text = "123456"
+                                                    d.ComboTypeq.SelectedIndex = 1
                                                     d.txtTitle.Text = "Tiro"
                                                     d.txtQuestion.Text = "¿Altura?"
                                                     d.txtAnswerA.Text = "1" : d.txtAnswerB.Text = "2" : d.txtAnswerC.Text = "3" : d.txtAnswerD.Text = "4"
@@ -338,18 +341,29 @@ Public Class ApuntesTests
                         g.Button1.PerformClick()
                     End Sub
         Dim titol As String = Nothing
+        Dim tipo As Integer = -1
         Edita("", 0, 0, Sub(a) a.EditarToolStripMenuItem.PerformClick(),
               Sub(f)
                   If TypeOf f Is frmGestionProbSuple Then
                       elige(CType(f, frmGestionProbSuple))
                   ElseIf TypeOf f Is frmAddUserProblem Then
-                      titol = CType(f, frmAddUserProblem).txtTitle.Text
-                      f.Close()
+                      f.BeginInvoke(New MethodInvoker(Sub()
+                                                          Dim d = CType(f, frmAddUserProblem)
+                                                          titol = d.txtTitle.Text : tipo = d.ComboTypeq.SelectedIndex
+                                                          d.txtTitle.Text = "Tiro 2"
+                                                          d.btnFor.PerformClick() : d.btnFor.PerformClick() : d.btnFor.PerformClick()
+                                                          d.btnCrear.PerformClick()
+                                                          d.Close()
+                                                      End Sub))
                   Else
                       Accepta(f)
                   End If
               End Sub)
         Assert.Equal("Tiro", titol)
+        Assert.Equal(1, tipo)
+        Assert.Equal(n + 1, PROBSUPLE_NumItems(Usuari))
+        PROBSUPLE_Cargar(Usuari, "123456", 0)
+        Assert.Equal("Tiro 2", PSup_title)
         Edita("", 0, 0, Sub(a) a.EliminarToolStripMenuItem.PerformClick(), Amb(Of frmGestionProbSuple)(elige))
         Assert.Equal(n, PROBSUPLE_NumItems(Usuari))
     End Sub
@@ -372,19 +386,23 @@ Public Class ApuntesTests
 
     ''' <summary>Theory styles: open example 5, change the box zoom, save a style file and open it again after
     ''' another change, edit the Selector text (Cancelar keeps it, Aceptar changes it), leave
-    ''' with Salir, which keeps the state in dataapp\estilos\actteoria.est; frmMain then stores the profile's CSS. Notes styles: Salir stores the notes CSS.</summary>
+    ''' with Salir, which keeps the state in dataapp\estilos\actteoria.est; frmMain then stores the profile's CSS. Notes styles: Salir stores the notes CSS.
+    ''' Each editor opens with its element and font lists filled, and reopened shows the saved style.</summary>
     <Fact>
     Public Sub EditorDeEstilosDeTeoriaYDeApuntes()
         Inicia()
         Tanca()
         Dim est As String = (DirectoriTemp & "mio.est").Replace("\", "/")
         Dim selector As Integer = 0
+        Dim vistos As New List(Of String)
         Dim dialeg = Sub(f As Form)
                          f.BeginInvoke(New MethodInvoker(
                              Sub()
                                  If TypeOf f Is frmEditorEstilosCSS Then
                                      Dim d = CType(f, frmEditorEstilosCSS)
-                                     If QUIEditorEstils = 1 Then
+                                     vistos.Add(d.comboElemento.Items.Count & " " & d.ComboFontHTML.Items.Count & " " & d.cTextZoomCaja.Text)
+                                     If QUIEditorEstils = 2 And vistos.Count = 3 Then d.cTextZoomCaja.Text = "120%"
+                                     If QUIEditorEstils = 1 And vistos.Count = 1 Then
                                          d.Ejemplo5ToolStripMenuItem.PerformClick()
                                          d.cTextZoomCaja.Text = "150%"
                                          Crida(d, "Guardar_Estilo_CSS_TXT", est)
@@ -406,6 +424,7 @@ Public Class ApuntesTests
                      End Sub
         Dim act As String = (DirectoriData & "estilos\actteoria.est").Replace("\", "/")
         File.Delete(act)
+        File.Delete((DirectoriData & "estilosap\actapunte.est").Replace("\", "/"))
         UI(Sub() Ventana.ToolStripMenuItem4.PerformClick(), dialeg)
         Assert.True(File.Exists(act))
         Dim css As String = TornaEstilUsuari(Usuari, VersioAccesible)
@@ -413,11 +432,16 @@ Public Class ApuntesTests
         Assert.Contains("zoom:150%", css)
         Assert.DoesNotContain(".miSelector1", css)
         Assert.Contains(".miSelector2 { color: red; }", css)
-        UI(Sub()
-               IndexPagAct = 3 : ApuntesDefaultUser = 1
-               Ventana.CrearUnEstiloParaLosApuntesToolStripMenuItem.PerformClick()
-           End Sub, dialeg)
+        UI(Sub() Ventana.ToolStripMenuItem4.PerformClick(), dialeg)
+        Assert.Contains("zoom:150%", TornaEstilUsuari(Usuari, VersioAccesible))
+        For i As Integer = 1 To 2
+            UI(Sub()
+                   IndexPagAct = 3 : ApuntesDefaultUser = 1
+                   Ventana.CrearUnEstiloParaLosApuntesToolStripMenuItem.PerformClick()
+               End Sub, dialeg)
+        Next
         Assert.Contains(".CSSCajaApunte", TornaEstilUsuariApunte(Usuari, VersioAccesible))
+        Assert.Equal({"9 24 ", "9 24 150%", "2 24 ", "2 24 120%"}, vistos)
     End Sub
 
 End Class
