@@ -188,7 +188,7 @@ Public Class frmConnect
             End If
             NETUserPass = Replace(NETUserPass, "|", "")
             NETUserIPServ = Trim(Me.txtIPServer.Text)
-            NETUserIP = Me.txtMyIP.Text
+            NETUserIP = Split(Me.txtMyIP.Text, vbCrLf)(0)
             Try
                 ' CInt throws on non-numeric text, and the Catch then falls back to 5507. For
                 ' example, "80" gives 5507, "8080" gives 8080 and "abc" gives 5507.
@@ -274,7 +274,7 @@ Public Class frmConnect
             ' And, not AndAlso, so both validators always run and both boxes get recoloured, even
             ' when the first one fails.
             If Valida_UserName() And Valida_UserDesc() And Valida_IP() Then
-                NETUserIP = Trim(Me.txtMyIP.Text)
+                NETUserIP = Trim(Split(Me.txtMyIP.Text, vbCrLf)(0))
                 ModeClient = 1
                 Call GuardaValors()
                 frmMain.Inicia_Connexio()

@@ -224,6 +224,7 @@ Partial Public Class frmMain
             REM Lectura
             Dim bytesRead As Integer
             Dim msg As String
+            Dim i As Integer
 
             bytesRead = client.GetStream().EndRead(ar)
 
@@ -234,11 +235,17 @@ Partial Public Class frmMain
             End If
 
             REM Turn the incoming byte data into a string
-            REM Remove the last 2 bytes (end of message)
-            msg = Encoding.UTF8.GetString(readBuffer, 0, bytesRead - 2)
+            For i = 0 To bytesRead - 1
+                If readBuffer(i) = 13 Or readBuffer(i) = 10 Then
+                    msg = Encoding.UTF8.GetString(LiniaClient.ToArray())
+                    LiniaClient.Clear()
 
-            REM Process the line read
-            ProcessCommands(msg)
+                    REM Process the line read
+                    If msg <> "" Then Me.BeginInvoke(New Action(Of String)(AddressOf ProcessCommands), msg)
+                Else
+                    LiniaClient.Add(readBuffer(i))
+                End If
+            Next
 
             REM More to read
             client.GetStream().BeginRead(readBuffer, 0, READ_BUFFER_SIZE, AddressOf DoRead, Nothing)

@@ -83,6 +83,7 @@ Partial Public Class frmMain
                 ctrlWEB.Height = ClientSize.Height - StatusStrip1.Size.Height - MenuStrip1.Size.Height - ToolStrip1.Size.Height
             End If
             ctrlWEB.Width = ClientSize.Width
+            Panel1.Width = ClientSize.Width
             ctrlWEB.Left = 0
             ctrlWEB.Top = 0
             ' The chat controls hang off btnSend, which is pinned to the panel's bottom-right

@@ -837,6 +837,7 @@ Partial Public Class frmMain
                 'Try to connect to server, change the IP/NETTUTORIP
                 client = New TcpClient(NETUserIPServ, PORT_NUM_Client)
                 readBuffer = New Byte(READ_BUFFER_SIZE) {}
+                LiniaClient = New List(Of Byte)
 
                 'Read from the client
                 client.GetStream().BeginRead(readBuffer, 0, READ_BUFFER_SIZE, AddressOf DoRead, Nothing)

@@ -185,6 +185,7 @@ Partial Public Class frmMain
     ''' READ_BUFFER_SIZE then fills only the first 255 of them.
     ''' </summary>
     Private readBuffer() As Byte
+    Private LiniaClient As List(Of Byte)
     ' varibles de conexion con el servidor
     Private sSelectedUsers() As Integer
 

@@ -112,10 +112,16 @@ Public Class ChatTests
            End Sub)
     End Sub
 
-    ''' <summary>A student connects as the client does (CONNECT at once, JOINED after JOIN).</summary>
+    ''' <summary>A student connects as the client does: at once the CONNECT line AttemptLogin
+    ''' builds (its IP as frmConnect took it from the box it filled), JOINED after JOIN.</summary>
     Private Shared Function Entra(ByVal port As Integer, ByVal nom As String) As Extrem
         Dim a As Extrem = Extrem.Connecta(port)
-        a.Envia("CONNECT|" & nom & "|127.0.0.1|blank|fis02es|1.0.0.0|")
+        Dim client As Reflection.FieldInfo = GetType(frmMain).GetField("client", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        UI(Sub()
+               client.SetValue(Ventana, a.C) : NETUserName = nom
+               Ventana.AttemptLogin()
+               client.SetValue(Ventana, Nothing) : NETUserName = "Tutor"
+           End Sub)
         Assert.Equal("JOIN|Tutor", a.Espera("JOIN"))
         a.Envia("JOINED|" & nom)
         Assert.StartsWith("LISTUSERS|", a.Espera("LISTUSERS"))
@@ -391,7 +397,7 @@ Public Class ChatTests
     End Sub
 
     <Fact>
-    Public Sub ElAlumnoEntraEnElChatDelTutorChateaRecibeResultadosYSale()
+    Public Sub ElAlumnoEntraEnElChatDelTutorChateaHaceElExamenRecibeResultadosYSale()
         Inicia()
         Dim l As New TcpListener(IPAddress.Loopback, 0)
         l.Start()
@@ -411,9 +417,10 @@ Public Class ChatTests
                 Assert.Equal("JOINED|Eva", tutor.Espera("JOINED"))
                 Assert.True(Espera(Function() EstatConnexio = 2))
                 Assert.Equal("Profe", UI(Function() Ventana.txtTutorName.Text))
-                tutor.Envia("LISTUSERS|Eva|Pau", vbCrLf)
+                tutor.Envia("NEWENTER|Pau" & vbCrLf & "LISTUSERS|Eva|Pau", vbCrLf)
                 Assert.True(Espera(Function() Usuaris().Length = 2))
                 Assert.Equal({"Eva", "Pau"}, Usuaris())
+                Assert.Contains("Pau" & Global.SelveRen.My.Resources.Chat18, Chat())
 
                 tutor.Envia("CHAT|Pau|Arial|10|Blue|0|0|0|hola Eva", vbCrLf)
                 Assert.True(Espera(Function() Chat().Contains("hola Eva")))
@@ -424,6 +431,13 @@ Public Class ChatTests
                 Assert.EndsWith("|hola Pau", tutor.Espera("CHAT|"))
                 UI(Sub() Ventana.EnviarMensajeToolStripMenuItem.PerformClick(), AddressOf Respon)
                 Assert.EndsWith("|hola Berta", tutor.Espera("CHATTOSERVER|"))
+
+                tutor.Envia("INIEXAMEN|77|2|0|1|3|1|1|7|2" & vbCrLf & "USRINITEX|Profe|77", vbCrLf)
+                Assert.Equal("INITEX|Eva|77", tutor.Espera("INITEX"))
+                Assert.True(Espera(Function() Chat().Contains("Profe" & Global.SelveRen.My.Resources.Chat75 & " (77)")))
+                Assert.True(Espera(Function() Ventana.txtTiempoTool.Text >= "00:00:01"))
+                UI(Sub() Ventana.EntregarToolStripMenuItem.PerformClick(), Sub(f) f.Controls.OfType(Of Button)().First().PerformClick())
+                Assert.True(CDbl(tutor.Espera("NOTAEX|77|1|").Split("|"c)(3)) >= 1)
 
                 tutor.Envia("RESEXCHAT|77|1|1|Y|N|Profe|8" & SepDecimal & "00|00:01:00|1|5|Y|N|Eva|6" & SepDecimal & "00|00:02:00|1|3|", vbCrLf)
                 Assert.True(Espera(Function() Chat().Contains(Global.SelveRen.My.Resources.Texte32 & " (77)")))

@@ -88,6 +88,8 @@ Public Class MainWindowTests
         Assert.True(UI(Function() f.Panel1.Visible And f.WebChat.Visible And f.ChatToolStripMenuItem.Checked))
         Assert.Equal(f.ctrlWEB.Height, f.Panel1.Top)
         Assert.Equal(f.Panel1.ClientSize.Height - 5, f.btnSend.Bottom)
+        UI(Sub() f.Size = New Drawing.Size(632, 480))
+        Assert.True(UI(Function() {f.btnConnect, f.lstUsers, f.btnSend}.All(Function(c) f.ClientRectangle.Contains(f.RectangleToClient(c.RectangleToScreen(c.ClientRectangle))))))
         UI(Sub() f.PantallaGrandeToolStripMenuItem.PerformClick())
         Assert.Equal(1, ChatGrande)
         Assert.False(UI(Function() f.ctrlWEB.Visible))
