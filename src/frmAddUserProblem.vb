@@ -307,10 +307,10 @@ Public Class frmAddUserProblem
             ' Randomize seeds from the system timer, so each call gives a new sequence.
             Randomize()
             For x = 1 To z
-                ' Rnd() returns a value in [0, 1), and j is UBound = 9, so Int(9 * Rnd()) gives 0
-                ' to 8 and iselected runs 1 to 9. Indexing with iselected - 1 then picks from "0"
-                ' to "8". For example, Rnd() = 0.5 gives Int(4.5) + 1 = 5 and the digit "4".
-                iselected = Int((j - 1 - 0 + 1) * Rnd()) + 1
+                ' Rnd() returns a value in [0, 1), and j is UBound = 9, so Int(10 * Rnd()) gives 0
+                ' to 9 and iselected runs 1 to 10. Indexing with iselected - 1 then picks from "0"
+                ' to "9". For example, Rnd() = 0.5 gives Int(5) + 1 = 6 and the digit "5".
+                iselected = Int((j - 0 + 1) * Rnd()) + 1
                 Generate_id = Generate_id + arrCaracters(iselected - 1)
             Next
 
