@@ -763,9 +763,9 @@ Partial Public Class frmApuntes
     Private Sub CortarToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CortarToolStripMenuItem1.Click
         Try
             SaveUndoRedo()
-            ' Without the copy flag, the clipboard data is not kept once the application exits.
+            ' The copy flag keeps the clipboard data once the application exits.
             ' Copy, at 720, passes True so it is kept.
-            Clipboard.SetDataObject(txtCodi.SelectedText)
+            Clipboard.SetDataObject(txtCodi.SelectedText, True)
             ' Clearing SelectedText deletes the selection after it has been placed on the
             ' clipboard.
             txtCodi.SelectedText = ""
@@ -782,9 +782,9 @@ Partial Public Class frmApuntes
         End Try
     End Sub
     Private Sub PegarToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PegarToolStripMenuItem1.Click
-        ' Taken outside the Try, so an exception here is not caught by this handler.
-        Dim iData As IDataObject = Clipboard.GetDataObject()
         Try
+            ' Taken inside the Try, so an exception here is caught by this handler.
+            Dim iData As IDataObject = Clipboard.GetDataObject()
             ' Only plain text is pasted, and other clipboard formats are ignored. Unlike the other
             ' edits, only the state after the paste is saved.
             If iData.GetDataPresent(DataFormats.Text) Then
