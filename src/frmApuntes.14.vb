@@ -261,8 +261,12 @@ Partial Public Class frmApuntes
             ' The ReadyState name is compared as text against the WebBrowserReadyState member
             ' Uninitialized. Only in that state is a fresh preview control built.
             If webCodi.ReadyState.ToString = "Uninitialized" Then
+                Me.SplitContainer1.Panel2.Controls.Remove(webCodi)
+                webCodi.Dispose()
                 webCodi = New classWebFlashError
-                Me.Controls.Add(webCodi)
+                Me.SplitContainer1.Panel2.Controls.Add(webCodi)
+                webCodi.Dock = DockStyle.Fill
+                webCodi.ContextMenuStrip = Me.ContextMenuStrip2
                 webCodi.AccessibleName = "Vista previa del apunte"
                 webCodi.IsWebBrowserContextMenuEnabled = False
                 webCodi.Name = "webCodi"
