@@ -248,7 +248,7 @@ Partial Public Class frmApuntes
             Randomize()    ' Inicialitzar la llavor amb l'hora.
 
             For i = 1 To j
-                valor = Int((n1 - 1 + 1) * Rnd) + 1
+                valor = Int((n1 + 1) * Rnd) + 1
                 idCode += llistaLletres(valor - 1)
             Next i
         Catch ex As Exception
