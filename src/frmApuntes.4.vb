@@ -154,6 +154,7 @@ Partial Public Class frmApuntes
             SurtHaventGuardat = 1
             Me.Close()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
             Me.Close()
         End Try
     End Sub
@@ -317,8 +318,14 @@ Partial Public Class frmApuntes
             Try
                 ' White text would be unreadable on the default background, so a black background
                 ' is used when any editor color is white.
-                If ColorFontEditor = Color.White Or XColorTAG = Color.White Or XColorAttTAG = Color.White Then
-                    Me.txtCodi.BackColor = Color.Black
+                If VersioAccesible = 0 Then
+                    If ColorFontEditor = Color.White Or XColorTAG = Color.White Or XColorAttTAG = Color.White Then
+                        Me.txtCodi.BackColor = Color.Black
+                    End If
+                Else
+                    If ColorFontEditorACC = Color.White Or XColorTAGACC = Color.White Or XColorAttTAGACC = Color.White Then
+                        Me.txtCodi.BackColor = Color.Black
+                    End If
                 End If
             Catch ex As Exception
             End Try
