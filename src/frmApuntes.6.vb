@@ -31,7 +31,7 @@ Busca_TAG1:
         If j = 0 Then GoTo Busca_TAG2
         ' The next search starts after the closing quote, so quotes are paired from left to right.
         I = InStr(1 + j, Sub_Text, "'")
-        If I = 0 Then I = Len(Sub_Text)
+        If I = 0 Then I = Len(Sub_Text) + 1
         ' With Ini as the 1-based start of T, the start lands on the first character after the
         ' opening quote. The length reaches up to the closing quote, so both quotes stay
         ' uncoloured. Example: T = "a='xy'" with Ini = 1 gives j = 3 and I = 6, so start 3 and
@@ -48,7 +48,7 @@ Busca_TAG3:
         j = InStr(1 + I, T, """")
         If j = 0 Then Exit Sub
         I = InStr(1 + j, T, """")
-        If I = 0 Then I = Len(T)
+        If I = 0 Then I = Len(T) + 1
         CTRL.SelectionStart = Ini + j - 1
         CTRL.SelectionLength = I - j - 1
         CTRL.SelectionColor = ColorTAG
@@ -498,8 +498,8 @@ ErrCTags:
             SaveUndoRedo()
             SelT = txtCodi.SelectionStart
             SelL = txtCodi.SelectionLength
-            txtCodi.SelectedText = "<sam>" & txtCodi.SelectedText & "</sam>"
-            txtCodi.SelectionStart = SelT + Len("<xxx>")
+            txtCodi.SelectedText = "<samp>" & txtCodi.SelectedText & "</samp>"
+            txtCodi.SelectionStart = SelT + Len("<xxxx>")
             txtCodi.SelectionLength = SelL
             SaveUndoRedo()
 
