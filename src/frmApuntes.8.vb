@@ -118,9 +118,9 @@ Partial Public Class frmApuntes
     Private Sub CortarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CortarToolStripMenuItem.Click
         Try
             SaveUndoRedo()
-            ' Without the copy flag the clipboard data is not kept after the application exits.
-            ' The Copy command passes True.
-            Clipboard.SetDataObject(txtCodi.SelectedText)
+            ' The copy flag keeps the clipboard data after the application exits, as the Copy
+            ' command does.
+            Clipboard.SetDataObject(txtCodi.SelectedText, True)
             txtCodi.SelectedText = ""
             SaveUndoRedo()
         Catch ex As Exception
@@ -137,8 +137,8 @@ Partial Public Class frmApuntes
     End Sub
 
     Private Sub PegarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PegarToolStripMenuItem.Click
-        Dim Dades As IDataObject = Clipboard.GetDataObject '(pej text) 
         Try
+            Dim Dades As IDataObject = Clipboard.GetDataObject '(pej text) 
             ' Only data present as text is pasted. Other clipboard contents are ignored.
             If Dades.GetDataPresent(DataFormats.Text) Then
                 txtCodi.SelectedText = CType(Dades.GetData(DataFormats.Text), String)
@@ -170,19 +170,30 @@ Partial Public Class frmApuntes
     Private Sub HTMLToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HTMLToolStripMenuItem.Click
         Dim objData As New DataObject
         Try
-            ' The selected markup is offered under the HTML format as it stands.
-            objData.SetData(DataFormats.Html, txtCodi.SelectedText)
+            ' The selected markup is offered under the HTML format, wrapped in the clipboard header.
+            objData.SetData(DataFormats.Html, FormatoHTMLPortapapeles(txtCodi.SelectedText))
             Clipboard.SetDataObject(objData, True)
         Catch ex As Exception
         End Try
     End Sub
+
+    Private Function FormatoHTMLPortapapeles(ByVal Fragment As String) As String
+        Dim Cap As String = "Version:0.9" & vbCrLf & "StartHTML:{0:D10}" & vbCrLf & "EndHTML:{1:D10}" & vbCrLf & "StartFragment:{2:D10}" & vbCrLf & "EndFragment:{3:D10}" & vbCrLf
+        Dim Pre As String = "<html><body>" & vbCrLf & "<!--StartFragment-->"
+        Dim Post As String = "<!--EndFragment-->" & vbCrLf & "</body></html>"
+        Dim LenCap As Integer = System.Text.Encoding.UTF8.GetByteCount(String.Format(Cap, 0, 0, 0, 0))
+        Dim IniFrag As Integer = LenCap + System.Text.Encoding.UTF8.GetByteCount(Pre)
+        Dim FiFrag As Integer = IniFrag + System.Text.Encoding.UTF8.GetByteCount(Fragment)
+        Dim FiHTML As Integer = FiFrag + System.Text.Encoding.UTF8.GetByteCount(Post)
+        Return String.Format(Cap, LenCap, FiHTML, IniFrag, FiFrag) & Pre & Fragment & Post
+    End Function
 
     Private Sub TodosLosFormatosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TodosLosFormatosToolStripMenuItem.Click
         Dim objData As New DataObject
         Try
             objData.SetData(DataFormats.Text, txtCodi.SelectedText)
             objData.SetData(DataFormats.UnicodeText, txtCodi.SelectedText)
-            objData.SetData(DataFormats.Html, txtCodi.SelectedText)
+            objData.SetData(DataFormats.Html, FormatoHTMLPortapapeles(txtCodi.SelectedText))
             ' All four formats go into one data object, so the target application picks the one it
             ' accepts.
             objData.SetData(DataFormats.Rtf, txtCodi.SelectedRtf)
@@ -328,7 +339,7 @@ Partial Public Class frmApuntes
     Private Sub ToolStripButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton6.Click
         Try
             SaveUndoRedo()
-            Clipboard.SetDataObject(txtCodi.SelectedText)
+            Clipboard.SetDataObject(txtCodi.SelectedText, True)
             txtCodi.SelectedText = ""
             SaveUndoRedo()
         Catch ex As Exception
@@ -344,8 +355,8 @@ Partial Public Class frmApuntes
     End Sub
 
     Private Sub ToolStripButton8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton8.Click
-        Dim Dades As IDataObject = Clipboard.GetDataObject '(pej text) 
         Try
+            Dim Dades As IDataObject = Clipboard.GetDataObject '(pej text) 
             If Dades.GetDataPresent(DataFormats.Text) Then
                 txtCodi.SelectedText = CType(Dades.GetData(DataFormats.Text), String)
                 SaveUndoRedo()
