@@ -641,7 +641,7 @@ Partial Public Class frmApuntes
 
             txtCodi.SelectedText = "<span style='width: 100%; height: 100%; filter: progid:DXImageTransform.Microsoft.Engrave();'>" + txtCodi.SelectedText + "</span>"
 
-            txtCodi.SelectionStart = SelT + Len("<span style='width: 100%; height: 100%; filter: progid:DXImageTransform.Microsoft.Engrave();'>") - 1
+            txtCodi.SelectionStart = SelT + Len("<span style='width: 100%; height: 100%; filter: progid:DXImageTransform.Microsoft.Engrave();'>")
             txtCodi.SelectionLength = SelL
 
             SaveUndoRedo()
