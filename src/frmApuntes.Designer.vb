@@ -1427,7 +1427,7 @@ Partial Class frmApuntes
         '
         Me.IzquierdaToolStripMenuItem.Image = CType(resources.GetObject("IzquierdaToolStripMenuItem.Image"), System.Drawing.Image)
         Me.IzquierdaToolStripMenuItem.Name = "IzquierdaToolStripMenuItem"
-        Me.IzquierdaToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F1
+        Me.IzquierdaToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Shift Or System.Windows.Forms.Keys.F1), System.Windows.Forms.Keys)
         Me.IzquierdaToolStripMenuItem.Size = New System.Drawing.Size(175, 22)
         Me.IzquierdaToolStripMenuItem.Text = "Izquierda"
         '
@@ -1435,7 +1435,7 @@ Partial Class frmApuntes
         '
         Me.CentradoToolStripMenuItem.Image = CType(resources.GetObject("CentradoToolStripMenuItem.Image"), System.Drawing.Image)
         Me.CentradoToolStripMenuItem.Name = "CentradoToolStripMenuItem"
-        Me.CentradoToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F2
+        Me.CentradoToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Shift Or System.Windows.Forms.Keys.F2), System.Windows.Forms.Keys)
         Me.CentradoToolStripMenuItem.Size = New System.Drawing.Size(175, 22)
         Me.CentradoToolStripMenuItem.Text = "Centrado"
         '
