@@ -10,6 +10,8 @@ Partial Public Class frmEditorEstilosCSS
 
     Public WithEvents cmdObrirGrafUser As System.Windows.Forms.PictureBox
 
+    Private bErrorCarrega As Boolean = False
+
     ''' <summary>
     ''' Closing always asks first; Cancel sets e.Cancel and keeps the editor open.
     ''' </summary>
@@ -23,7 +25,7 @@ Partial Public Class frmEditorEstilosCSS
         ' anything.
         If opcio = 1 Then
 
-            If TipusSortida = 1 Then
+            If TipusSortida = 1 And Not bErrorCarrega Then
                 ' The style file is written before the stylesheet is generated from it. Both
                 ' paths come from Read_Elements and depend on QUIEditorEstils.
                 Guardar_Estilo_CSS_TXT(DirectoriEstilos & ArchivoACTCSS)
@@ -56,6 +58,8 @@ Partial Public Class frmEditorEstilosCSS
 
         Dim MyCaption As String
 
+        bErrorCarrega = False
+
         Try
             ' ChDir on a full path does not switch the current drive, so ChDrive follows to
             ' make relative paths resolve against the application folder.
@@ -82,6 +86,8 @@ Partial Public Class frmEditorEstilosCSS
             ' loading the preview page.
             WebProba.Navigate(DirectoriEstilos & ProbaCSS_HTM)
         Catch ex As Exception
+            bErrorCarrega = True
+            MsgBox(ex.Message, MsgBoxStyle.Critical, My.Resources.Resources.EEIdiomaNombreForm)
 
         End Try
 
