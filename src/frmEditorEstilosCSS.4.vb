@@ -49,15 +49,15 @@ Partial Public Class frmEditorEstilosCSS
 
             ' Type 0 and any unlisted type write no background-image. Type 1 builds the file name
             ' from the gallery number, so number 3 gives DirectoriFondos followed by "fondo3.jpg".
-            ' Type 2 writes the stored disk path unquoted inside url().
+            ' Type 2 writes the stored disk path quoted inside url().
             Select Case MatEstiloVB(NumItem).iTipoImagen
                 Case 0 'NO HAY IMAGEN O HA SIDO ELIMINADA
                 Case 1 'IMAGEN DE LAS GALERIAS DE IMAGENES
                     Texto_CSS = Texto_CSS & "background-image:url(" & DirectoriFondos & "fondo" & _
                     MatEstiloVB(NumItem).iNumImgGalerias & ".jpg); "
                 Case 2 'IMAGEN DESDE UN DIRECTORIO CUALQUIERA
-                    Texto_CSS = Texto_CSS & "background-image:url("
-                    Texto_CSS = Texto_CSS & MatEstiloVB(NumItem).sRutaImgDisco & "); "
+                    Texto_CSS = Texto_CSS & "background-image:url("""
+                    Texto_CSS = Texto_CSS & MatEstiloVB(NumItem).sRutaImgDisco & """); "
             End Select
 
             ' Any value other than 1 or 2 leaves background-attachment out of the rule.
@@ -294,19 +294,19 @@ Partial Public Class frmEditorEstilosCSS
                     Select Case iContador
                         Case 0
                             If bAplicarIE55 Then
-                                Texto_CSS = Texto_CSS & " progid:DXImageTransform.Microsoft.BasicImage(rotation=2, mirror=1);"
+                                Texto_CSS = Texto_CSS & " progid:DXImageTransform.Microsoft.BasicImage(mirror=1)"
                             Else
                                 Texto_CSS = Texto_CSS & " FlipH"
                             End If
                         Case 1
                             If bAplicarIE55 Then
-                                Texto_CSS = Texto_CSS & " progid:DXImageTransform.Microsoft.BasicImage(mirror=1);"
+                                Texto_CSS = Texto_CSS & " progid:DXImageTransform.Microsoft.BasicImage(rotation=2, mirror=1)"
                             Else
                                 Texto_CSS = Texto_CSS & " FlipV"
                             End If
                         Case 2
                             If bAplicarIE55 Then
-                                Texto_CSS = Texto_CSS & " progid:DXImageTransform.Microsoft.BasicImage(xray=1);"
+                                Texto_CSS = Texto_CSS & " progid:DXImageTransform.Microsoft.BasicImage(xray=1)"
                             Else
                                 Texto_CSS = Texto_CSS & " XRay"
                             End If
@@ -422,7 +422,7 @@ Partial Public Class frmEditorEstilosCSS
                             End Select
                         Case 5
                             If bAplicarIE55 Then
-                                Texto_CSS = Texto_CSS & " progid:DXImageTransform.Microsoft.BasicImage(grayscale=1);"
+                                Texto_CSS = Texto_CSS & " progid:DXImageTransform.Microsoft.BasicImage(grayscale=1)"
                             Else
                                 Texto_CSS = Texto_CSS & " Gray"
                             End If
@@ -513,7 +513,7 @@ Partial Public Class frmEditorEstilosCSS
                             Texto_CSS = Texto_CSS & " progid:DXImageTransform.Microsoft.Engrave()"
                         Case 16
                             If bAplicarIE55 Then
-                                Texto_CSS = Texto_CSS & " progid:DXImageTransform.Microsoft.BasicImage(invert=1);"
+                                Texto_CSS = Texto_CSS & " progid:DXImageTransform.Microsoft.BasicImage(invert=1)"
                             Else
                                 Texto_CSS = Texto_CSS & " Invert"
                             End If
