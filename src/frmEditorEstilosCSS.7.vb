@@ -24,6 +24,7 @@ Partial Public Class frmEditorEstilosCSS
 
             If iNumFondoAct = HScrollImgProg.Value - 1 Then
                 iNumFondoAct = HScrollImgProg.Value
+                If imgFondo.BackgroundImage IsNot Nothing AndAlso imgFondo.BackgroundImage IsNot imgFondob.BackgroundImage AndAlso imgFondo.BackgroundImage IsNot imgFondoc.BackgroundImage Then imgFondo.BackgroundImage.Dispose()
                 imgFondo.BackgroundImage = imgFondob.BackgroundImage
                 imgFondob.BackgroundImage = imgFondoc.BackgroundImage
                 ' Wraps around: when the last background is current, the next box shows fondo1.
@@ -76,6 +77,7 @@ Partial Public Class frmEditorEstilosCSS
                 ' is loaded, and when at 1 it wraps to the last one.
                 If iNumFondoAct = HScrollImgProg.Value + 1 Then
                     iNumFondoAct = HScrollImgProg.Value
+                    If imgFondoc.BackgroundImage IsNot Nothing AndAlso imgFondoc.BackgroundImage IsNot imgFondob.BackgroundImage AndAlso imgFondoc.BackgroundImage IsNot imgFondo.BackgroundImage Then imgFondoc.BackgroundImage.Dispose()
                     imgFondoc.BackgroundImage = imgFondob.BackgroundImage
                     imgFondob.BackgroundImage = imgFondo.BackgroundImage
                     If iNumFondoAct = 1 Then
@@ -156,7 +158,14 @@ Partial Public Class frmEditorEstilosCSS
 
 
         If OpenFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
-            imgGrafFons.BackgroundImage = Image.FromFile(OpenFileDialog1.FileName)
+            Try
+                Dim OldImg As Image = imgGrafFons.BackgroundImage
+                imgGrafFons.BackgroundImage = Image.FromFile(OpenFileDialog1.FileName)
+                If OldImg IsNot Nothing Then OldImg.Dispose()
+            Catch ex As Exception
+                MsgBox(ex.Message)
+                Exit Sub
+            End Try
 
             ' Images larger than the box in either direction are stretched to fit it. Smaller ones
             ' are tiled, so the preview looks like a repeating CSS background.
@@ -267,7 +276,7 @@ noerrors:
     ''' </summary>
     Private Sub Guardar_Estilo_CSS_TXT(ByVal Ruta As String)
 
-        Dim objWriter As System.IO.StreamWriter
+        Dim objWriter As System.IO.StreamWriter = Nothing
         Dim iGlobal As Short
         Dim iLocal As Integer
 
@@ -361,6 +370,7 @@ noerrors:
 
 
         Catch ex As Exception
+            If objWriter IsNot Nothing Then objWriter.Close()
             MsgBox(ex.Message)
         End Try
 
