@@ -126,8 +126,8 @@ Public Class frmExamen
                         ComboProblemaX.Items.Add(My.Resources.Resources.Texte07 + " " + CStr(iItePDx))
                     End If
                 Next
-                ComboProblemaX.SelectedIndex = 0
                 ProbX = 1
+                ComboProblemaX.SelectedIndex = 0
             Else
                 Label1.Visible = False
                 ComboProblemaX.Visible = False
