@@ -61,7 +61,9 @@ Public Class frmInsertarIMG
 
                     Try
                         ' Image.FromFile keeps the file open while the image is in use.
+                        Dim OldImg As Image = pictIMG.BackgroundImage
                         pictIMG.BackgroundImage = Image.FromFile(OpenFileDialog1.FileName)
+                        If OldImg IsNot Nothing Then OldImg.Dispose()
                         ImgWidth = pictIMG.BackgroundImage.Width
                         ImgHeight = pictIMG.BackgroundImage.Height
 
@@ -69,7 +71,10 @@ Public Class frmInsertarIMG
                         TextBox2.Text = ImgHeight
 
                     Catch ex As Exception
-
+                        ImgWidth = ""
+                        ImgHeight = ""
+                        TextBox1.Text = ""
+                        TextBox2.Text = ""
                     End Try
 
                 Else
@@ -83,7 +88,9 @@ Public Class frmInsertarIMG
                         If ((RutaGrafFons.ToUpper.EndsWith(".GIF") = True) Or (RutaGrafFons.ToUpper.EndsWith(".JPG") = True) Or (RutaGrafFons.ToUpper.EndsWith(".PNG") = True) Or (RutaGrafFons.ToUpper.EndsWith(".JPEG") = True) Or (RutaGrafFons.ToUpper.EndsWith(".BMP") = True)) Then
 
                             Try
+                                Dim OldImg As Image = pictIMG.BackgroundImage
                                 pictIMG.BackgroundImage = Image.FromFile(OpenFileDialog1.FileName)
+                                If OldImg IsNot Nothing Then OldImg.Dispose()
                             Catch ex As Exception
                             End Try
 
@@ -130,7 +137,7 @@ Public Class frmInsertarIMG
 
                 ' Removes the file name to leave the folder for the next dialog. Example:
                 ' "C:\img\a.png" minus "a.png" gives "C:\img\".
-                LastRuta = Replace(RutaGrafFons, NomGrafFons, "")
+                LastRuta = RutaGrafFons.Substring(0, RutaGrafFons.Length - NomGrafFons.Length)
 
                 labRuta.Text = RutaGrafFons
                 txtRuta.Text = RutaGrafFons
