@@ -21,7 +21,7 @@ Partial Public Class frmMain
             Dim nVer As String = "xver"
 
             Try
-                nVer = My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.MajorRevision & "." & My.Application.Info.Version.MinorRevision
+                nVer = My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & "." & My.Application.Info.Version.Revision
             Catch ex As Exception
             End Try
             SendData("CONNECT|" & NETUserName & "|" & NETUserIP & "|" & NETUserPass & "|fis02es|" & nVer & "|" & NETUserDesc)
