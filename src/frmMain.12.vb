@@ -100,7 +100,7 @@ Partial Public Class frmMain
                         End If
                     Else
 
-                        If clients.Contains(userName) Then
+                        If clients.Contains(userName) Or (UsePassServer = 1 And Not txtPassServer = PassW) Then
                         Else
                             ReplyToSender("SERVREFUSE", sender)
                         End If
