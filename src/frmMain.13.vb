@@ -98,11 +98,12 @@ SendToClientError:
             Else
                 icform.StartPosition = FormStartPosition.CenterParent
                 icform.ShowDialog(Me)
-                icform.Dispose()
             End If
 
         Catch ex As Exception
 
+        Finally
+            icform.Dispose()
         End Try
     End Sub
 
@@ -535,10 +536,10 @@ ReentraComprovaConnexions:
                                         SendData("CHATTO|" & UsuariCtl & "|" & UserFontFamily & "|" & UserFontSize & "|" & UserFontColor & "|" & UserFontBold & "|" & UserFontItalic & "|" & UserFontUnderLine & "|" & Mensaje)
                                         EnviarC = True
 
-                                        If i = 0 Then
+                                        If Sortida = "" Then
                                             Sortida = UsuariCtl
                                         Else
-                                            If i = UBound(nSelectedUsers) Then
+                                            If i = UBound(nSelectedUsers) OrElse (i = UBound(nSelectedUsers) - 1 AndAlso nSelectedUsers(UBound(nSelectedUsers)) = NETUserName) Then
                                                 Sortida = Sortida + " " + My.Resources.SpanishAND + " " + UsuariCtl
                                             Else
                                                 Sortida = Sortida + ", " + UsuariCtl
@@ -550,10 +551,10 @@ ReentraComprovaConnexions:
                                         SendServerPrivatChat(UsuariCtl, UserFontFamily & "|" & UserFontSize & "|" & UserFontColor & "|" & UserFontBold & "|" & UserFontItalic & "|" & UserFontUnderLine & "|" & Mensaje)
                                         EnviarC = True
 
-                                        If i = 0 Then
+                                        If Sortida = "" Then
                                             Sortida = UsuariCtl
                                         Else
-                                            If i = UBound(nSelectedUsers) Then
+                                            If i = UBound(nSelectedUsers) OrElse (i = UBound(nSelectedUsers) - 1 AndAlso nSelectedUsers(UBound(nSelectedUsers)) = NETUserName) Then
                                                 Sortida = Sortida + " " + My.Resources.SpanishAND + " " + UsuariCtl
                                             Else
                                                 Sortida = Sortida + ", " + UsuariCtl
