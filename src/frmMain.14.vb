@@ -93,9 +93,9 @@ Partial Public Class frmMain
 
                         Else
 
-                            If temp_usersName <> NETUserName Then
+                            If nSelectedUsers(i) <> NETUserName Then
 
-                                If i = 0 Then
+                                If temp_usersName = "" Then
                                     temp_usersName = temp_usersName & nSelectedUsers(i)
                                 Else
                                     temp_usersName = temp_usersName & "," & nSelectedUsers(i)
@@ -110,7 +110,9 @@ Partial Public Class frmMain
                     If ModeClient = 1 Then
                         SendData("REQINFO|" & temp_usersName)
                     Else
-                        If temp_usersName <> NETUserName Then ServerDemanaInfo(temp_usersName)
+                        For Each temp_name In temp_usersName.Split(","c)
+                            If temp_name <> NETUserName Then ServerDemanaInfo(temp_name)
+                        Next
                     End If
 
                 Else
