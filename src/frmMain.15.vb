@@ -37,6 +37,7 @@ Partial Public Class frmMain
         Dim dKeyValuePair As DictionaryEntry
         Dim txtConsigna As String = ""
         Dim Text2Clients As String = ""
+        Dim txtHTMLChatAnt As String = txtHTMLChat
 
         Try
             ' The server path clears this flag, while the client path sets it to 1 before calling
@@ -92,6 +93,7 @@ Partial Public Class frmMain
                     Next i
                     If (VeuClient = 1) Then
                         cClient.SendData(Text2Clients)
+                        nClients = nClients + 1
                     End If
                 End While
                 If txtConsigna <> "" Then
@@ -112,6 +114,10 @@ Partial Public Class frmMain
                 End Try
             End If
         Catch ex2 As Exception
+            If nClients = 0 Then
+                txtHTMLChat = txtHTMLChatAnt
+            End If
+            MsgBox(ex2.Message, MsgBoxStyle.Critical, "Iniciar examen CHAT 0.00")
         End Try
 
     End Sub
