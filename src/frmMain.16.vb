@@ -102,8 +102,8 @@ Partial Public Class frmMain
                 For cont = 1 To NumUsersExamenCHAT
                     cont2 = cont
                     While cont2 >= 1
-                        If ResultsEXCHAT(Index(cont2)).NotaFinal >= ResultsEXCHAT(Index(cont2 - 1)).NotaFinal And ResultsEXCHAT(Index(cont2)).Retirado = "N" Then
-                            If ResultsEXCHAT(Index(cont2)).NotaFinal = ResultsEXCHAT(Index(cont2 - 1)).NotaFinal Then
+                        If NotaNum(ResultsEXCHAT(Index(cont2)).NotaFinal) >= NotaNum(ResultsEXCHAT(Index(cont2 - 1)).NotaFinal) And ResultsEXCHAT(Index(cont2)).Retirado = "N" Then
+                            If NotaNum(ResultsEXCHAT(Index(cont2)).NotaFinal) = NotaNum(ResultsEXCHAT(Index(cont2 - 1)).NotaFinal) Then
                                 If ResultsEXCHAT(Index(cont2)).Tiempo < ResultsEXCHAT(Index(cont2 - 1)).Tiempo Then
                                     If ResultsEXCHAT(Index(cont2)).Entregat = "Y" Then
                                         aux = Index(cont2)
@@ -169,6 +169,12 @@ Partial Public Class frmMain
             codiHTML = ""
         End Try
         Return codiHTML
+    End Function
+
+    Private Function NotaNum(ByVal nota As String) As Double
+        Dim v As Double
+        If Double.TryParse(nota, v) Then Return v
+        Return 0
     End Function
 
 #End Region
