@@ -378,10 +378,15 @@ Partial Public Class frmMain
         Try
             ' Discards the previous user's navigation history. The new array has slots 0 to 100,
             ' and the position restarts at 1.
-            MatHistorial = Nothing
-            ReDim MatHistorial(100)
-            MatHistorial(1).NumPag = MatHistorial(NumPagHis).NumPag
-            MatHistorial(1).TipusPag = MatHistorial(NumPagHis).TipusPag
+            ' The current page is copied into slot 1 before the other slots are emptied.
+            If MatHistorial IsNot Nothing Then
+                MatHistorial(1).NumPag = MatHistorial(NumPagHis).NumPag
+                MatHistorial(1).TipusPag = MatHistorial(NumPagHis).TipusPag
+                MatHistorial(1).sURL = MatHistorial(NumPagHis).sURL
+            End If
+            ReDim Preserve MatHistorial(1)
+            MatHistorial(0) = Nothing
+            ReDim Preserve MatHistorial(100)
             NumPagHis = 1
             IndexPagHis = 1
         Catch ex As Exception
