@@ -282,17 +282,17 @@ Partial Public Class frmMain
                     End If
                     ' CDATA lets the text the user typed keep characters such as < and & without
                     ' escaping.
-                    result = result & "<apartado><![CDATA[" & FormDudas.Apartado & "]]></apartado>"
+                    result = result & "<apartado><![CDATA[" & Replace(FormDudas.Apartado, "]]>", "]]]]><![CDATA[>") & "]]></apartado>"
                     If CAS = 0 Then
-                        result = result & "<apartadoshtml><![CDATA[" & FormDudas.ApartadosHTML & "]]></apartadoshtml>"
+                        result = result & "<apartadoshtml><![CDATA[" & Replace(FormDudas.ApartadosHTML, "]]>", "]]]]><![CDATA[>") & "]]></apartadoshtml>"
                     End If
-                    result = result & "<coment><![CDATA[" & FormDudas.Comentario & "]]></coment>"
-                    result = result & "<sugerencia><![CDATA[" & FormDudas.Sugerencia & "]]></sugerencia>"
-                    result = result & "<nombre><![CDATA[" & FormDudas.Nombre & "]]></nombre>"
-                    result = result & "<email><![CDATA[" & FormDudas.Email & "]]></email>"
-                    result = result & "<edad><![CDATA[" & FormDudas.Edad & "]]></edad>"
-                    result = result & "<ciudad><![CDATA[" & FormDudas.Ciudad & "]]></ciudad>"
-                    result = result & "<pais><![CDATA[" & FormDudas.Pais & "]]></pais>"
+                    result = result & "<coment><![CDATA[" & Replace(FormDudas.Comentario, "]]>", "]]]]><![CDATA[>") & "]]></coment>"
+                    result = result & "<sugerencia><![CDATA[" & Replace(FormDudas.Sugerencia, "]]>", "]]]]><![CDATA[>") & "]]></sugerencia>"
+                    result = result & "<nombre><![CDATA[" & Replace(FormDudas.Nombre, "]]>", "]]]]><![CDATA[>") & "]]></nombre>"
+                    result = result & "<email><![CDATA[" & Replace(FormDudas.Email, "]]>", "]]]]><![CDATA[>") & "]]></email>"
+                    result = result & "<edad><![CDATA[" & Replace(FormDudas.Edad, "]]>", "]]]]><![CDATA[>") & "]]></edad>"
+                    result = result & "<ciudad><![CDATA[" & Replace(FormDudas.Ciudad, "]]>", "]]]]><![CDATA[>") & "]]></ciudad>"
+                    result = result & "<pais><![CDATA[" & Replace(FormDudas.Pais, "]]>", "]]]]><![CDATA[>") & "]]></pais>"
                     result = result & "</formopinion>"
                     ' The file written below is read from ctrlText.Text, not from resultortg, so
                     ' this assignment decides what is saved and uploaded.
