@@ -220,10 +220,10 @@ Partial Public Class frmMain
         Dim iDif As TimeSpan
 
         Try
-            ' Duration keeps the span positive if the clock went back. Hours leaves out whole
-            ' days, so 25 hours of use gives iHoras = 1.
+            ' Duration keeps the span positive if the clock went back. TotalHours includes whole
+            ' days, so 25 hours of use gives iHoras = 25.
             iDif = ActTime.Subtract(IniTime).Duration
-            iHoras = iDif.Hours
+            iHoras = CInt(Math.Floor(iDif.TotalHours))
             iMinutos = iDif.Minutes
         Catch ex As Exception
 
