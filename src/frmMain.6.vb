@@ -559,6 +559,7 @@ Partial Public Class frmMain
                     End If
                 End If
                 e.Cancel = True
+                Exit Sub
             End If
         Catch ex As Exception
             e.Cancel = True : Exit Sub
@@ -692,10 +693,11 @@ Partial Public Class frmMain
         '-->NAVEGACIO EXTERNA, en altre cas: 
         Try
             If Not Trobat Then
-                If Microsoft.VisualBasic.InStr(e.Url.AbsoluteUri, "http:", CompareMethod.Text) > 0 Then
+                If Microsoft.VisualBasic.InStr(e.Url.AbsoluteUri, "http:", CompareMethod.Text) > 0 Or Microsoft.VisualBasic.InStr(e.Url.AbsoluteUri, "https:", CompareMethod.Text) > 0 Then
                     If Not EsDominioValidoNavegacionInterna(e.Url.AbsoluteUri) Then
                         e.Cancel = True
                         ctrlWEB.Navigate(e.Url.AbsoluteUri, True) 'Obrir en un nou proces.
+                        Exit Sub
                     Else
                         'Guardem la nova pagina visitada al historial:
                         Try
