@@ -10,11 +10,11 @@ Partial Public Class frmMain
             Dim Altre As String
             Altre = WebChat.DocumentText
             Try
-                Dim Arxiu As IO.StreamWriter
-                Arxiu = My.Computer.FileSystem.OpenTextFileWriter(DirectoriTemp & Nom, False)
-                Arxiu.Write(WebChat.DocumentText)
-                Arxiu.Flush()
-                Arxiu.Close()
+                Using Arxiu As IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(DirectoriTemp & Nom, False)
+                    Arxiu.Write(WebChat.DocumentText)
+                    Arxiu.Flush()
+                    Arxiu.Close()
+                End Using
             Catch
                 WebChat.ShowSaveAsDialog()
                 Exit Sub
