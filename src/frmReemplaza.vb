@@ -40,7 +40,7 @@ Public Class frmReemplaza
         Dim nPos As Integer
         Dim nComparison As CompareMethod
         'Initial selection position
-        nPos = frmApuntes.txtCodi.SelectionStart() + 2
+        nPos = frmApuntes.txtCodi.SelectionStart() + If(frmApuntes.txtCodi.SelectionLength = 0, 1, 2)
 
         'Ignore selected word or compare case
         Try
@@ -51,8 +51,9 @@ Public Class frmReemplaza
             End If
 
             ' SelectionStart is 0-based, so +1 would be the 1-based start of the current
-            ' selection; +2 starts one character later so the current match is not found again.
-            ' Example: a selection at index 4 searches from position 6.
+            ' selection; +2 starts one character later so the current match is not found again,
+            ' while with no selection +1 keeps a match at the caret. Example: a selection at index
+            ' 4 searches from position 6.
             nPos = InStr(nPos, frmApuntes.txtCodi.Text, txtTexto.Text, nComparison)
             If nPos = 0 Then
                 MessageBox.Show(My.Resources.Resources.Texte110 & "'" & txtTexto.Text.ToString & "'" & My.Resources.Resources.Texte111, My.Resources.Resources.Texte112, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -72,22 +73,22 @@ Public Class frmReemplaza
     Private Sub btnReplace_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReemplazar.Click
         Dim nPos As Integer
         Dim nComparison As CompareMethod
-        ' A non-zero selection length converts to True, so only an existing selection is replaced;
-        ' with nothing selected this only moves to the next match.
+        ' A non-zero selection length converts to True, so only an existing selection that matches
+        ' the search term is replaced; otherwise this only moves to the next match.
         Try
             'Replace actually selected word
-            If frmApuntes.txtCodi.SelectedText.Length Then
+            If frmApuntes.txtCodi.SelectedText.Length AndAlso StrComp(frmApuntes.txtCodi.SelectedText, txtTexto.Text, CompareMethod.Text) = 0 Then
                 frmApuntes.txtCodi.SelectedText = txTextoNuevo.Text
             End If
             'Find next word
-            nPos = frmApuntes.txtCodi.SelectionStart() + 2
+            nPos = frmApuntes.txtCodi.SelectionStart() + 1
             If chkMayMin.Checked = True Then
                 nComparison = CompareMethod.Binary
             Else
                 nComparison = CompareMethod.Text
             End If
-            ' Searches from two past the selection start left after the replacement, with the same
-            ' offset rule as Find Next.
+            ' Searches from the caret left after the replacement, so a match starting right there
+            ' is found.
             nPos = InStr(nPos, frmApuntes.txtCodi.Text, txtTexto.Text, nComparison)
             If nPos = 0 Then
                 MessageBox.Show(My.Resources.Resources.Texte110 & "'" & txtTexto.Text.ToString & _
@@ -108,15 +109,26 @@ Public Class frmReemplaza
     Private Sub btnReplaceAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReemplazarTodo.Click
         Dim nPosActual As Integer
         Dim nLongSel As Integer
-        ' Assigning Rtf replaces the whole content, so the selection is saved here and restored by
+        ' Replacing moves the selection, so the selection is saved here and restored by
         ' offset afterwards.
         nPosActual = frmApuntes.txtCodi.SelectionStart
         nLongSel = frmApuntes.txtCodi.SelectionLength
-        ' Replacement runs on the RTF markup from position 1 with count -1 (every occurrence),
-        ' always case-sensitive whatever the checkbox says, with both strings trimmed.
+        ' Replacement runs on the visible text from the start, every occurrence, case-sensitive
+        ' only when the checkbox is checked, with both strings trimmed.
         Try
             'Replace all the words
-            frmApuntes.txtCodi.Rtf = Replace(frmApuntes.txtCodi.Rtf, Trim(txtTexto.Text), Trim(txTextoNuevo.Text), 1, -1, CompareMethod.Binary)
+            Dim sBuscar As String = Trim(txtTexto.Text)
+            Dim sNuevo As String = Trim(txTextoNuevo.Text)
+            Dim nOpciones As RichTextBoxFinds = If(chkMayMin.Checked, RichTextBoxFinds.MatchCase, RichTextBoxFinds.None)
+            If sBuscar.Length > 0 Then
+                Dim nIdx As Integer = frmApuntes.txtCodi.Find(sBuscar, 0, nOpciones)
+                Do While nIdx >= 0
+                    frmApuntes.txtCodi.Select(nIdx, sBuscar.Length)
+                    frmApuntes.txtCodi.SelectedText = sNuevo
+                    If nIdx + sNuevo.Length >= frmApuntes.txtCodi.TextLength Then Exit Do
+                    nIdx = frmApuntes.txtCodi.Find(sBuscar, nIdx + sNuevo.Length, nOpciones)
+                Loop
+            End If
             frmApuntes.txtCodi.SelectionStart = nPosActual
             frmApuntes.txtCodi.SelectionLength = nLongSel
             frmApuntes.Focus()
