@@ -2,15 +2,24 @@
 ''' Preview window for one image: a click closes it, a double-click changes the layout.
 ''' </summary>
 Public Class frmShowIMGUser
+    Private WithEvents tmrClose As New System.Windows.Forms.Timer()
+
+    Private Sub tmrClose_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrClose.Tick
+        tmrClose.Stop()
+        Me.Close()
+    End Sub
+
     Private Sub pictIMG_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pictIMG.Click
         Try
-            Me.Close()
+            tmrClose.Interval = SystemInformation.DoubleClickTime
+            tmrClose.Start()
         Catch ex As Exception
         End Try
     End Sub
 
     Private Sub pictIMG_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pictIMG.DoubleClick
         Try
+            tmrClose.Stop()
             ' Cycles Center, None, Stretch, Tile, Zoom, then Center again; the constructor starts
             ' at Stretch, so the first double-click gives Tile.
             Select Case pictIMG.BackgroundImageLayout
@@ -60,7 +69,11 @@ Public Class frmShowIMGUser
 
     Private Sub frmShowIMGUser_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
+            tmrClose.Stop()
+            tmrClose.Dispose()
+            Dim img As System.Drawing.Image = pictIMG.BackgroundImage
             pictIMG.BackgroundImage = Nothing
+            If img IsNot Nothing Then img.Dispose()
             RutaShowIMG = ""
         Catch ex As Exception
         End Try
