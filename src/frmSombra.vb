@@ -75,8 +75,12 @@ Public Class frmSombra
                 ' the labels below are still refreshed.
                 HScrollShadow.Value = SombraDireccion
                 HScrollShadowb.Value = SombraFuerza
-                picColorShadow.BackColor = SombraColor
-                CorlorHTML = ColorTranslator.ToHtml(picColorShadow.BackColor)
+                If SombraColor <> Color.Gray Then
+                    picColorShadow.BackColor = SombraColor
+                    CorlorHTML = ColorTranslator.ToHtml(picColorShadow.BackColor)
+                Else
+                    CorlorHTML = ""
+                End If
             Catch ex As Exception
 
             End Try
