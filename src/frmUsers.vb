@@ -146,7 +146,7 @@ Public Class frmUsers
                     If Nom <> "" Then
                         Nom = Filtra_Nom_Usuari(Nom) ' Comprobamos que el nombre sea correcto
                         If Nom = "" Then Exit Sub
-                        If Not ComprobaNomRepetit(Nom) Then
+                        If (Nom <> Nom_Vell AndAlso UCase(Nom) = UCase(Nom_Vell)) OrElse Not ComprobaNomRepetit(Nom) Then
                             Call Cambia_Nom(Nom_Vell, Nom)
                             Call Refresh_Users()
                         Else
