@@ -232,6 +232,11 @@ Partial Module modExamen
                                     sTemp = Replace(sTemp, "cdPlus2", "disabled")
                                     sTemp = Replace(sTemp, "cdPlus3", "disabled")
                                     sTemp = Replace(sTemp, "cdPlus4", "checked disabled")
+                                Case Else
+                                    sTemp = Replace(sTemp, "cdPlus1", "disabled")
+                                    sTemp = Replace(sTemp, "cdPlus2", "disabled")
+                                    sTemp = Replace(sTemp, "cdPlus3", "disabled")
+                                    sTemp = Replace(sTemp, "cdPlus4", "disabled")
                             End Select
                         End If
                         ' For type 2 the chosen entry is marked selected, and the list itself is
@@ -326,6 +331,7 @@ Partial Module modExamen
                         End If
                     End If
                 Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.Exclamation)
                 End Try
                 ' This is the HTML before ReemplazaValoresSegunAcc and ReemplazarRutas. Those are
                 ' applied only to the copy that Go_Entregar_Examen shows.
