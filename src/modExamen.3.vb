@@ -358,6 +358,11 @@ Partial Module modExamen
                             Temp2 = Replace(Temp2, "cdPlus2", "")
                             Temp2 = Replace(Temp2, "cdPlus3", "")
                             Temp2 = Replace(Temp2, "cdPlus4", "checked ")
+                        Case Else
+                            Temp2 = Replace(Temp2, "cdPlus1", "")
+                            Temp2 = Replace(Temp2, "cdPlus2", "")
+                            Temp2 = Replace(Temp2, "cdPlus3", "")
+                            Temp2 = Replace(Temp2, "cdPlus4", "")
                     End Select
                 End If
                 If Problemas(i).TipoTest = 2 Then
