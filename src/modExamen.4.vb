@@ -239,7 +239,7 @@ Partial Module modExamen
 
 
         Try
-            Trim(Nom)
+            Nom = Trim(Nom)
             ' The backup is written before any node is touched, so it holds the file exactly as it
             ' was loaded.
             xDoc.Save(ArxiuXML_BackUp)
@@ -668,6 +668,7 @@ Partial Module modExamen
             xDoc.Save(ArxiuXML)
             Exit Sub
         Catch ex As Exception
+            MessageBox.Show(ex.Message, ex.Source, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
         Exit Sub
 
