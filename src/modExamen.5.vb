@@ -129,7 +129,7 @@ Partial Module modExamen
 
 
         Try
-            Trim(Nom)
+            Nom = Trim(Nom)
 
             If CargaXMLExamen() = False Then
                 Return TextFile
@@ -338,7 +338,11 @@ Partial Module modExamen
             TextOrg = Replace(TextOrg, "cdNumEx", NumEx + 1)
             TextOrg = Replace(TextOrg, "cdFecha", STATExamenes(NumEx).Fecha)
             TextOrg = Replace(TextOrg, "cdHora", STATExamenes(NumEx).Hora)
-            TextOrg = Replace(TextOrg, "cdCalif", Nota_to_Calificacion(CSng(STATExamenes(NumEx).Nota)))
+            Try
+                TextOrg = Replace(TextOrg, "cdCalif", Nota_to_Calificacion(CSng(STATExamenes(NumEx).Nota)))
+            Catch ex As Exception
+                TextOrg = Replace(TextOrg, "cdCalif", "-")
+            End Try
             TextOrg = Replace(TextOrg, "cdNota", STATExamenes(NumEx).Nota)
             TextOrg = Replace(TextOrg, "cdVolver", "- <a href='http://www.valdavio_listadoexamenes_valdavio.com/'>" & My.Resources.Texte126 & "</a> -")
         Catch ex As Exception
@@ -444,7 +448,7 @@ Partial Module modExamen
 
         End Try
         Try
-            Trim(Nom)
+            Nom = Trim(Nom)
             ' The whole document is written to the backup file before any change. This happens
             ' even when the user or exam is not found later, so the backup always holds the state
             ' from just before this call.
