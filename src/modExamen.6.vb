@@ -27,7 +27,7 @@ Partial Module modExamen
         End Try
 
         Try
-            Trim(Nom)
+            Nom = Trim(Nom)
             ' The backup is written before anything is removed, so it holds the file as it was
             ' even when the student is later not found.
             xDoc.Save(ArxiuXML_BackUp)
@@ -61,6 +61,7 @@ Partial Module modExamen
             nSelected.RemoveChild(nExamenes)
             xDoc.Save(ArxiuXML)
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 #End Region
