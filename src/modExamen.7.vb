@@ -448,10 +448,10 @@ Partial Module modExamen
                 End If
                 '********************************************FIXEM SOLUCIONS FALSES ***************************************************************
                 If NumSP = 10 Then optB = Math.Abs(SolNum) + Tipo * 0.2 * Math.Abs(SolNum) Else optB = Math.Abs(SolNum) + Tipo * 0.6 * Math.Abs(SolNum)
-                ' In variant 9 the complementary angle gives the same range. A distractor equal to
-                ' 90 − SolNum is therefore set back to SolNum, which forces the loop to draw
-                ' again.
-                If NumSP = 9 Then If optB = 90 - SolNum Then optB = SolNum
+                ' In variant 9 the complementary angle gives the same range. A distractor that
+                ' displays as 90 − SolNum is therefore set back to SolNum, which forces the loop
+                ' to draw again.
+                If NumSP = 9 Then If Format(optB, "#") = Format(90 - SolNum, "#") Then optB = SolNum
             Loop Until optB <> SolNum
 
             ' The Select assigns SolNum on every pass, so the If below always fires and each pass
@@ -480,7 +480,7 @@ Partial Module modExamen
                     '********************************************FIXEM SOLUCIONS FALSES *****************************************************************
                     If NumSP = 10 Then OptA = Math.Abs(SolNum) + Tipo * 0.15 * Math.Abs(SolNum) Else OptA = Math.Abs(SolNum) + Tipo * 0.3 * Math.Abs(SolNum)
                 End If
-                If NumSP = 9 Then If OptA = 90 - SolNum Then OptA = SolNum
+                If NumSP = 9 Then If Format(OptA, "#") = Format(90 - SolNum, "#") Then OptA = SolNum
 
             Loop Until OptA <> SolNum And OptA <> optB
 
