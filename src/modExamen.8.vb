@@ -153,7 +153,7 @@ Partial Module modExamen
             Randomize()
 
             For i = 1 To numchars
-                intRandomNumber = CInt(Int((upperBound - 1 + 1) * Rnd()) + 1)
+                intRandomNumber = CInt(Int((upperBound + 1) * Rnd()) + 1)
                 strTmpString &= chars(intRandomNumber - 1)
             Next
         Catch ex
