@@ -2,6 +2,8 @@ Imports System.Windows.Forms
 
 Public Class frmGestionProbSuple
 
+    Private mPosicionesItems As New List(Of Integer)
+
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         CancelGrafCHAT = 0
         Me.Close()
@@ -22,9 +24,10 @@ Public Class frmGestionProbSuple
             For mindexCursor = 1 To NumMaxCursor
                 Try
                     ' Item positions are zero-based, so cursor 1 reads position 0. A failing item
-                    ' is left out and the loop continues.
+                    ' is left out and the loop continues; each added item records its store position.
                     PROBSUPLE_IdTitleItemX(MatUsuarios(UserActual - 1), mindexCursor - 1, tmpWork, tmpWork2)
                     Me.ComboId.Items.Add(tmpWork)
+                    mPosicionesItems.Add(mindexCursor - 1)
                 Catch ex2 As Exception
                 End Try
             Next
@@ -80,9 +83,8 @@ Public Class frmGestionProbSuple
         Dim XWork As String = ""
         Dim XWork2 As String = ""
         Try
-            ' The combo index is used as the store position, which holds while items are added in
-            ' store order.
-            PROBSUPLE_IdTitleItemX(MatUsuarios(UserActual - 1), ComboId.SelectedIndex, XWork, XWork2)
+            ' The combo index is mapped to the store position recorded when the item was added.
+            PROBSUPLE_IdTitleItemX(MatUsuarios(UserActual - 1), mPosicionesItems(ComboId.SelectedIndex), XWork, XWork2)
             labName.Text = XWork2
         Catch ex As Exception
         End Try
