@@ -723,8 +723,11 @@ Module modMain
 
             ' Relative paths used later resolve against the program folder and not the launch
             ' folder.
-            ChDir(My.Application.Info.DirectoryPath)
-            ChDrive(My.Application.Info.DirectoryPath)
+            Try
+                ChDir(My.Application.Info.DirectoryPath)
+                ChDrive(My.Application.Info.DirectoryPath)
+            Catch exc As Exception
+            End Try
 
             DirectoriApp = My.Application.Info.DirectoryPath
             ' A drive root such as "C:\" already ends in "\" and is 3 characters long. Longer
