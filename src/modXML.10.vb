@@ -25,7 +25,7 @@ Partial Module modXML
             If CargaXML() = False Then
                 Exit Sub
             End If
-            VB.Trim(Nom)
+            Nom = VB.Trim(Nom)
             'Després de carregar el fitxer XML cercam el node Usuari amb el nom seleccionat
         Catch ex As Exception
 
@@ -267,7 +267,7 @@ Partial Module modXML
             If CargaXML() = False Then
                 Exit Sub
             End If
-            VB.Trim(Nom)
+            Nom = VB.Trim(Nom)
             'Després de carregar el fitxer XML cercam el node Usuari amb el nom seleccionat
         Catch ex As Exception
 
@@ -412,7 +412,7 @@ Partial Module modXML
 
         'Guardam una còpia
         Try
-            VB.Trim(Nom)
+            Nom = VB.Trim(Nom)
             ' The backup is written before any flag is added, so ArxiuXML_BackUp holds the file as
             ' it was loaded. It is overwritten on every call that gets this far.
             xDoc.Save(ArxiuXML_BackUp)
