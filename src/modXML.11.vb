@@ -31,7 +31,7 @@ Partial Module modXML
         End Try
 
         Try
-            Trim(Nom)
+            Nom = Trim(Nom)
             ' Writes the unchanged document to the backup file before any edit. A failed backup is
             ' ignored and does not stop the change.
             xDoc.Save(ArxiuXML_BackUp)
@@ -129,7 +129,7 @@ Partial Module modXML
         End Try
 
         Try
-            Trim(Nom)
+            Nom = Trim(Nom)
             '*********** PERFIL/USUARIO *********
             root = xDoc.SelectSingleNode("usuarios")
             For Each nUsuario In root.ChildNodes
@@ -218,7 +218,7 @@ Partial Module modXML
         End Try
 
         Try
-            Trim(Nom)
+            Nom = Trim(Nom)
             xDoc.Save(ArxiuXML_BackUp)
         Catch ex As Exception
 
@@ -271,8 +271,9 @@ Partial Module modXML
                         If xAttribute.InnerText = Title And xAttribute.Name = "title" Then
                             ' This is the update path: the body is replaced and the title
                             ' attribute is kept. Texto must not contain "]]>", because that would
-                            ' end the CDATA section early. InnerXml then throws, the catch
-                            ' swallows it, nothing is saved and iERR stays 1.
+                            ' end the CDATA section early. Such text is rejected, nothing is
+                            ' saved and iERR stays 1.
+                            If Texto.Contains("]]>") Then Exit Sub
                             xNode.InnerXml = "<![CDATA[" & Texto & "]]>"
                             xDoc.Save(ArxiuXML)
                             iERR = 0
@@ -290,6 +291,7 @@ Partial Module modXML
             If Not nodeOpr Is Nothing Then
                 ' No widget has this title, so a new one is appended after the existing ones.
                 XmlEls = xDoc.CreateElement("widget")
+                If Texto.Contains("]]>") Then Exit Sub
                 XmlEls.InnerXml = "<![CDATA[" & Texto & "]]>"
                 XmlAtt = xDoc.CreateAttribute("title")
                 XmlAtt.InnerText = Title
@@ -354,7 +356,7 @@ Partial Module modXML
         End Try
 
         Try
-            Trim(Nom)
+            Nom = Trim(Nom)
             xDoc.Save(ArxiuXML_BackUp)
         Catch ex As Exception
 
@@ -476,7 +478,7 @@ Partial Module modXML
         End Try
 
         Try
-            Trim(Nom)
+            Nom = Trim(Nom)
             '*********** PERFIL/USUARIO *********
             root = xDoc.SelectSingleNode("usuarios")
             For Each nUsuario In root.ChildNodes
@@ -556,7 +558,7 @@ Partial Module modXML
         End Try
 
         Try
-            Trim(Nom)
+            Nom = Trim(Nom)
             xDoc.Save(ArxiuXML_BackUp)
         Catch ex As Exception
 
@@ -637,7 +639,7 @@ Partial Module modXML
         End Try
 
         Try
-            Trim(Nom)
+            Nom = Trim(Nom)
             '*********** PERFIL/USUARIO *********
             root = xDoc.SelectSingleNode("usuarios")
             For Each nUsuario In root.ChildNodes
@@ -700,7 +702,7 @@ Partial Module modXML
 
 
         Try
-            Trim(Nom)
+            Nom = Trim(Nom)
 
             root = xDoc.SelectSingleNode("usuarios")
             For Each nUsuario In root.ChildNodes
