@@ -35,7 +35,7 @@ Partial Module modXML
                 nN1 = Bx.SelectSingleNode("nombre")
                 ' The first user with a matching nombre is taken; later duplicates are never
                 ' reached.
-                If nN1.InnerText = Nom Then
+                If nN1 IsNot Nothing AndAlso nN1.InnerText = Nom Then
                     xNode2 = Bx
                     Exit For
                 End If
@@ -48,6 +48,8 @@ Partial Module modXML
                 Exit Sub
             End If
         Catch ex As Exception
+            xERR = 667
+            Exit Sub
         End Try
         'llegados aquí ya está seleccionado el usuario
 
@@ -168,6 +170,7 @@ Partial Module modXML
             ' Reached when the problem list is empty or no problem matched sId.
             xERR = 2
         Catch ex As Exception
+            xERR = 2
         End Try
     End Sub
 End Module
