@@ -67,10 +67,18 @@ Partial Module modXML
             End If
 
             If Not CargaXML() Then
+                If VersionUsers = 0 Then
+                    ArxiuXML = arxiuXMLOrig
+                    ArxiuXML_BackUp = arxiuXMLBackupOrig
+                End If
                 Exit Sub
             End If
 
         Catch exc As Exception
+            If VersionUsers = 0 Then
+                ArxiuXML = arxiuXMLOrig
+                ArxiuXML_BackUp = arxiuXMLBackupOrig
+            End If
             Exit Sub
         End Try
 
@@ -227,7 +235,7 @@ Partial Module modXML
         arxiuXMLBackupOrig = ""
 
 
-        Dim archivo As StreamWriter
+        Dim archivo As StreamWriter = Nothing
 
         ' Obtenim la ubicaci'o de l'usuari nou i el nom de l'arxiu.
         i1 = 0
@@ -308,6 +316,7 @@ Partial Module modXML
             archivo.Close()
 
         Catch exc As Exception
+            If archivo IsNot Nothing Then archivo.Close()
             MsgBox(exc.Message)
             Exit Sub
         End Try
@@ -330,6 +339,7 @@ Partial Module modXML
             ArxiuXML_BackUp = arxiuXMLBackupOrig
         Catch exc As Exception
             ArxiuXML = arxiuXMLOrig
+            ArxiuXML_BackUp = arxiuXMLBackupOrig
             MsgBox(exc.Message)
         End Try
 
