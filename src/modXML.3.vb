@@ -262,7 +262,7 @@ Partial Module modXML
                 xElementNodo = xNode.SelectSingleNode("apuntes/apunte" & PaG)
                 If Not xElementNodo Is Nothing Then
                     'Donamos el valor a esa plana para guardar el texto
-                    xElementNodo.InnerXml = "<![CDATA[" & Texto & "]]>"
+                    xElementNodo.InnerXml = "<![CDATA[" & Replace(Texto, "]]>", "]]]]><![CDATA[>") & "]]>"
                     'Guardem el XML
                     xDoc.Save(ArxiuXML)
                 Else
@@ -271,7 +271,7 @@ Partial Module modXML
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -512,6 +512,8 @@ Partial Module modXML
             fs = Nothing
 
         Catch ex As Exception
+        Finally
+            If Not fs Is Nothing Then fs.Close()
         End Try
 
     End Sub
@@ -548,7 +550,7 @@ Partial Module modXML
         Try
             If Trim(Nom) <> "" Then
             End If
-            xDoc.Save(ArxiuXML)
+            xDoc.Save(ArxiuXML_BackUp)
 
         Catch ex As Exception
 
@@ -606,6 +608,7 @@ Partial Module modXML
             xElement = Nothing
             xElementNodo = Nothing
 
+            File.OpenRead(RutaIMG).Close()
             xElement = xNodeUsuari.SelectSingleNode("imguser")
             If Not xElement Is Nothing Then
                 xNodeList = xElement.SelectNodes("img")
@@ -655,7 +658,7 @@ Partial Module modXML
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
