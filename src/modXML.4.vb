@@ -87,6 +87,7 @@ Partial Module modXML
                 TotImgProces = xNodeList.Count
 
                 For indeximg = 0 To TotImgProces - 1
+                    Try
                     Dada = ""
                     'xNode.InnerText -> És el contingut del tag
 
@@ -94,7 +95,7 @@ Partial Module modXML
                     xNode = xNodeList(indeximg)
 
                     ' Only the first attribute is checked. An img with no attributes throws here,
-                    ' which stops the loop for every later image.
+                    ' and only that image is skipped.
                     xNODE_CHILD = xNode.Attributes(0)
                     If xNODE_CHILD.Name = "Nom" Then
                         Dada = xNODE_CHILD.InnerText
@@ -117,6 +118,8 @@ Partial Module modXML
                             End Select
                         End If
                     End If
+                    Catch ex As Exception
+                    End Try
                 Next
 
             End If
@@ -315,7 +318,7 @@ Partial Module modXML
 
             ' Comprovar si s'ha trobat l'User requerim... No s'ha trobat Error
             If xREALUSER Is Nothing Then
-                MsgBox(String.Format(My.Resources.Texte77, Nom), MsgBoxStyle.Critical, My.Resources.Texte98)
+                ' ExtreureTOTS_IMGUser has already shown the not-found message.
                 Exit Function
             End If
 
