@@ -36,11 +36,10 @@ Partial Module modXML
             xParent = xDoc.SelectSingleNode("usuarios")
             ' Only Nom is trimmed; stored names are compared as they are. The first entry whose
             ' nombre matches wins, so later duplicates are never updated. An entry without a
-            ' nombre child throws here. The error is swallowed, no user is selected, every later
-            ' block fails silently, and nothing is saved.
+            ' nombre child is skipped.
             For Each xChild1 In xParent.ChildNodes
                 xChild0 = xChild1.SelectSingleNode("nombre")
-                If xChild0.InnerText = Nom Then
+                If Not xChild0 Is Nothing AndAlso xChild0.InnerText = Nom Then
                     xHopeThisWorks = xChild1
                     Exit For
                 End If
