@@ -20,7 +20,7 @@ Partial Module modXML
             If Not CargaXML() Then
                 Exit Sub
             End If
-            Trim(Nom)
+            Nom = Trim(Nom)
         Catch ex As Exception
 
         End Try
@@ -200,7 +200,7 @@ Partial Module modXML
         End Try
 
         Try
-            Trim(Nom)
+            Nom = Trim(Nom)
             ' The backup is written before anything is changed, so it holds the file exactly as
             ' loaded. Each value below is saved to ArxiuXML on its own. An interruption partway
             ' through leaves a file with some values updated and the rest old, and this backup is
