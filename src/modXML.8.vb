@@ -27,17 +27,16 @@ Partial Module modXML
             ' If loading fails, the procedure returns and every editor global keeps its current
             ' value.
             If Not CargaXML() Then Exit Sub
-            Trim(Nom)
+            Nom = Trim(Nom)
         Catch ex As Exception
         End Try
         Try
             nodos = xDoc.SelectSingleNode("usuarios")
             For Each sn In nodos.ChildNodes
                 ssnn = sn.SelectSingleNode("nombre")
-                ' The match on nombre is exact and case-sensitive. If a user entry has no nombre
-                ' child, the loop throws before a match, usuari stays Nothing, and every later
-                ' block fails quietly.
-                If ssnn.InnerText = Nom Then
+                ' The match on nombre is exact and case-sensitive. A user entry with no nombre
+                ' child is skipped.
+                If ssnn IsNot Nothing AndAlso ssnn.InnerText = Nom Then
                     usuari = sn
                     Exit For
                 End If
@@ -123,6 +122,7 @@ Partial Module modXML
             Else
                 FontEditorApuntes = New Drawing.Font(Fam, CSng(Sz), Drawing.FontStyle.Regular)
             End If
+            If CInt(Bo) = 1 Then FontEditorApuntes = New Drawing.Font(FontEditorApuntes, FontEditorApuntes.Style Or Drawing.FontStyle.Bold)
         Catch ex As Exception
         End Try
         '
@@ -175,6 +175,7 @@ Partial Module modXML
             Else
                 FontEditorApuntesACC = New Drawing.Font(Fam, CSng(Sz), Drawing.FontStyle.Regular)
             End If
+            If CInt(Bo) = 1 Then FontEditorApuntesACC = New Drawing.Font(FontEditorApuntesACC, FontEditorApuntesACC.Style Or Drawing.FontStyle.Bold)
         Catch ex As Exception
         End Try
         '
@@ -289,7 +290,7 @@ Partial Module modXML
         Catch ex As Exception
         End Try
         Try
-            Trim(Nom)
+            Nom = Trim(Nom)
             ' The backup is saved before any change, so it holds the file exactly as loaded.
             xDoc.Save(modMain.ArxiuXML_BackUp)
         Catch ex As Exception
@@ -395,6 +396,7 @@ Partial Module modXML
                 ' as they are.
                 xDoc.Save(ArxiuXML)
             Catch ex As Exception
+                MsgBox(ex.Message)
             End Try
 
         Catch ex As Exception
@@ -427,7 +429,7 @@ Partial Module modXML
         End Try
         Try
             If Not CargaXML() Then Exit Sub
-            Trim(Nom)
+            Nom = Trim(Nom)
         Catch ex As Exception
             ' Zeroed again here, so a load that throws also leaves zeros.
             For Ss As Integer = 1 To NumProblemes
@@ -527,7 +529,7 @@ Partial Module modXML
         DT = ""
         Bkup = ""
         Try
-            Trim(Nom)
+            Nom = Trim(Nom)
             DT = modMain.ArxiuXML
             Bkup = modMain.ArxiuXML_BackUp
             ' With VersionUsers = 0 each user has a separate file, found by matching Nom in
@@ -599,12 +601,15 @@ Partial Module modXML
             M2 = M2 & "<usuario app=" & Chr(34) & "fis02es" & Chr(34) & " " & "version=" & Chr(34) & SetUsersVesion() & Chr(34) & ">" & M1 & "</usuario>"
             M2 = M2 & "</exportuser>"
         Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
         End Try
         Try
             ' False means overwrite rather than append.
-            Dim SF2 As System.IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(Ruta, False)
-            SF2.WriteLine(M2)
-            SF2.Close()
+            Using SF2 As System.IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(Ruta, False)
+                SF2.WriteLine(M2)
+                SF2.Close()
+            End Using
             MsgBox(My.Resources.Texte144, MsgBoxStyle.Information, My.Resources.Texte143)
         Catch ex As Exception
             ' Write failures such as a bad path or a locked file are shown to the user with the
