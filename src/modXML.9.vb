@@ -371,7 +371,7 @@ Partial Module modXML
                     ' instead.
                     HTML_UserArxius_i += nodeLI_i
                     'Replace
-                    HTML_UserArxius_i = Replace(HTML_UserArxius_i, "cdALINK", "NumArx" & CStr(i) & CStr(k + 1))
+                    HTML_UserArxius_i = Replace(HTML_UserArxius_i, "cdALINK", "NumArx" & CStr(i) & CStr(1))
                     HTML_UserArxius_i = Replace(HTML_UserArxius_i, "cdNumArx", "-")
                     HTML_UserArxius_i = Replace(HTML_UserArxius_i, "cdNomArx", "-")
                     HTML_UserArxius_i = Replace(HTML_UserArxius_i, "cdSize", "-")
@@ -444,7 +444,7 @@ Partial Module modXML
     ''' name and styles. Each stage shows its own error and the next stage still runs.
     ''' </summary>
     Private Sub UserGuest_EMERGENCY_v2()
-        Dim sw As StreamWriter
+        Dim sw As StreamWriter = Nothing
         Dim back_code As String
 
         ' With the old user format the guest file path is forced. Otherwise the current ArxiuXML
@@ -485,6 +485,7 @@ Partial Module modXML
             sw.WriteLine(back_code)
             sw.Close()
         Catch ex2 As Exception
+            If sw IsNot Nothing Then sw.Close()
             MsgBox(ex2.Message)
         End Try
 
@@ -571,7 +572,7 @@ Partial Module modXML
         End Try
 
         Try
-            Trim(Nom)
+            Nom = Trim(Nom)
             ' The backup is saved before any change, so it holds the file as loaded.
             xDoc.Save(ArxiuXML_BackUp)
         Catch ex As Exception
