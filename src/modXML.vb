@@ -61,7 +61,7 @@ Partial Module modXML
 
     Public Sub UserGuest_EMERGENCY()
 
-        Dim xTextWriter As StreamWriter
+        Dim xTextWriter As StreamWriter = Nothing
         Dim XML As String
 
         ' With VersionUsers 0 each user has a separate file.
@@ -107,6 +107,7 @@ Partial Module modXML
             xTextWriter.WriteLine(XML)
             xTextWriter.Close()
         Catch ex As System.Exception
+            If xTextWriter IsNot Nothing Then xTextWriter.Close()
             MsgBox(ex.Message)
         End Try
 
@@ -335,12 +336,17 @@ Partial Module modXML
 
             For i = 0 To NumUsers - 1
 
-                ' If no file matches the saved path, UserActual keeps its previous value.
+                ' If no file matches the saved path, UserActual keeps its previous value, or falls
+                ' back to 1 when that value lies beyond the new list.
                 If ArxiuXML = DirectoriUsers & MatUsuariosFile(i) Then
                     UserActual = i + 1
                 End If
 
             Next
+
+            If UserActual > NumUsers Then
+                UserActual = 1
+            End If
 
             ' change 4/12/08
 
@@ -462,7 +468,7 @@ Partial Module modXML
         End Try
 
         Try
-            Trim(Nom)
+            Nom = Trim(Nom)
 
             ' Salva el archivo en disco antes
             xDoc.Save(ArxiuXML_BackUp)
@@ -573,7 +579,7 @@ Partial Module modXML
             End If
 
         Catch ex As System.Exception
-
+            MessageBox.Show(ex.Message, ex.Source, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -600,7 +606,7 @@ Partial Module modXML
         End Try
 
         Try
-            Trim(Nom)
+            Nom = Trim(Nom)
 
             ' Salva el archivo en disco antes
             xDoc.Save(ArxiuXML_BackUp)
@@ -733,7 +739,7 @@ Partial Module modXML
         End Try
 
         Try
-            Trim(Nom)
+            Nom = Trim(Nom)
 
             ' Salva el archivo en disco antes
             xDoc.Save(ArxiuXML_BackUp)
