@@ -61,6 +61,7 @@ Partial Module modXML
         Dim nodeamunt As XmlNode = Nothing, nodecap As XmlNode = Nothing
         Dim nodetrobat As XmlNode = Nothing
         Dim i As Integer
+        Dim descartat As Boolean
         attr = Nothing
 
         Try
@@ -76,7 +77,7 @@ Partial Module modXML
 
             If Not CargaXML() Then Exit Sub
 
-            Trim(Nom)
+            Nom = Trim(Nom)
             'preparem els nodes per treballar en ells
 
         Catch ex As Exception
@@ -149,9 +150,10 @@ Partial Module modXML
 
                     NumProblemasAdd = NumProblemasAdd + 1
 
-                    ' The array grows by one per problem node, so index NumProblemasAdd - 1 is
-                    ' always the newest slot. Preserve keeps the entries already filled in.
-                    ReDim Preserve ProblemasAdd(NumProblemasAdd - 1)
+                    ' The array grows to hold slot i for the current problem node. Preserve keeps
+                    ' the entries already filled in.
+                    ReDim Preserve ProblemasAdd(i)
+                    descartat = False
 
                     xNode = xNodeList.Item(i)
 
@@ -409,11 +411,11 @@ Partial Module modXML
 
 
                     ' An exercise is dropped when its question or title is empty, or when it is of
-                    ' typeq 3 and has no inputanswer. The count goes down by one and the array is
-                    ' shrunk to match, so NumProblemasAdd stays the number of kept entries.
+                    ' typeq 3 and has no inputanswer. The count goes down by one, so
+                    ' NumProblemasAdd stays the number of kept entries.
                     If ProblemasAdd(i).question = "" Or ProblemasAdd(i).title = "" Or (ProblemasAdd(i).typeq = 3 And ProblemasAdd(i).inputanswer = "") Then
                         NumProblemasAdd = NumProblemasAdd - 1
-                        ReDim Preserve ProblemasAdd(NumProblemasAdd - 1)
+                        descartat = True
                     End If
 
                     Try
@@ -443,8 +445,11 @@ Partial Module modXML
 
                     End Try
 
+                    If Not descartat Then ProblemasAdd(NumProblemasAdd - 1) = ProblemasAdd(i)
 
                 Next
+
+                ReDim Preserve ProblemasAdd(NumProblemasAdd - 1)
 
             Else
 
@@ -565,7 +570,7 @@ Partial Module modXML
 
         Try
 
-            Trim(Nom)
+            Nom = Trim(Nom)
             'preparem els nodes per treballar en ells
 
             xmlnodeUsers = xDoc.SelectSingleNode("usuarios")
@@ -670,7 +675,7 @@ Partial Module modXML
 
         Try
 
-            Trim(Nom)
+            Nom = Trim(Nom)
             'preparem els nodes per treballar en ells
 
             xmlnodeUsers = xDoc.SelectSingleNode("usuarios")
@@ -755,7 +760,7 @@ Partial Module modXML
 
         Try
 
-            Trim(Nom)
+            Nom = Trim(Nom)
             'preparem els nodes per treballar en ells
 
             xmlnodeUsers = xDoc.SelectSingleNode("usuarios")
