@@ -200,11 +200,45 @@ Public Class ChatTests
                 Assert.Equal("SERVREQINFO|Ana", ana.Espera("SERVREQINFO"))
                 ana.Envia("RETSERVREQINFO|<b>Nombre:</b> Ana<br>IP 127.0.0.1")
                 Assert.True(Espera(Function() Chat().Contains("<b>Nombre:</b> Ana<br>IP 127.0.0.1")))
+                UI(Sub()
+                       Ventana.lstUsers.ClearSelected()
+                       Ventana.lstUsers.SetSelected(Ventana.lstUsers.Items.IndexOf("Ana"), True)
+                       Ventana.lstUsers.SetSelected(Ventana.lstUsers.Items.IndexOf("Berta"), True)
+                       Ventana.InformaciónToolStripMenuItem1.PerformClick()
+                   End Sub)
+                Assert.Equal("SERVREQINFO|Ana", ana.Espera("SERVREQINFO", 3))
+                Assert.Equal("SERVREQINFO|Berta", berta.Espera("SERVREQINFO", 3))
 
                 ana.Envia("REQUESTUSERS")
                 Assert.Equal(2, ana.Espera("LISTUSERS").Split("|"c).Length - 1)
             End Using
         Finally
+            Atura()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ConContrasenaIncorrectaElAlumnoSoloRecibeBADPASS()
+        Dim port As Integer = IniciaTutor()
+        Try
+            UI(Sub()
+                   ConfirmarEntrades = 1 : UsePassServer = 1 : txtPassServer = "clave"
+               End Sub)
+            Using ana As Extrem = Extrem.Connecta(port)
+                Dim client As Reflection.FieldInfo = GetType(frmMain).GetField("client", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                UI(Sub()
+                       client.SetValue(Ventana, ana.C) : NETUserName = "Ana" : NETUserPass = "mala"
+                       Ventana.AttemptLogin()
+                       client.SetValue(Ventana, Nothing) : NETUserName = "Tutor" : NETUserPass = ""
+                   End Sub)
+                Assert.Equal("BADPASS", ana.Espera("BADPASS"))
+                Assert.Null(ana.Espera("SERVREFUSE", 2))
+                Assert.Empty(Usuaris())
+            End Using
+        Finally
+            UI(Sub()
+                   ConfirmarEntrades = 0 : UsePassServer = 0 : txtPassServer = ""
+               End Sub)
             Atura()
         End Try
     End Sub
@@ -391,6 +425,38 @@ Public Class ChatTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub LaTablaDeResultadosOrdenaLasNotasComoNumeros()
+        Dim port As Integer = IniciaTutor()
+        Try
+            Using ana As Extrem = Entra(port, "Ana"), berta As Extrem = Entra(port, "Berta")
+                UI(Sub() Ventana.NuevoExamenToolStripMenuItem.PerformClick(),
+                   Sub(f)
+                       Dim x As frmExamen = CType(f, frmExamen)
+                       x.ComboNumProb.SelectedIndex = 1
+                       x.btnAceptar.PerformClick()
+                   End Sub)
+                Dim id As String = CStr(IdExamenCHAT)
+                ana.Envia("YESEXAMEN|" & id & "|Ana|127.0.0.1")
+                berta.Envia("YESEXAMEN|" & id & "|Berta|127.0.0.1")
+                Assert.True(Espera(Function() NumUsersExamenCHAT = 2))
+                Navega("http://www.valdavio_iniciarexamenchat_valdavio.www/")
+                Assert.StartsWith("INIEXAMEN|" & id & "|", berta.Espera("INIEXAMEN"))
+
+                ana.Envia("NOTAEX|" & id & "|1|125|2|7" & SepDecimal & "50|3|4")
+                berta.Envia("NOTAEX|" & id & "|1|200|2|10" & SepDecimal & "00|5|5")
+                Assert.True(Espera(Function() ResultsEXCHAT(1).Entregat = "Y" AndAlso ResultsEXCHAT(2).Entregat = "Y"))
+                Dim taula As String = Chat().Substring(Chat().LastIndexOf("<table"))
+                Assert.Contains(">Berta<", taula)
+                Assert.True(taula.IndexOf(">Berta<") < taula.IndexOf(">Ana<"))
+
+                UI(Sub() Ventana.FinDelExamenCHATToolStripMenuItem.PerformClick())
+            End Using
+        Finally
+            Atura()
+        End Try
+    End Sub
+
     ''' <summary>Plays the browser's part: a click on a link of the chat page.</summary>
     Private Shared Sub Navega(ByVal url As String)
         UI(Sub() Crida(Ventana, "WebChat_Navigating", Ventana.WebChat, New WebBrowserNavigatingEventArgs(New Uri(url), "")))
@@ -431,6 +497,14 @@ Public Class ChatTests
                 Assert.EndsWith("|hola Pau", tutor.Espera("CHAT|"))
                 UI(Sub() Ventana.EnviarMensajeToolStripMenuItem.PerformClick(), AddressOf Respon)
                 Assert.EndsWith("|hola Berta", tutor.Espera("CHATTOSERVER|"))
+                UI(Sub()
+                       Ventana.lstUsers.ClearSelected()
+                       Ventana.lstUsers.SetSelected(0, True)
+                       Ventana.lstUsers.SetSelected(1, True)
+                       Ventana.MensajePrivadoToolStripMenuItem.PerformClick()
+                   End Sub, AddressOf Respon)
+                Assert.EndsWith("|hola Berta", tutor.Espera("CHATTO|Pau|"))
+                Assert.Contains(Global.SelveRen.My.Resources.Chat53 & "Pau<", Chat())
 
                 tutor.Envia("INIEXAMEN|77|2|0|1|3|1|1|7|2" & vbCrLf & "USRINITEX|Profe|77", vbCrLf)
                 Assert.Equal("INITEX|Eva|77", tutor.Espera("INITEX"))
