@@ -53,6 +53,46 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub AlCargarElUsuarioElHistorialConservaLaPaginaActual()
+        Dim f = Inicia()
+        Dim url As String = "http://www.garvatia.com/cursos"
+        UI(Sub()
+               Enlace(f, "http://www.valdavio_linkintern_valdavio.com/7")
+               f.Carga_Valors_Usuari(UserActual)
+               f.ToolStripButtonIndice.PerformClick()
+               f.ToolStripButtonBack.PerformClick()
+           End Sub)
+        Assert.Equal(7, IndexPagAct)
+        UI(Sub()
+               Enlace(f, url)
+               f.Carga_Valors_Usuari(UserActual)
+           End Sub)
+        Assert.Equal({10, 1, 1}, {MatHistorial(1).TipusPag, IndexPagHis, NumPagHis})
+        Assert.Equal(url, MatHistorial(1).sURL)
+    End Sub
+
+    <Fact>
+    Public Sub LosEnlacesCanceladosNoMuestranLaCarga()
+        Dim f = Inicia()
+        Dim n As Integer = STATNumExamenes
+        Dim h As Integer = IndexPagHis
+        UI(Sub() f.ToolStripStatusLabel1.Text = "")
+        Assert.True(UI(Function() Enlace(f, "https://www.example.org/")).Cancel)
+        Assert.Equal(h, IndexPagHis)
+        Assert.Equal("", f.ToolStripStatusLabel1.Text)
+        Try
+            STATNumExamenes = Math.Max(n, 1)
+            UI(Sub() Enlace(f, "http://www.valdavio_delexamen_valdavio.com/1"),
+               Sub(d) d.Controls.OfType(Of Button)().First(Function(b) b.Text = "No").PerformClick())
+        Finally
+            STATNumExamenes = n
+        End Try
+        Assert.Contains(Global.SelveRen.My.Resources.Texte252, Dialogs.Last())
+        Dialogs.Clear()
+        Assert.Equal("", f.ToolStripStatusLabel1.Text)
+    End Sub
+
+    <Fact>
     Public Sub VersionParaImprimirSeAlternaYRecargaLaPagina()
         Dim f = Inicia()
         UI(Sub() f.InicioToolStripMenuItem1.PerformClick())
