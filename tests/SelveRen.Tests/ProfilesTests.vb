@@ -174,6 +174,21 @@ Public Class ProfilesTests
     End Sub
 
     <Fact>
+    Public Sub UnPerfilSeRenombraCambiandoSoloMayusculas()
+        Dim vist As String = ""
+        UI(Sub() Nou_Usuari_v0("dora"))
+        UI(Sub() Llegeix_Usuaris())
+        Entrades = New Queue(Of String)({"Dora"})
+        Usuaris(Sub(u)
+                    u.listUsers.SelectedItem = "dora" : u.btnCambiarNombre.PerformClick()
+                    vist = Llista(u)
+                End Sub)
+        Assert.Contains("Dora", vist.Split(","c))
+        Assert.DoesNotContain("dora", vist.Split(","c))
+        Assert.DoesNotContain(Dialogs.Skip(DialegsAbans), Function(d) d.Contains(Global.SelveRen.My.Resources.Texte68))
+    End Sub
+
+    <Fact>
     Public Sub UnPerfilSeImportaDesdeUnaURLLocal()
         Dim port As Integer = PortLliure()
         Dim http As New HttpListener
