@@ -125,6 +125,65 @@ Public Class ExamTests
     End Sub
 
     <Fact>
+    Public Sub UnProblemaSueltoSinTocarLaListaEsElPrimeroQueLaListaOfrece()
+        Reinicia()
+        UI(Sub() SelContentProb(1) = 1)
+        NouExamen(Sub(f)
+                      Assert.Equal(R.Texte07 & " 2", f.ComboProblemaX.Text)
+                      f.RadioButton2.Checked = True
+                  End Sub)
+        ExamenEnMarcha(1)
+        Assert.Equal(2, Problemas(1).SubTipoProb)
+        Reinicia()
+    End Sub
+
+    <Fact>
+    Public Sub ElProblema9NoOfreceComoFalsoElAnguloComplementario()
+        Reinicia()
+        Dim fallos As New List(Of String)
+        UI(Sub()
+               For k As Integer = 1 To 300
+                   NumProbTotal = 1
+                   Prepara_Examen(9)
+                   Dim p As tProblema = Problemas(1)
+                   Dim complementario As String = Format(90 - p.SolucionNum, "#") & p.Unitats
+                   If {p.sTestA, p.sTestB, p.sTestC, p.sTestD}.Contains(complementario) Then fallos.Add(p.Solucion & " / " & complementario)
+               Next
+           End Sub)
+        Assert.Empty(fallos)
+        Reinicia()
+    End Sub
+
+    <Fact>
+    Public Sub ConSoloBotonesDeOpcionSinResponderNoQuedanMarcadoresAlSalirNiEnElInforme()
+        Reinicia()
+        Try
+            NouExamen(Sub(f)
+                          f.ComboNumProb.SelectedIndex = 1
+                          f.CheckTipoSol1.Checked = True
+                          f.CheckTipoSol3.Checked = True
+                      End Sub)
+            ExamenEnMarcha(2)
+            Assert.All(Problemas.Skip(1), Sub(p) Assert.Equal(1, p.TipoTest))
+            Fes(Sub() Ventana.InicioToolStripMenuItem1.PerformClick(), Nothing)
+            Assert.Empty(Marcadors.Matches(TextExamenEnCurso))
+            Assert.DoesNotContain("checked", TextExamenEnCurso)
+
+            Fes(Sub() Ventana.IrAlExamenToolStripMenuItem.PerformClick(), Nothing)
+            Entrega()
+            Dim informe As String = UI(Function() Ventana.ctrlText.Text)
+            Assert.Empty(Marcadors.Matches(informe))
+            Assert.Equal(8, Regex.Matches(informe, "' disabled>").Count)
+        Finally
+            UI(Sub()
+                   SolucionsSenseQuadredeText = 0
+                   SolucionsSenseLlistaDesplegable = 0
+               End Sub)
+            Reinicia()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub UnTipoDeProblemaSinGeneradorDaError01YNoEmpiezaElExamen()
         Reinicia()
         Dim html As String = "x"
