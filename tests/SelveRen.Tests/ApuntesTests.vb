@@ -444,4 +444,66 @@ Public Class ApuntesTests
         Assert.Equal({"9 24 ", "9 24 150%", "2 24 ", "2 24 120%"}, vistos)
     End Sub
 
+    ' ---------- notes data kept in the profile ----------
+
+    ''' <summary>A note whose text holds "]]>" (plain code in a note) is saved whole.</summary>
+    <Fact>
+    Public Sub NotaConCorchetesDeCierreSeGuardaEntera()
+        Inicia()
+        Tanca()
+        Dim texto As String = "<p>Si v[i[0]]>0 el cuerpo sube.</p>"
+        UI(Sub()
+               IndexPagAct = 5 : ApuntesDefaultUser = 1
+               Ventana.IntroducirApunteToolStripMenuItem1.PerformClick()
+           End Sub, Amb(Of frmApuntes)(Sub(ap)
+                                           ap.txtCodi.Text = texto
+                                           ap.btnAceptar.PerformClick()
+                                       End Sub))
+        Assert.Equal(texto, Mostrar_Apunte(Usuari, 5))
+        UI(Sub() Borrar_Apunte(Usuari, 5))
+    End Sub
+
+    ''' <summary>A stored problem without a title is left out, and the problems after it still load.</summary>
+    <Fact>
+    Public Sub ProblemasSuplementarios_UnoSinTituloNoOcultaLosSiguientes()
+        Inicia()
+        Dim err As Integer
+        UI(Sub() Llegir_Problemes_Usuari(Usuari))
+        Dim n As Integer = NumProblemasAdd
+        UI(Sub()
+               PROBSUPLE_Crear(Usuari, "900001", "<question>¿Altura?</question><answerA>1</answerA>", err)
+               PROBSUPLE_Crear(Usuari, "900002", "<title>Caída</title><question>¿Tiempo?</question><answerA>2</answerA>", err)
+               PROBSUPLE_Crear(Usuari, "900003", "<title>Choque</title><question>¿Velocidad?</question><answerA>3</answerA>", err)
+               Llegir_Problemes_Usuari(Usuari)
+           End Sub)
+        Assert.Equal(n + 2, NumProblemasAdd)
+        Assert.Equal({"Caída", "Choque"}, {ProblemasAdd(n).title, ProblemasAdd(n + 1).title})
+        Assert.Equal("900003", ProblemasAdd(n + 1).Id)
+        UI(Sub()
+               For Each id As String In {"900001", "900002", "900003"}
+                   PROBSUPLE_Eliminar(Usuari, id, err)
+               Next
+           End Sub)
+    End Sub
+
+    ''' <summary>A bold editor font chosen in the notes editor comes back bold when the profile is read again.</summary>
+    <Fact>
+    Public Sub FuenteNegritaDelEditorSeConservaEnElPerfil()
+        Inicia()
+        Dim antes As Drawing.Font = FontEditorApuntes
+        UI(Sub()
+               FontEditorApuntes = New Drawing.Font("Arial", 14, Drawing.FontStyle.Bold Or Drawing.FontStyle.Italic)
+               Agregar_OpcionesEditorApuntes(Usuari)
+               FontEditorApuntes = New Drawing.Font("Arial", 12, Drawing.FontStyle.Regular)
+               LlegirOpcionesEditorApuntes(Usuari)
+           End Sub)
+        Assert.True(FontEditorApuntes.Bold)
+        Assert.True(FontEditorApuntes.Italic)
+        Assert.Equal(14.0F, FontEditorApuntes.Size)
+        UI(Sub()
+               FontEditorApuntes = antes
+               Agregar_OpcionesEditorApuntes(Usuari)
+           End Sub)
+    End Sub
+
 End Class
