@@ -506,4 +506,86 @@ Public Class ApuntesTests
            End Sub)
     End Sub
 
+    ' ---------- wrapped text, tag colouring, preview browser, CSS lists, clipboard, colours ----------
+
+    <Fact>
+    Public Sub EnvolverSeleccion_EjemploYRelieveSeleccionanElTexto()
+        Inicia()
+        Dim a As frmApuntes = Editor()
+        Assert.Equal("a<samp>b</samp>c", Edita("abc", 1, 1, Sub(x) x.EjemploToolStripMenuItem.PerformClick()))
+        Assert.Equal("b", UI(Function() a.txtCodi.SelectedText))
+        Assert.EndsWith("();'>bc</span>", Edita("abc", 1, 2, Sub(x) x.RelieveToolStripMenuItem1.PerformClick()))
+        Assert.Equal("bc", UI(Function() a.txtCodi.SelectedText))
+    End Sub
+
+    <Fact>
+    Public Sub ColorearTags_ComillaAbiertaAlFinalNoDaError()
+        Inicia()
+        Dim antes As Integer = ColorearTAGs
+        ColorearTAGs = 1
+        Try
+            Edita("<p>Hola <a href='", 0, 0, Sub(x) x.ColoreaLosTAGsToolStripMenuItem.PerformClick())
+        Finally
+            ColorearTAGs = antes
+        End Try
+        Assert.DoesNotContain(Dialogs, Function(d) d.Contains("Error Color TAG"))
+    End Sub
+
+    <Fact>
+    Public Sub VistaPrevia_RehacerNavegadorNoLosAcumula()
+        Inicia()
+        Dim a As frmApuntes = Editor()
+        Dim primer As classWebFlashError = UI(Function() a.webCodi)
+        UI(Sub()
+               a.btnRefresh.PerformClick()
+               a.btnRefresh.PerformClick()
+           End Sub)
+        Assert.Empty(UI(Function() a.Controls.OfType(Of classWebFlashError)().ToArray()))
+        Assert.Equal({a.webCodi}, UI(Function() a.SplitContainer1.Panel2.Controls.OfType(Of classWebFlashError)().ToArray()))
+        Assert.Same(a.ContextMenuStrip2, UI(Function() a.webCodi.ContextMenuStrip))
+        Assert.True(primer Is a.webCodi OrElse primer.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub ListasCSS_ValoresSuperYXHigh()
+        Inicia()
+        Assert.Equal("super", Edita("", 0, 0, Sub(x)
+                                                  x.M2TextCSS.SelectedItem = "  super *"
+                                                  Crida(x, "M2TextCSS_Click", x.M2TextCSS, EventArgs.Empty)
+                                              End Sub))
+        Assert.Equal("x-high", Edita("", 0, 0, Sub(x)
+                                                   x.M2SpeechCSS.SelectedItem = "  x-high *"
+                                                   Crida(x, "M2SpeechCSS_Click", x.M2SpeechCSS, EventArgs.Empty)
+                                               End Sub))
+    End Sub
+
+    <Fact>
+    Public Sub PortapapelesHTML_LlevaCabeceraConPosiciones()
+        Inicia()
+        Dim html As String = Nothing
+        Edita("<b>Hola</b>", 0, 11, Sub(x)
+                                         x.HTMLToolStripMenuItem.PerformClick()
+                                         html = CStr(Clipboard.GetData(DataFormats.Html))
+                                     End Sub)
+        Assert.StartsWith("Version:", html)
+        Dim pos = Function(clau As String) CInt(Text.RegularExpressions.Regex.Match(html, clau & ":(\d+)").Groups(1).Value)
+        Assert.Equal("<b>Hola</b>", html.Substring(pos("StartFragment"), pos("EndFragment") - pos("StartFragment")))
+        Assert.Equal(html.Length, pos("EndHTML"))
+    End Sub
+
+    <Fact>
+    Public Sub VersionAccesible_TextoBlancoSobreFondoNegro()
+        Inicia()
+        Tanca()
+        Dim antes As Drawing.Color = ColorFontEditorACC
+        Dim accesible As Integer = VersioAccesible
+        VersioAccesible = 1 : ColorFontEditorACC = Drawing.Color.White
+        Try
+            Assert.Equal(Drawing.Color.Black, UI(Function() Editor().txtCodi.BackColor))
+        Finally
+            Tanca()
+            VersioAccesible = accesible : ColorFontEditorACC = antes
+        End Try
+    End Sub
+
 End Class
