@@ -588,4 +588,170 @@ Public Class ApuntesTests
         End Try
     End Sub
 
+    ' ---------- replace: accented words and the match-case box, a selection that does not match, adjacent matches ----------
+
+    <Fact>
+    Public Sub Reemplazar_AcentosMayusculasYSeleccionQueNoCoincide()
+        Inicia()
+        Dim a As frmApuntes = Editor()
+        Edita("la aceleración y" & vbLf & "La aceleración", 0, 0, Sub(x) x.ReemplazarToolStripMenuItem.PerformClick())
+        Dim r As frmReemplaza = UI(Function() Application.OpenForms.OfType(Of frmReemplaza)().Last())
+        Dim todo = Sub(buscar As String, nuevo As String, mayMin As Boolean)
+                       UI(Sub()
+                              r.txtTexto.Text = buscar : r.txTextoNuevo.Text = nuevo : r.chkMayMin.Checked = mayMin
+                              r.btnReemplazarTodo.PerformClick()
+                          End Sub)
+                   End Sub
+        todo("aceleración", "a", False)
+        Assert.Equal("la a y" & vbLf & "La a", UI(Function() a.txtCodi.Text).TrimEnd(ChrW(10)))
+        todo("la", "el", True)
+        Assert.Equal("el a y" & vbLf & "La a", UI(Function() a.txtCodi.Text).TrimEnd(ChrW(10)))
+        todo("la", "el", False)
+        Assert.Equal("el a y" & vbLf & "el a", UI(Function() a.txtCodi.Text).TrimEnd(ChrW(10)))
+        UI(Sub()
+               a.txtCodi.Text = "uno aa"
+               a.txtCodi.Select(0, 3)
+               r.txtTexto.Text = "a" : r.txTextoNuevo.Text = "b" : r.chkMayMin.Checked = False
+               r.btnReemplazar.PerformClick()
+           End Sub)
+        Assert.Equal("uno aa", UI(Function() a.txtCodi.Text).TrimEnd(ChrW(10)))
+        Assert.Equal(4, UI(Function() a.txtCodi.SelectionStart))
+        UI(Sub() r.btnReemplazar.PerformClick())
+        Assert.Equal("uno ba", UI(Function() a.txtCodi.Text).TrimEnd(ChrW(10)))
+        Assert.Equal(New Integer() {5, 1}, UI(Function() New Integer() {a.txtCodi.SelectionStart, a.txtCodi.SelectionLength}))
+        UI(Sub()
+               a.txtCodi.Select(5, 0)
+               r.btnBuscarSig.PerformClick()
+               r.Close()
+           End Sub)
+        Assert.Equal(New Integer() {5, 1}, UI(Function() New Integer() {a.txtCodi.SelectionStart, a.txtCodi.SelectionLength}))
+    End Sub
+
+    ' ---------- the style editor: a load that fails does not overwrite the saved style ----------
+
+    <Fact>
+    Public Sub EditorDeEstilos_CargaFallida_NoSobrescribeElEstiloGuardado()
+        Inicia()
+        Tanca()
+        Dim act As String = (DirectoriData & "estilos\actteoria.est").Replace("\", "/")
+        Dim fondo As String = (DirectoriFondos & "fondo60.jpg").Replace("\", "/")
+        Dim sortir = Sub(f As Form)
+                         f.BeginInvoke(New MethodInvoker(Sub()
+                                                             If TypeOf f Is frmEditorEstilosCSS Then
+                                                                 Dim d = CType(f, frmEditorEstilosCSS)
+                                                                 d.cTextZoomCaja.Text = "150%"
+                                                                 d.cmdSortir.PerformClick()
+                                                             Else
+                                                                 f.AcceptButton.PerformClick()
+                                                             End If
+                                                         End Sub))
+                     End Sub
+        UI(Sub() Ventana.ToolStripMenuItem4.PerformClick(), sortir)
+        Dim guardat As String = File.ReadAllText(act)
+        Assert.Contains("150%", guardat)
+        Dim imatge As Byte() = File.ReadAllBytes(fondo)
+        Try
+            File.WriteAllBytes(fondo, New Byte() {})
+            UI(Sub() Ventana.ToolStripMenuItem4.PerformClick(),
+               Sub(f)
+                   If TypeOf f Is frmEditorEstilosCSS Then
+                       Dim sal As MethodInvoker = Sub() CType(f, frmEditorEstilosCSS).cmdSortir.PerformClick()
+                       f.BeginInvoke(New MethodInvoker(Sub()
+                                                           If Application.OpenForms.OfType(Of Form)().Any(Function(x) x IsNot f AndAlso x.Visible AndAlso x.Modal) Then
+                                                               AddHandler f.Shown, Sub() f.BeginInvoke(sal)
+                                                           Else
+                                                               sal()
+                                                           End If
+                                                       End Sub))
+                   Else
+                       Accepta(f)
+                   End If
+               End Sub)
+        Finally
+            File.WriteAllBytes(fondo, imatge)
+        End Try
+        Assert.Equal(guardat, File.ReadAllText(act))
+    End Sub
+
+    ' ---------- the style editor: a filter list of several effects ----------
+
+    <Fact>
+    Public Sub EditorDeEstilos_VariosEfectosEnUnSoloFilter()
+        Inicia()
+        Dim t = Edita("e", 0, 1, Sub(a) a.EstiloCSSToolStripMenuItem1.PerformClick(),
+                      Amb(Of frmEditorEstilosCSS)(Sub(d)
+                                                      d.listEfectos.SetItemChecked(0, True)
+                                                      d.listEfectos.SetItemChecked(5, True)
+                                                      d.cmdSortir.PerformClick()
+                                                  End Sub))
+        Assert.Contains("filter: progid:DXImageTransform.Microsoft.BasicImage(mirror=1)  progid:DXImageTransform.Microsoft.BasicImage(grayscale=1); }", t)
+    End Sub
+
+    ' ---------- a user file shown in its window: a double-click changes the layout, a click closes it ----------
+
+    <Fact>
+    Public Sub VerArchivoDelUsuario_DobleClicCambiaElAjusteYClicCierra()
+        Inicia()
+        Dim ruta As String = Png(DirectoriTemp, "ver.png")
+        Dim a As frmApuntes = Editor()
+        Edita("", 0, 0, Sub(x) x.AñadirUnArchivoAEsteUsuarioToolStripMenuItem1.PerformClick(),
+              Amb(Of frmInsertarIMG)(Sub(d)
+                                         d.Button1.PerformClick()
+                                         d.btnOK.PerformClick()
+                                     End Sub, ruta))
+        Dim num As Integer = Array.IndexOf(NomsInsertARX, "ver.png") + 1
+        Dim vista As String = Nothing
+        UI(Sub() Crida(a, "webCodi_Navigating", a.webCodi, New WebBrowserNavigatingEventArgs(New Uri("http://www.jcm_mostrararx" & num & "_jcm.com/"), "")),
+           Amb(Of frmShowIMGUser)(Sub(v)
+                                      Dim inicial As ImageLayout = v.pictIMG.BackgroundImageLayout
+                                      Crida(v, "pictIMG_Click", v.pictIMG, EventArgs.Empty)
+                                      Crida(v, "pictIMG_DoubleClick", v.pictIMG, EventArgs.Empty)
+                                      Dim espera As New Windows.Forms.Timer With {.Interval = SystemInformation.DoubleClickTime + 300}
+                                      AddHandler espera.Tick, Sub()
+                                                                  espera.Stop()
+                                                                  vista = v.Visible & " " & (v.pictIMG.BackgroundImageLayout <> inicial)
+                                                                  Crida(v, "pictIMG_Click", v.pictIMG, EventArgs.Empty)
+                                                              End Sub
+                                      espera.Start()
+                                  End Sub))
+        Assert.Equal("True True", vista)
+        Assert.Empty(Application.OpenForms.OfType(Of frmShowIMGUser)())
+    End Sub
+
+    ' ---------- insert image: a file that is not an image does not keep the previous image's size ----------
+
+    <Fact>
+    Public Sub InsertarImagen_ArchivoQueNoEsImagenNoHeredaElTamano()
+        Inicia()
+        Dim ruta As String = Png(DirectoriTemp, "antes.png")
+        Dim roto As String = (DirectoriTemp & "roto.png").Replace("\", "/")
+        File.WriteAllText(roto, "no es una imagen")
+        Dim t = Edita("", 0, 0, Sub(a) a.ImageToolStripMenuItem.PerformClick(),
+                      Sub(f)
+                          If TypeOf f Is frmInsertarIMG Then
+                              f.BeginInvoke(New MethodInvoker(Sub()
+                                                                  Dim d = CType(f, frmInsertarIMG)
+                                                                  d.Button1.PerformClick()
+                                                                  d.Button1.PerformClick()
+                                                                  d.btnOK.PerformClick()
+                                                              End Sub))
+                          Else
+                              Accepta(f, ruta)
+                              Dim torna As EventHandler = Nothing
+                              torna = Sub()
+                                          If Not f.Visible Then Exit Sub
+                                          RemoveHandler f.VisibleChanged, torna
+                                          Dim espera As New Windows.Forms.Timer With {.Interval = 300}
+                                          AddHandler espera.Tick, Sub()
+                                                                      espera.Stop()
+                                                                      Accepta(f, roto)
+                                                                  End Sub
+                                          espera.Start()
+                                      End Sub
+                              AddHandler f.VisibleChanged, torna
+                          End If
+                      End Sub)
+        Assert.StartsWith("<img src=""" & roto & """ alt=", t)
+    End Sub
+
 End Class
