@@ -292,6 +292,23 @@ Public Class ApuntesTests
         Dim nav = Sub(url As String) Crida(a, "webCodi_Navigating", a.webCodi, New WebBrowserNavigatingEventArgs(New Uri(url), ""))
         Dim t = Edita("", 0, 0, Sub(x) nav(enlace("insertar")), Amb(Of frmInsertarIMG)(Sub(d) d.btnOK.PerformClick()))
         Assert.Contains("<img src=""$rutaimguser$mio.png"" width=""4"" height=""3""", t)
+        ' A double-click in the shown file's window changes the layout; a click closes it.
+        Dim vista As String = Nothing
+        UI(Sub() nav(enlace("mostrar")),
+           Amb(Of frmShowIMGUser)(Sub(v)
+                                      Dim inicial As ImageLayout = v.pictIMG.BackgroundImageLayout
+                                      Crida(v, "pictIMG_Click", v.pictIMG, EventArgs.Empty)
+                                      Crida(v, "pictIMG_DoubleClick", v.pictIMG, EventArgs.Empty)
+                                      Dim espera As New Windows.Forms.Timer With {.Interval = SystemInformation.DoubleClickTime + 300}
+                                      AddHandler espera.Tick, Sub()
+                                                                  espera.Stop()
+                                                                  vista = v.Visible & " " & (v.pictIMG.BackgroundImageLayout <> inicial)
+                                                                  Crida(v, "pictIMG_Click", v.pictIMG, EventArgs.Empty)
+                                                              End Sub
+                                      espera.Start()
+                                  End Sub))
+        Assert.Equal("True True", vista)
+        Assert.Empty(Application.OpenForms.OfType(Of frmShowIMGUser)())
         UI(Sub() nav(enlace("quitar")))
         Assert.Equal(n - 1, NumInsertARX)
     End Sub
@@ -685,37 +702,6 @@ Public Class ApuntesTests
                                                       d.cmdSortir.PerformClick()
                                                   End Sub))
         Assert.Contains("filter: progid:DXImageTransform.Microsoft.BasicImage(mirror=1)  progid:DXImageTransform.Microsoft.BasicImage(grayscale=1); }", t)
-    End Sub
-
-    ' ---------- a user file shown in its window: a double-click changes the layout, a click closes it ----------
-
-    <Fact>
-    Public Sub VerArchivoDelUsuario_DobleClicCambiaElAjusteYClicCierra()
-        Inicia()
-        Dim ruta As String = Png(DirectoriTemp, "ver.png")
-        Dim a As frmApuntes = Editor()
-        Edita("", 0, 0, Sub(x) x.AñadirUnArchivoAEsteUsuarioToolStripMenuItem1.PerformClick(),
-              Amb(Of frmInsertarIMG)(Sub(d)
-                                         d.Button1.PerformClick()
-                                         d.btnOK.PerformClick()
-                                     End Sub, ruta))
-        Dim num As Integer = Array.IndexOf(NomsInsertARX, "ver.png") + 1
-        Dim vista As String = Nothing
-        UI(Sub() Crida(a, "webCodi_Navigating", a.webCodi, New WebBrowserNavigatingEventArgs(New Uri("http://www.jcm_mostrararx" & num & "_jcm.com/"), "")),
-           Amb(Of frmShowIMGUser)(Sub(v)
-                                      Dim inicial As ImageLayout = v.pictIMG.BackgroundImageLayout
-                                      Crida(v, "pictIMG_Click", v.pictIMG, EventArgs.Empty)
-                                      Crida(v, "pictIMG_DoubleClick", v.pictIMG, EventArgs.Empty)
-                                      Dim espera As New Windows.Forms.Timer With {.Interval = SystemInformation.DoubleClickTime + 300}
-                                      AddHandler espera.Tick, Sub()
-                                                                  espera.Stop()
-                                                                  vista = v.Visible & " " & (v.pictIMG.BackgroundImageLayout <> inicial)
-                                                                  Crida(v, "pictIMG_Click", v.pictIMG, EventArgs.Empty)
-                                                              End Sub
-                                      espera.Start()
-                                  End Sub))
-        Assert.Equal("True True", vista)
-        Assert.Empty(Application.OpenForms.OfType(Of frmShowIMGUser)())
     End Sub
 
     ' ---------- insert image: a file that is not an image does not keep the previous image's size ----------

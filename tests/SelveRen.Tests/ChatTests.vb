@@ -90,18 +90,25 @@ Public Class ChatTests
     ''' <summary>The tutor opens frmConnect from btnConnect and starts the server.</summary>
     Private Shared Function IniciaTutor() As Integer
         Inicia()
-        Dim port As Integer = PortLliure()
-        UI(Sub()
-               ObreXat()
-               NoPermitirChat = 0 : ConfirmarEntrades = 0 : UsePassServer = 0 : txtPassServer = ""
-               NETUserName = "Tutor" : NETUserDesc = "Fisica" : PORT_NUM_Server = port
-               Ventana.btnConnect.PerformClick()
-           End Sub, Sub(f)
-                        If TypeOf f Is frmConnect Then CType(f, frmConnect).btnServidor.PerformClick() Else f.Close()
-                    End Sub)
-        Assert.Equal(1, EstatConnexio)
-        Assert.Equal(0, ModeClient)
-        Return port
+        Dim listener As Reflection.FieldInfo = GetType(frmMain).GetField("listener", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        For intent As Integer = 1 To 3
+            Dim port As Integer = PortLliure()
+            UI(Sub()
+                   ObreXat()
+                   NoPermitirChat = 0 : ConfirmarEntrades = 0 : UsePassServer = 0 : txtPassServer = ""
+                   NETUserName = "Tutor" : NETUserDesc = "Fisica" : PORT_NUM_Server = port
+                   Ventana.btnConnect.PerformClick()
+               End Sub, Sub(f)
+                            If TypeOf f Is frmConnect Then CType(f, frmConnect).btnServidor.PerformClick() Else f.Close()
+                        End Sub)
+            Assert.Equal(1, EstatConnexio)
+            Assert.Equal(0, ModeClient)
+            ' The free port can be taken by another socket before the server binds it: then the
+            ' server starts again on another one.
+            If Espera(Function() listener.GetValue(Ventana) IsNot Nothing AndAlso CType(listener.GetValue(Ventana), TcpListener).Server.IsBound, 5) Then Return port
+            Atura()
+        Next
+        Throw New Xunit.Sdk.XunitException("the chat server did not bind its port")
     End Function
 
     Private Shared Sub Atura()
@@ -371,13 +378,7 @@ Public Class ChatTests
         Dim port As Integer = IniciaTutor()
         Try
             Using ana As Extrem = Entra(port, "Ana"), berta As Extrem = Entra(port, "Berta")
-                UI(Sub() Ventana.NuevoExamenToolStripMenuItem.PerformClick(),
-                   Sub(f)
-                       Dim x As frmExamen = CType(f, frmExamen)
-                       x.ComboNumProb.SelectedIndex = 1
-                       x.btnAceptar.PerformClick()
-                   End Sub)
-                Dim id As String = CStr(IdExamenCHAT)
+                Dim id As String = ProponExamenDeDosProblemas()
                 Assert.StartsWith("OKEXAMEN|" & id & "|0|2|", ana.Espera("OKEXAMEN"))
                 Assert.StartsWith("OKEXAMEN|" & id & "|", berta.Espera("OKEXAMEN"))
 
@@ -430,13 +431,7 @@ Public Class ChatTests
         Dim port As Integer = IniciaTutor()
         Try
             Using ana As Extrem = Entra(port, "Ana"), berta As Extrem = Entra(port, "Berta")
-                UI(Sub() Ventana.NuevoExamenToolStripMenuItem.PerformClick(),
-                   Sub(f)
-                       Dim x As frmExamen = CType(f, frmExamen)
-                       x.ComboNumProb.SelectedIndex = 1
-                       x.btnAceptar.PerformClick()
-                   End Sub)
-                Dim id As String = CStr(IdExamenCHAT)
+                Dim id As String = ProponExamenDeDosProblemas()
                 ana.Envia("YESEXAMEN|" & id & "|Ana|127.0.0.1")
                 berta.Envia("YESEXAMEN|" & id & "|Berta|127.0.0.1")
                 Assert.True(Espera(Function() NumUsersExamenCHAT = 2))
@@ -456,6 +451,17 @@ Public Class ChatTests
             Atura()
         End Try
     End Sub
+
+    ''' <summary>The tutor proposes a new chat exam of two problems and gets its id.</summary>
+    Private Shared Function ProponExamenDeDosProblemas() As String
+        UI(Sub() Ventana.NuevoExamenToolStripMenuItem.PerformClick(),
+           Sub(f)
+               Dim x As frmExamen = CType(f, frmExamen)
+               x.ComboNumProb.SelectedIndex = 1
+               x.btnAceptar.PerformClick()
+           End Sub)
+        Return CStr(IdExamenCHAT)
+    End Function
 
     ''' <summary>Plays the browser's part: a click on a link of the chat page.</summary>
     Private Shared Sub Navega(ByVal url As String)
