@@ -292,6 +292,23 @@ Public Class ApuntesTests
         Dim nav = Sub(url As String) Crida(a, "webCodi_Navigating", a.webCodi, New WebBrowserNavigatingEventArgs(New Uri(url), ""))
         Dim t = Edita("", 0, 0, Sub(x) nav(enlace("insertar")), Amb(Of frmInsertarIMG)(Sub(d) d.btnOK.PerformClick()))
         Assert.Contains("<img src=""$rutaimguser$mio.png"" width=""4"" height=""3""", t)
+        ' A double-click in the shown file's window changes the layout; a click closes it.
+        Dim vista As String = Nothing
+        UI(Sub() nav(enlace("mostrar")),
+           Amb(Of frmShowIMGUser)(Sub(v)
+                                      Dim inicial As ImageLayout = v.pictIMG.BackgroundImageLayout
+                                      Crida(v, "pictIMG_Click", v.pictIMG, EventArgs.Empty)
+                                      Crida(v, "pictIMG_DoubleClick", v.pictIMG, EventArgs.Empty)
+                                      Dim espera As New Windows.Forms.Timer With {.Interval = SystemInformation.DoubleClickTime + 300}
+                                      AddHandler espera.Tick, Sub()
+                                                                  espera.Stop()
+                                                                  vista = v.Visible & " " & (v.pictIMG.BackgroundImageLayout <> inicial)
+                                                                  Crida(v, "pictIMG_Click", v.pictIMG, EventArgs.Empty)
+                                                              End Sub
+                                      espera.Start()
+                                  End Sub))
+        Assert.Equal("True True", vista)
+        Assert.Empty(Application.OpenForms.OfType(Of frmShowIMGUser)())
         UI(Sub() nav(enlace("quitar")))
         Assert.Equal(n - 1, NumInsertARX)
     End Sub
@@ -442,6 +459,285 @@ Public Class ApuntesTests
         Next
         Assert.Contains(".CSSCajaApunte", TornaEstilUsuariApunte(Usuari, VersioAccesible))
         Assert.Equal({"9 24 ", "9 24 150%", "2 24 ", "2 24 120%"}, vistos)
+    End Sub
+
+    ' ---------- notes data kept in the profile ----------
+
+    ''' <summary>A note whose text holds "]]>" (plain code in a note) is saved whole.</summary>
+    <Fact>
+    Public Sub NotaConCorchetesDeCierreSeGuardaEntera()
+        Inicia()
+        Tanca()
+        Dim texto As String = "<p>Si v[i[0]]>0 el cuerpo sube.</p>"
+        UI(Sub()
+               IndexPagAct = 5 : ApuntesDefaultUser = 1
+               Ventana.IntroducirApunteToolStripMenuItem1.PerformClick()
+           End Sub, Amb(Of frmApuntes)(Sub(ap)
+                                           ap.txtCodi.Text = texto
+                                           ap.btnAceptar.PerformClick()
+                                       End Sub))
+        Assert.Equal(texto, Mostrar_Apunte(Usuari, 5))
+        UI(Sub() Borrar_Apunte(Usuari, 5))
+    End Sub
+
+    ''' <summary>A stored problem without a title is left out, and the problems after it still load.</summary>
+    <Fact>
+    Public Sub ProblemasSuplementarios_UnoSinTituloNoOcultaLosSiguientes()
+        Inicia()
+        Dim err As Integer
+        UI(Sub() Llegir_Problemes_Usuari(Usuari))
+        Dim n As Integer = NumProblemasAdd
+        UI(Sub()
+               PROBSUPLE_Crear(Usuari, "900001", "<question>¿Altura?</question><answerA>1</answerA>", err)
+               PROBSUPLE_Crear(Usuari, "900002", "<title>Caída</title><question>¿Tiempo?</question><answerA>2</answerA>", err)
+               PROBSUPLE_Crear(Usuari, "900003", "<title>Choque</title><question>¿Velocidad?</question><answerA>3</answerA>", err)
+               Llegir_Problemes_Usuari(Usuari)
+           End Sub)
+        Assert.Equal(n + 2, NumProblemasAdd)
+        Assert.Equal({"Caída", "Choque"}, {ProblemasAdd(n).title, ProblemasAdd(n + 1).title})
+        Assert.Equal("900003", ProblemasAdd(n + 1).Id)
+        UI(Sub()
+               For Each id As String In {"900001", "900002", "900003"}
+                   PROBSUPLE_Eliminar(Usuari, id, err)
+               Next
+           End Sub)
+    End Sub
+
+    ''' <summary>A bold editor font chosen in the notes editor comes back bold when the profile is read again.</summary>
+    <Fact>
+    Public Sub FuenteNegritaDelEditorSeConservaEnElPerfil()
+        Inicia()
+        Dim antes As Drawing.Font = FontEditorApuntes
+        UI(Sub()
+               FontEditorApuntes = New Drawing.Font("Arial", 14, Drawing.FontStyle.Bold Or Drawing.FontStyle.Italic)
+               Agregar_OpcionesEditorApuntes(Usuari)
+               FontEditorApuntes = New Drawing.Font("Arial", 12, Drawing.FontStyle.Regular)
+               LlegirOpcionesEditorApuntes(Usuari)
+           End Sub)
+        Assert.True(FontEditorApuntes.Bold)
+        Assert.True(FontEditorApuntes.Italic)
+        Assert.Equal(14.0F, FontEditorApuntes.Size)
+        UI(Sub()
+               FontEditorApuntes = antes
+               Agregar_OpcionesEditorApuntes(Usuari)
+           End Sub)
+    End Sub
+
+    ' ---------- wrapped text, tag colouring, preview browser, CSS lists, clipboard, colours ----------
+
+    <Fact>
+    Public Sub EnvolverSeleccion_EjemploYRelieveSeleccionanElTexto()
+        Inicia()
+        Dim a As frmApuntes = Editor()
+        Assert.Equal("a<samp>b</samp>c", Edita("abc", 1, 1, Sub(x) x.EjemploToolStripMenuItem.PerformClick()))
+        Assert.Equal("b", UI(Function() a.txtCodi.SelectedText))
+        Assert.EndsWith("();'>bc</span>", Edita("abc", 1, 2, Sub(x) x.RelieveToolStripMenuItem1.PerformClick()))
+        Assert.Equal("bc", UI(Function() a.txtCodi.SelectedText))
+    End Sub
+
+    <Fact>
+    Public Sub ColorearTags_ComillaAbiertaAlFinalNoDaError()
+        Inicia()
+        Dim antes As Integer = ColorearTAGs
+        ColorearTAGs = 1
+        Try
+            Edita("<p>Hola <a href='", 0, 0, Sub(x) x.ColoreaLosTAGsToolStripMenuItem.PerformClick())
+        Finally
+            ColorearTAGs = antes
+        End Try
+        Assert.DoesNotContain(Dialogs, Function(d) d.Contains("Error Color TAG"))
+    End Sub
+
+    <Fact>
+    Public Sub VistaPrevia_RehacerNavegadorNoLosAcumula()
+        Inicia()
+        Dim a As frmApuntes = Editor()
+        Dim primer As classWebFlashError = UI(Function() a.webCodi)
+        UI(Sub()
+               a.btnRefresh.PerformClick()
+               a.btnRefresh.PerformClick()
+           End Sub)
+        Assert.Empty(UI(Function() a.Controls.OfType(Of classWebFlashError)().ToArray()))
+        Assert.Equal({a.webCodi}, UI(Function() a.SplitContainer1.Panel2.Controls.OfType(Of classWebFlashError)().ToArray()))
+        Assert.Same(a.ContextMenuStrip2, UI(Function() a.webCodi.ContextMenuStrip))
+        Assert.True(primer Is a.webCodi OrElse primer.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub ListasCSS_ValoresSuperYXHigh()
+        Inicia()
+        Assert.Equal("super", Edita("", 0, 0, Sub(x)
+                                                  x.M2TextCSS.SelectedItem = "  super *"
+                                                  Crida(x, "M2TextCSS_Click", x.M2TextCSS, EventArgs.Empty)
+                                              End Sub))
+        Assert.Equal("x-high", Edita("", 0, 0, Sub(x)
+                                                   x.M2SpeechCSS.SelectedItem = "  x-high *"
+                                                   Crida(x, "M2SpeechCSS_Click", x.M2SpeechCSS, EventArgs.Empty)
+                                               End Sub))
+    End Sub
+
+    <Fact>
+    Public Sub PortapapelesHTML_LlevaCabeceraConPosiciones()
+        Inicia()
+        Dim html As String = Nothing
+        Edita("<b>Hola</b>", 0, 11, Sub(x)
+                                         x.HTMLToolStripMenuItem.PerformClick()
+                                         html = CStr(Clipboard.GetData(DataFormats.Html))
+                                     End Sub)
+        Assert.StartsWith("Version:", html)
+        Dim pos = Function(clau As String) CInt(Text.RegularExpressions.Regex.Match(html, clau & ":(\d+)").Groups(1).Value)
+        Assert.Equal("<b>Hola</b>", html.Substring(pos("StartFragment"), pos("EndFragment") - pos("StartFragment")))
+        Assert.Equal(html.Length, pos("EndHTML"))
+    End Sub
+
+    <Fact>
+    Public Sub VersionAccesible_TextoBlancoSobreFondoNegro()
+        Inicia()
+        Tanca()
+        Dim antes As Drawing.Color = ColorFontEditorACC
+        Dim accesible As Integer = VersioAccesible
+        VersioAccesible = 1 : ColorFontEditorACC = Drawing.Color.White
+        Try
+            Assert.Equal(Drawing.Color.Black, UI(Function() Editor().txtCodi.BackColor))
+        Finally
+            Tanca()
+            VersioAccesible = accesible : ColorFontEditorACC = antes
+        End Try
+    End Sub
+
+    ' ---------- replace: accented words and the match-case box, a selection that does not match, adjacent matches ----------
+
+    <Fact>
+    Public Sub Reemplazar_AcentosMayusculasYSeleccionQueNoCoincide()
+        Inicia()
+        Dim a As frmApuntes = Editor()
+        Edita("la aceleración y" & vbLf & "La aceleración", 0, 0, Sub(x) x.ReemplazarToolStripMenuItem.PerformClick())
+        Dim r As frmReemplaza = UI(Function() Application.OpenForms.OfType(Of frmReemplaza)().Last())
+        Dim todo = Sub(buscar As String, nuevo As String, mayMin As Boolean)
+                       UI(Sub()
+                              r.txtTexto.Text = buscar : r.txTextoNuevo.Text = nuevo : r.chkMayMin.Checked = mayMin
+                              r.btnReemplazarTodo.PerformClick()
+                          End Sub)
+                   End Sub
+        todo("aceleración", "a", False)
+        Assert.Equal("la a y" & vbLf & "La a", UI(Function() a.txtCodi.Text).TrimEnd(ChrW(10)))
+        todo("la", "el", True)
+        Assert.Equal("el a y" & vbLf & "La a", UI(Function() a.txtCodi.Text).TrimEnd(ChrW(10)))
+        todo("la", "el", False)
+        Assert.Equal("el a y" & vbLf & "el a", UI(Function() a.txtCodi.Text).TrimEnd(ChrW(10)))
+        UI(Sub()
+               a.txtCodi.Text = "uno aa"
+               a.txtCodi.Select(0, 3)
+               r.txtTexto.Text = "a" : r.txTextoNuevo.Text = "b" : r.chkMayMin.Checked = False
+               r.btnReemplazar.PerformClick()
+           End Sub)
+        Assert.Equal("uno aa", UI(Function() a.txtCodi.Text).TrimEnd(ChrW(10)))
+        Assert.Equal(4, UI(Function() a.txtCodi.SelectionStart))
+        UI(Sub() r.btnReemplazar.PerformClick())
+        Assert.Equal("uno ba", UI(Function() a.txtCodi.Text).TrimEnd(ChrW(10)))
+        Assert.Equal(New Integer() {5, 1}, UI(Function() New Integer() {a.txtCodi.SelectionStart, a.txtCodi.SelectionLength}))
+        UI(Sub()
+               a.txtCodi.Select(5, 0)
+               r.btnBuscarSig.PerformClick()
+               r.Close()
+           End Sub)
+        Assert.Equal(New Integer() {5, 1}, UI(Function() New Integer() {a.txtCodi.SelectionStart, a.txtCodi.SelectionLength}))
+    End Sub
+
+    ' ---------- the style editor: a load that fails does not overwrite the saved style ----------
+
+    <Fact>
+    Public Sub EditorDeEstilos_CargaFallida_NoSobrescribeElEstiloGuardado()
+        Inicia()
+        Tanca()
+        Dim act As String = (DirectoriData & "estilos\actteoria.est").Replace("\", "/")
+        Dim fondo As String = (DirectoriFondos & "fondo60.jpg").Replace("\", "/")
+        Dim sortir = Sub(f As Form)
+                         f.BeginInvoke(New MethodInvoker(Sub()
+                                                             If TypeOf f Is frmEditorEstilosCSS Then
+                                                                 Dim d = CType(f, frmEditorEstilosCSS)
+                                                                 d.cTextZoomCaja.Text = "150%"
+                                                                 d.cmdSortir.PerformClick()
+                                                             Else
+                                                                 f.AcceptButton.PerformClick()
+                                                             End If
+                                                         End Sub))
+                     End Sub
+        UI(Sub() Ventana.ToolStripMenuItem4.PerformClick(), sortir)
+        Dim guardat As String = File.ReadAllText(act)
+        Assert.Contains("150%", guardat)
+        Dim imatge As Byte() = File.ReadAllBytes(fondo)
+        Try
+            File.WriteAllBytes(fondo, New Byte() {})
+            UI(Sub() Ventana.ToolStripMenuItem4.PerformClick(),
+               Sub(f)
+                   If TypeOf f Is frmEditorEstilosCSS Then
+                       Dim sal As MethodInvoker = Sub() CType(f, frmEditorEstilosCSS).cmdSortir.PerformClick()
+                       f.BeginInvoke(New MethodInvoker(Sub()
+                                                           If Application.OpenForms.OfType(Of Form)().Any(Function(x) x IsNot f AndAlso x.Visible AndAlso x.Modal) Then
+                                                               AddHandler f.Shown, Sub() f.BeginInvoke(sal)
+                                                           Else
+                                                               sal()
+                                                           End If
+                                                       End Sub))
+                   Else
+                       Accepta(f)
+                   End If
+               End Sub)
+        Finally
+            File.WriteAllBytes(fondo, imatge)
+        End Try
+        Assert.Equal(guardat, File.ReadAllText(act))
+    End Sub
+
+    ' ---------- the style editor: a filter list of several effects ----------
+
+    <Fact>
+    Public Sub EditorDeEstilos_VariosEfectosEnUnSoloFilter()
+        Inicia()
+        Dim t = Edita("e", 0, 1, Sub(a) a.EstiloCSSToolStripMenuItem1.PerformClick(),
+                      Amb(Of frmEditorEstilosCSS)(Sub(d)
+                                                      d.listEfectos.SetItemChecked(0, True)
+                                                      d.listEfectos.SetItemChecked(5, True)
+                                                      d.cmdSortir.PerformClick()
+                                                  End Sub))
+        Assert.Contains("filter: progid:DXImageTransform.Microsoft.BasicImage(mirror=1)  progid:DXImageTransform.Microsoft.BasicImage(grayscale=1); }", t)
+    End Sub
+
+    ' ---------- insert image: a file that is not an image does not keep the previous image's size ----------
+
+    <Fact>
+    Public Sub InsertarImagen_ArchivoQueNoEsImagenNoHeredaElTamano()
+        Inicia()
+        Dim ruta As String = Png(DirectoriTemp, "antes.png")
+        Dim roto As String = (DirectoriTemp & "roto.png").Replace("\", "/")
+        File.WriteAllText(roto, "no es una imagen")
+        Dim t = Edita("", 0, 0, Sub(a) a.ImageToolStripMenuItem.PerformClick(),
+                      Sub(f)
+                          If TypeOf f Is frmInsertarIMG Then
+                              f.BeginInvoke(New MethodInvoker(Sub()
+                                                                  Dim d = CType(f, frmInsertarIMG)
+                                                                  d.Button1.PerformClick()
+                                                                  d.Button1.PerformClick()
+                                                                  d.btnOK.PerformClick()
+                                                              End Sub))
+                          Else
+                              Accepta(f, ruta)
+                              Dim torna As EventHandler = Nothing
+                              torna = Sub()
+                                          If Not f.Visible Then Exit Sub
+                                          RemoveHandler f.VisibleChanged, torna
+                                          Dim espera As New Windows.Forms.Timer With {.Interval = 300}
+                                          AddHandler espera.Tick, Sub()
+                                                                      espera.Stop()
+                                                                      Accepta(f, roto)
+                                                                  End Sub
+                                          espera.Start()
+                                      End Sub
+                              AddHandler f.VisibleChanged, torna
+                          End If
+                      End Sub)
+        Assert.StartsWith("<img src=""" & roto & """ alt=", t)
     End Sub
 
 End Class
