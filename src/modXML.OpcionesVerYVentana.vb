@@ -13,7 +13,7 @@ Partial Module modXML
         Dim xChild As System.Xml.XmlNode = Nothing
         Dim xChild0 As System.Xml.XmlNode = Nothing
         Dim xChild1 As System.Xml.XmlNode = Nothing
-        Dim xHopeThisWorks As System.Xml.XmlNode = Nothing
+        Dim xNodeUsuario As System.Xml.XmlNode = Nothing
 
         Try
             ' A False result ends the call with nothing written. An exception is swallowed and the
@@ -40,7 +40,7 @@ Partial Module modXML
             For Each xChild1 In xParent.ChildNodes
                 xChild0 = xChild1.SelectSingleNode("nombre")
                 If Not xChild0 Is Nothing AndAlso xChild0.InnerText = Nom Then
-                    xHopeThisWorks = xChild1
+                    xNodeUsuario = xChild1
                     Exit For
                 End If
             Next
@@ -49,7 +49,7 @@ Partial Module modXML
             xChild = Nothing
             ' An unknown user gets an error box, and the file stays as it was apart from the
             ' backup already written.
-            If xHopeThisWorks Is Nothing Then
+            If xNodeUsuario Is Nothing Then
                 MsgBox(String.Format(My.Resources.Texte77, Nom), MsgBoxStyle.Critical, My.Resources.Texte79)
                 Exit Sub
             End If
@@ -60,11 +60,11 @@ Partial Module modXML
         Try
             ' ver must exist before the flag blocks below, which look their elements up beneath
             ' it.
-            xChild1 = xHopeThisWorks.SelectSingleNode("ver")
+            xChild1 = xNodeUsuario.SelectSingleNode("ver")
             If xChild1 Is Nothing Then
                 xChild = xDoc.CreateElement("ver")
                 If Not xChild Is Nothing Then
-                    xHopeThisWorks.AppendChild(xChild)
+                    xNodeUsuario.AppendChild(xChild)
                 Else : Exit Sub
                 End If
             End If
@@ -76,17 +76,17 @@ Partial Module modXML
             xChild0 = Nothing
             xChild1 = Nothing
             xChild = Nothing
-            xChild1 = xHopeThisWorks.SelectSingleNode("ver/noapuntes")
+            xChild1 = xNodeUsuario.SelectSingleNode("ver/noapuntes")
             If xChild1 Is Nothing Then
                 xChild = xDoc.CreateElement("noapuntes")
-                xChild0 = xHopeThisWorks.SelectSingleNode("ver")
+                xChild0 = xNodeUsuario.SelectSingleNode("ver")
                 If Not xChild Is Nothing And Not xChild0 Is Nothing Then
                     xChild0.AppendChild(xChild)
                     ' ver is already a child of this entry. Appending it again moves it to the end
                     ' of the entry instead of adding a copy, so element order inside the user can
                     ' change after a first write. The same holds for each repetition of this step
                     ' below.
-                    xHopeThisWorks.AppendChild(xChild0)
+                    xNodeUsuario.AppendChild(xChild0)
                 Else
                     Exit Sub
                 End If
@@ -99,7 +99,7 @@ Partial Module modXML
             xChild0 = Nothing
             xChild1 = Nothing
             xChild = Nothing
-            xChild1 = xHopeThisWorks.SelectSingleNode("ver/noapuntes")
+            xChild1 = xNodeUsuario.SelectSingleNode("ver/noapuntes")
             If Not xChild1 Is Nothing Then
                 ' Any non-zero value is stored as "yes"; only 0 gives "no". The reader turns only
                 ' the exact text "yes" back into 1, so a value of 2 comes back as 1.
@@ -122,13 +122,13 @@ Partial Module modXML
             xChild0 = Nothing
             xChild1 = Nothing
             xChild = Nothing
-            xChild1 = xHopeThisWorks.SelectSingleNode("ver/soloapuntes")
+            xChild1 = xNodeUsuario.SelectSingleNode("ver/soloapuntes")
             If xChild1 Is Nothing Then
                 xChild = xDoc.CreateElement("soloapuntes")
-                xChild0 = xHopeThisWorks.SelectSingleNode("ver")
+                xChild0 = xNodeUsuario.SelectSingleNode("ver")
                 If Not xChild Is Nothing And Not xChild0 Is Nothing Then
                     xChild0.AppendChild(xChild)
-                    xHopeThisWorks.AppendChild(xChild0)
+                    xNodeUsuario.AppendChild(xChild0)
                 Else
                     Exit Sub
                 End If
@@ -141,7 +141,7 @@ Partial Module modXML
             xChild0 = Nothing
             xChild1 = Nothing
             xChild = Nothing
-            xChild1 = xHopeThisWorks.SelectSingleNode("ver/soloapuntes")
+            xChild1 = xNodeUsuario.SelectSingleNode("ver/soloapuntes")
             If Not xChild1 Is Nothing Then
                 If iMostrarSOLOApuntes = 0 Then
                     xChild1.InnerText = "no"
@@ -160,13 +160,13 @@ Partial Module modXML
             xChild0 = Nothing
             xChild1 = Nothing
             xChild = Nothing
-            xChild1 = xHopeThisWorks.SelectSingleNode("ver/nomenuspag")
+            xChild1 = xNodeUsuario.SelectSingleNode("ver/nomenuspag")
             If xChild1 Is Nothing Then
                 xChild = xDoc.CreateElement("nomenuspag")
-                xChild0 = xHopeThisWorks.SelectSingleNode("ver")
+                xChild0 = xNodeUsuario.SelectSingleNode("ver")
                 If Not xChild Is Nothing And Not xChild0 Is Nothing Then
                     xChild0.AppendChild(xChild)
-                    xHopeThisWorks.AppendChild(xChild0)
+                    xNodeUsuario.AppendChild(xChild0)
                 Else
                     Exit Sub
                 End If
@@ -179,7 +179,7 @@ Partial Module modXML
             xChild0 = Nothing
             xChild1 = Nothing
             xChild = Nothing
-            xChild1 = xHopeThisWorks.SelectSingleNode("ver/nomenuspag")
+            xChild1 = xNodeUsuario.SelectSingleNode("ver/nomenuspag")
             If Not xChild1 Is Nothing Then
                 If iNOMostrarMenusNavegacion = 0 Then
                     xChild1.InnerText = "no"
@@ -198,13 +198,13 @@ Partial Module modXML
             xChild0 = Nothing
             xChild1 = Nothing
             xChild = Nothing
-            xChild1 = xHopeThisWorks.SelectSingleNode("ver/extlinks")
+            xChild1 = xNodeUsuario.SelectSingleNode("ver/extlinks")
             If xChild1 Is Nothing Then
                 xChild = xDoc.CreateElement("extlinks")
-                xChild0 = xHopeThisWorks.SelectSingleNode("ver")
+                xChild0 = xNodeUsuario.SelectSingleNode("ver")
                 If Not xChild Is Nothing And Not xChild0 Is Nothing Then
                     xChild0.AppendChild(xChild)
-                    xHopeThisWorks.AppendChild(xChild0)
+                    xNodeUsuario.AppendChild(xChild0)
                 Else
                     Exit Sub
                 End If
@@ -217,7 +217,7 @@ Partial Module modXML
             xChild0 = Nothing
             xChild1 = Nothing
             xChild = Nothing
-            xChild1 = xHopeThisWorks.SelectSingleNode("ver/extlinks")
+            xChild1 = xNodeUsuario.SelectSingleNode("ver/extlinks")
             If Not xChild1 Is Nothing Then
                 If iExternalLinksinNewWin = 0 Then
                     xChild1.InnerText = "no"
@@ -236,13 +236,13 @@ Partial Module modXML
             xChild0 = Nothing
             xChild1 = Nothing
             xChild = Nothing
-            xChild1 = xHopeThisWorks.SelectSingleNode("ver/totalblind")
+            xChild1 = xNodeUsuario.SelectSingleNode("ver/totalblind")
             If xChild1 Is Nothing Then
                 xChild = xDoc.CreateElement("totalblind")
-                xChild0 = xHopeThisWorks.SelectSingleNode("ver")
+                xChild0 = xNodeUsuario.SelectSingleNode("ver")
                 If Not xChild Is Nothing And Not xChild0 Is Nothing Then
                     xChild0.AppendChild(xChild)
-                    xHopeThisWorks.AppendChild(xChild0)
+                    xNodeUsuario.AppendChild(xChild0)
                 Else
                     Exit Sub
                 End If
@@ -255,7 +255,7 @@ Partial Module modXML
             xChild0 = Nothing
             xChild1 = Nothing
             xChild = Nothing
-            xChild1 = xHopeThisWorks.SelectSingleNode("ver/totalblind")
+            xChild1 = xNodeUsuario.SelectSingleNode("ver/totalblind")
             If Not xChild1 Is Nothing Then
                 If DescripcionsTotalBlind = 0 Then
                     xChild1.InnerText = "no"
@@ -284,7 +284,7 @@ Partial Module modXML
         Dim xChild As System.Xml.XmlNode = Nothing
         Dim xChild0 As System.Xml.XmlNode = Nothing
         Dim xChild1 As System.Xml.XmlNode = Nothing
-        Dim xHopeThisWorks As System.Xml.XmlNode = Nothing
+        Dim xNodeUsuario As System.Xml.XmlNode = Nothing
 
         Try
             ' A False result exits with all five flags unchanged. If the load throws, Nom stays
@@ -303,7 +303,7 @@ Partial Module modXML
             For Each xChild1 In xParent.ChildNodes
                 xChild0 = xChild1.SelectSingleNode("nombre")
                 If xChild0.InnerText = Nom Then
-                    xHopeThisWorks = xChild1
+                    xNodeUsuario = xChild1
                     Exit For
                 End If
             Next
@@ -312,7 +312,7 @@ Partial Module modXML
             xChild = Nothing
             ' Only the first three flags are reset on this path. iExternalLinksinNewWin and
             ' DescripcionsTotalBlind keep their previous values.
-            If xHopeThisWorks Is Nothing Then
+            If xNodeUsuario Is Nothing Then
                 'Si el usuario actual NO está en el XML, es error.
                 iNOMostrarApuntes = 0
                 iMostrarSOLOApuntes = 0
@@ -327,7 +327,7 @@ Partial Module modXML
         End Try
 
         Try
-            xChild1 = xHopeThisWorks.SelectSingleNode("ver")
+            xChild1 = xNodeUsuario.SelectSingleNode("ver")
             ' As with an unknown user, only the first three flags are reset here.
             If xChild1 Is Nothing Then
                 'Si NO hay etiqueta <ver></ver> - error.
@@ -344,7 +344,7 @@ Partial Module modXML
 
         Try
             xChild1 = Nothing
-            xChild1 = xHopeThisWorks.SelectSingleNode("ver/noapuntes")
+            xChild1 = xNodeUsuario.SelectSingleNode("ver/noapuntes")
             ' Exiting here also skips soloapuntes, nomenuspag, extlinks and totalblind, which keep
             ' their previous values. A full run of Agregar_OpcionesVer leaves all five elements in
             ' the file.
@@ -365,7 +365,7 @@ Partial Module modXML
 
         Try
             xChild1 = Nothing
-            xChild1 = xHopeThisWorks.SelectSingleNode("ver/soloapuntes")
+            xChild1 = xNodeUsuario.SelectSingleNode("ver/soloapuntes")
             If xChild1 Is Nothing Then
                 'Si NO hay etiqueta <soloapuntes></soloapuntes> - error=>"no".
                 iMostrarSOLOApuntes = 0
@@ -383,7 +383,7 @@ Partial Module modXML
 
         Try
             xChild1 = Nothing
-            xChild1 = xHopeThisWorks.SelectSingleNode("ver/nomenuspag")
+            xChild1 = xNodeUsuario.SelectSingleNode("ver/nomenuspag")
             If xChild1 Is Nothing Then
                 'Si NO hay etiqueta <nomenuspag></nomenuspag> - error=>"no".
                 iNOMostrarMenusNavegacion = 0
@@ -401,7 +401,7 @@ Partial Module modXML
 
         Try
             xChild1 = Nothing
-            xChild1 = xHopeThisWorks.SelectSingleNode("ver/extlinks")
+            xChild1 = xNodeUsuario.SelectSingleNode("ver/extlinks")
             If xChild1 Is Nothing Then
                 'Si NO hay etiqueta <extlinks></extlinks> - error=>"no".
                 iExternalLinksinNewWin = 0
@@ -419,7 +419,7 @@ Partial Module modXML
 
         Try
             xChild1 = Nothing
-            xChild1 = xHopeThisWorks.SelectSingleNode("ver/totalblind")
+            xChild1 = xNodeUsuario.SelectSingleNode("ver/totalblind")
             If xChild1 Is Nothing Then
                 'Si NO hay etiqueta <totalblind></totalblind> - error=>"no".
                 DescripcionsTotalBlind = 0
@@ -451,7 +451,7 @@ Partial Module modXML
         Dim xChild As System.Xml.XmlNode = Nothing
         Dim xChild0 As System.Xml.XmlNode = Nothing
         Dim xChild1 As System.Xml.XmlNode = Nothing
-        Dim xHopeThisWorks As System.Xml.XmlNode = Nothing
+        Dim xNodeUsuario As System.Xml.XmlNode = Nothing
 
         Try
             If Not CargaXML() Then Exit Sub
@@ -471,14 +471,14 @@ Partial Module modXML
             For Each xChild1 In xParent.ChildNodes
                 xChild0 = xChild1.SelectSingleNode("nombre")
                 If xChild0.InnerText = Nom Then
-                    xHopeThisWorks = xChild1
+                    xNodeUsuario = xChild1
                     Exit For
                 End If
             Next
             xChild0 = Nothing
             xChild1 = Nothing
             xChild = Nothing
-            If xHopeThisWorks Is Nothing Then
+            If xNodeUsuario Is Nothing Then
                 MsgBox(String.Format(My.Resources.Texte77, Nom), MsgBoxStyle.Critical, My.Resources.Texte79)
                 Exit Sub
             End If
@@ -487,13 +487,13 @@ Partial Module modXML
         End Try
 
         Try
-            xChild1 = xHopeThisWorks.SelectSingleNode("frmmain")
+            xChild1 = xNodeUsuario.SelectSingleNode("frmmain")
             If xChild1 Is Nothing Then
                 ' frmmain must exist before the value blocks below, which look their elements up
                 ' beneath it.
                 xChild = xDoc.CreateElement("frmmain")
                 If Not xChild Is Nothing Then
-                    xHopeThisWorks.AppendChild(xChild)
+                    xNodeUsuario.AppendChild(xChild)
                 Else : Exit Sub
                 End If
             End If
@@ -505,15 +505,15 @@ Partial Module modXML
             xChild0 = Nothing
             xChild1 = Nothing
             xChild = Nothing
-            xChild1 = xHopeThisWorks.SelectSingleNode("frmmain/max")
+            xChild1 = xNodeUsuario.SelectSingleNode("frmmain/max")
             If xChild1 Is Nothing Then
                 xChild = xDoc.CreateElement("max")
-                xChild0 = xHopeThisWorks.SelectSingleNode("frmmain")
+                xChild0 = xNodeUsuario.SelectSingleNode("frmmain")
                 If Not xChild Is Nothing And Not xChild0 Is Nothing Then
                     xChild0.AppendChild(xChild)
                     ' Re-appending frmmain moves it to the end of the user entry instead of
                     ' duplicating it.
-                    xHopeThisWorks.AppendChild(xChild0)
+                    xNodeUsuario.AppendChild(xChild0)
                 Else
                     Exit Sub
                 End If
@@ -526,7 +526,7 @@ Partial Module modXML
             xChild0 = Nothing
             xChild1 = Nothing
             xChild = Nothing
-            xChild1 = xHopeThisWorks.SelectSingleNode("frmmain/max")
+            xChild1 = xNodeUsuario.SelectSingleNode("frmmain/max")
             If Not xChild1 Is Nothing Then
                 xChild1.InnerText = FrmMax
                 xDoc.Save(modMain.ArxiuXML)
@@ -541,13 +541,13 @@ Partial Module modXML
             xChild0 = Nothing
             xChild1 = Nothing
             xChild = Nothing
-            xChild1 = xHopeThisWorks.SelectSingleNode("frmmain/left")
+            xChild1 = xNodeUsuario.SelectSingleNode("frmmain/left")
             If xChild1 Is Nothing Then
                 xChild = xDoc.CreateElement("left")
-                xChild0 = xHopeThisWorks.SelectSingleNode("frmmain")
+                xChild0 = xNodeUsuario.SelectSingleNode("frmmain")
                 If Not xChild Is Nothing And Not xChild0 Is Nothing Then
                     xChild0.AppendChild(xChild)
-                    xHopeThisWorks.AppendChild(xChild0)
+                    xNodeUsuario.AppendChild(xChild0)
                 Else
                     Exit Sub
                 End If
@@ -560,7 +560,7 @@ Partial Module modXML
             xChild0 = Nothing
             xChild1 = Nothing
             xChild = Nothing
-            xChild1 = xHopeThisWorks.SelectSingleNode("frmmain/left")
+            xChild1 = xNodeUsuario.SelectSingleNode("frmmain/left")
             If Not xChild1 Is Nothing Then
                 xChild1.InnerText = FrmLeft
                 xDoc.Save(modMain.ArxiuXML)
@@ -575,13 +575,13 @@ Partial Module modXML
             xChild0 = Nothing
             xChild1 = Nothing
             xChild = Nothing
-            xChild1 = xHopeThisWorks.SelectSingleNode("frmmain/top")
+            xChild1 = xNodeUsuario.SelectSingleNode("frmmain/top")
             If xChild1 Is Nothing Then
                 xChild = xDoc.CreateElement("top")
-                xChild0 = xHopeThisWorks.SelectSingleNode("frmmain")
+                xChild0 = xNodeUsuario.SelectSingleNode("frmmain")
                 If Not xChild Is Nothing And Not xChild0 Is Nothing Then
                     xChild0.AppendChild(xChild)
-                    xHopeThisWorks.AppendChild(xChild0)
+                    xNodeUsuario.AppendChild(xChild0)
                 Else
                     Exit Sub
                 End If
@@ -594,7 +594,7 @@ Partial Module modXML
             xChild0 = Nothing
             xChild1 = Nothing
             xChild = Nothing
-            xChild1 = xHopeThisWorks.SelectSingleNode("frmmain/top")
+            xChild1 = xNodeUsuario.SelectSingleNode("frmmain/top")
             If Not xChild1 Is Nothing Then
                 xChild1.InnerText = FrmTop
                 xDoc.Save(modMain.ArxiuXML)
@@ -609,13 +609,13 @@ Partial Module modXML
             xChild0 = Nothing
             xChild1 = Nothing
             xChild = Nothing
-            xChild1 = xHopeThisWorks.SelectSingleNode("frmmain/width")
+            xChild1 = xNodeUsuario.SelectSingleNode("frmmain/width")
             If xChild1 Is Nothing Then
                 xChild = xDoc.CreateElement("width")
-                xChild0 = xHopeThisWorks.SelectSingleNode("frmmain")
+                xChild0 = xNodeUsuario.SelectSingleNode("frmmain")
                 If Not xChild Is Nothing And Not xChild0 Is Nothing Then
                     xChild0.AppendChild(xChild)
-                    xHopeThisWorks.AppendChild(xChild0)
+                    xNodeUsuario.AppendChild(xChild0)
                 Else
                     Exit Sub
                 End If
@@ -628,7 +628,7 @@ Partial Module modXML
             xChild0 = Nothing
             xChild1 = Nothing
             xChild = Nothing
-            xChild1 = xHopeThisWorks.SelectSingleNode("frmmain/width")
+            xChild1 = xNodeUsuario.SelectSingleNode("frmmain/width")
             If Not xChild1 Is Nothing Then
                 xChild1.InnerText = FrmWidth
                 xDoc.Save(modMain.ArxiuXML)
@@ -643,13 +643,13 @@ Partial Module modXML
             xChild0 = Nothing
             xChild1 = Nothing
             xChild = Nothing
-            xChild1 = xHopeThisWorks.SelectSingleNode("frmmain/height")
+            xChild1 = xNodeUsuario.SelectSingleNode("frmmain/height")
             If xChild1 Is Nothing Then
                 xChild = xDoc.CreateElement("height")
-                xChild0 = xHopeThisWorks.SelectSingleNode("frmmain")
+                xChild0 = xNodeUsuario.SelectSingleNode("frmmain")
                 If Not xChild Is Nothing And Not xChild0 Is Nothing Then
                     xChild0.AppendChild(xChild)
-                    xHopeThisWorks.AppendChild(xChild0)
+                    xNodeUsuario.AppendChild(xChild0)
                 Else
                     Exit Sub
                 End If
@@ -662,7 +662,7 @@ Partial Module modXML
             xChild0 = Nothing
             xChild1 = Nothing
             xChild = Nothing
-            xChild1 = xHopeThisWorks.SelectSingleNode("frmmain/height")
+            xChild1 = xNodeUsuario.SelectSingleNode("frmmain/height")
             If Not xChild1 Is Nothing Then
                 xChild1.InnerText = FrmHeight
                 xDoc.Save(modMain.ArxiuXML)
@@ -688,7 +688,7 @@ Partial Module modXML
         Dim xChild As System.Xml.XmlNode = Nothing
         Dim xChild0 As System.Xml.XmlNode = Nothing
         Dim xChild1 As System.Xml.XmlNode = Nothing
-        Dim xHopeThisWorks As System.Xml.XmlNode = Nothing
+        Dim xNodeUsuario As System.Xml.XmlNode = Nothing
 
         ' Set before loading, so every early exit returns 9 for FrmMax, including a failed load,
         ' an unknown user or a missing frmmain.
@@ -706,14 +706,14 @@ Partial Module modXML
             For Each xChild1 In xParent.ChildNodes
                 xChild0 = xChild1.SelectSingleNode("nombre")
                 If xChild0.InnerText = Nom Then
-                    xHopeThisWorks = xChild1
+                    xNodeUsuario = xChild1
                     Exit For
                 End If
             Next
             xChild0 = Nothing
             xChild1 = Nothing
             xChild = Nothing
-            If xHopeThisWorks Is Nothing Then
+            If xNodeUsuario Is Nothing Then
                 MsgBox(String.Format(My.Resources.Texte77, Nom), MsgBoxStyle.Critical, My.Resources.Texte79)
                 Exit Sub
             End If
@@ -722,7 +722,7 @@ Partial Module modXML
         End Try
 
         Try
-            xChild1 = xHopeThisWorks.SelectSingleNode("frmmain")
+            xChild1 = xNodeUsuario.SelectSingleNode("frmmain")
             ' Without frmmain nothing is read, and the caller's position and size stay untouched.
             If xChild1 Is Nothing Then
                 Exit Sub
@@ -733,7 +733,7 @@ Partial Module modXML
 
         Try
             xChild1 = Nothing
-            xChild1 = xHopeThisWorks.SelectSingleNode("frmmain/max")
+            xChild1 = xNodeUsuario.SelectSingleNode("frmmain/max")
             If xChild1 Is Nothing Then
                 FrmMax = 9
                 ' A missing max also ends the call, skipping left, top, width and height even when
@@ -749,7 +749,7 @@ Partial Module modXML
 
         Try
             xChild1 = Nothing
-            xChild1 = xHopeThisWorks.SelectSingleNode("frmmain/left")
+            xChild1 = xNodeUsuario.SelectSingleNode("frmmain/left")
             If xChild1 Is Nothing Then
                 Exit Sub
             End If
@@ -763,7 +763,7 @@ Partial Module modXML
 
         Try
             xChild1 = Nothing
-            xChild1 = xHopeThisWorks.SelectSingleNode("frmmain/top")
+            xChild1 = xNodeUsuario.SelectSingleNode("frmmain/top")
             If xChild1 Is Nothing Then
                 Exit Sub
             End If
@@ -774,7 +774,7 @@ Partial Module modXML
 
         Try
             xChild1 = Nothing
-            xChild1 = xHopeThisWorks.SelectSingleNode("frmmain/width")
+            xChild1 = xNodeUsuario.SelectSingleNode("frmmain/width")
             If xChild1 Is Nothing Then
                 Exit Sub
             End If
@@ -785,7 +785,7 @@ Partial Module modXML
 
         Try
             xChild1 = Nothing
-            xChild1 = xHopeThisWorks.SelectSingleNode("frmmain/height")
+            xChild1 = xNodeUsuario.SelectSingleNode("frmmain/height")
             If xChild1 Is Nothing Then
                 Exit Sub
             End If
