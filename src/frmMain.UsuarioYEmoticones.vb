@@ -113,16 +113,16 @@ Partial Public Class frmMain
     Private Sub InsertarFormulaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InsertarFormulaToolStripMenuItem.Click
         ' The dialog's input and output go through shared variables. DirGrafCHAT picks which
         ' folder it browses, and the other handlers differ only in that folder.
-        Dim danzas As New frmFormulaCHAT()
+        Dim VentanaH As New frmFormulaCHAT()
         Try
             ' Cleared so text from an earlier insertion is not sent with this one.
             TextGrafCHAT = ""
             DirGrafCHAT = DirectoriFormulas
-            danzas.StartPosition = FormStartPosition.CenterParent
-            danzas.ShowDialog(Me)
+            VentanaH.StartPosition = FormStartPosition.CenterParent
+            VentanaH.ShowDialog(Me)
             ' Only the shared variables are read after this, so disposing the form here does not
             ' lose the choice.
-            danzas.Dispose()
+            VentanaH.Dispose()
             ' Sends only when CancelGrafCHAT is 1 and both the path and the name are non-empty.
             ' `And` evaluates all three tests.
             If CancelGrafCHAT = 1 And RutaGrafCHAT <> "" And NomGrafCHAT <> "" Then Send_Grafico(RutaGrafCHAT, NomGrafCHAT, TextGrafCHAT)
@@ -131,26 +131,26 @@ Partial Public Class frmMain
         End Try
     End Sub
     Private Sub InsertarGráficoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InsertarGráficoToolStripMenuItem.Click
-        Dim danzas As New frmFormulaCHAT()
+        Dim VentanaH As New frmFormulaCHAT()
         Try
             TextGrafCHAT = ""
             DirGrafCHAT = DirectoriIMG
-            danzas.StartPosition = FormStartPosition.CenterParent
-            danzas.ShowDialog(Me)
-            danzas.Dispose()
+            VentanaH.StartPosition = FormStartPosition.CenterParent
+            VentanaH.ShowDialog(Me)
+            VentanaH.Dispose()
             If CancelGrafCHAT = 1 And RutaGrafCHAT <> "" And NomGrafCHAT <> "" Then Send_Grafico(RutaGrafCHAT, NomGrafCHAT, TextGrafCHAT)
         Catch ex As Exception
 
         End Try
     End Sub
     Private Sub InsertarImagenDeProblemaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InsertarImagenDeProblemaToolStripMenuItem.Click
-        Dim danzas As New frmFormulaCHAT()
+        Dim VentanaH As New frmFormulaCHAT()
         Try
             TextGrafCHAT = ""
             DirGrafCHAT = DirectoriImgProb
-            danzas.StartPosition = FormStartPosition.CenterParent
-            danzas.ShowDialog(Me)
-            danzas.Dispose()
+            VentanaH.StartPosition = FormStartPosition.CenterParent
+            VentanaH.ShowDialog(Me)
+            VentanaH.Dispose()
             If CancelGrafCHAT = 1 And RutaGrafCHAT <> "" And NomGrafCHAT <> "" Then Send_Grafico(RutaGrafCHAT, NomGrafCHAT, TextGrafCHAT)
         Catch ex As Exception
 
