@@ -25,7 +25,7 @@ Partial Module modXML
 
         Dim xUserIMG As XmlNode = Nothing
         Dim xUser As XmlNode = Nothing
-        Dim xMilloraUSER As XmlNode = Nothing
+        Dim xNomUser As XmlNode = Nothing
         Dim xNODE_CHILD As XmlAttribute = Nothing
 
         Dim xIMGSUSER As XmlNode = Nothing
@@ -54,13 +54,13 @@ Partial Module modXML
             ' The first child whose nombre text equals the trimmed name exactly, case included, is
             ' taken. A child with no nombre throws here, and the catch leaves xREALUSER empty.
             For Each xUser In xUserIMG.ChildNodes
-                xMilloraUSER = xUser.SelectSingleNode("nombre")
-                If xMilloraUSER.InnerText = Nom Then
+                xNomUser = xUser.SelectSingleNode("nombre")
+                If xNomUser.InnerText = Nom Then
                     xREALUSER = xUser
                     Exit For
                 End If
             Next
-            xMilloraUSER = Nothing
+            xNomUser = Nothing
             xUser = Nothing
 
             ' Comprovar si s'ha trobat l'User requerim... No s'ha trobat Error
@@ -249,7 +249,7 @@ Partial Module modXML
 
         Dim xUserIMG As XmlNode = Nothing
         Dim xUser As XmlNode = Nothing
-        Dim xMilloraUSER As XmlNode = Nothing
+        Dim xNomUser As XmlNode = Nothing
         Dim xNODE_CHILD As XmlAttribute = Nothing
 
         Dim xIMGSUSER As XmlNode = Nothing
@@ -307,13 +307,13 @@ Partial Module modXML
             xUserIMG = xDoc.SelectSingleNode("usuarios")
 
             For Each xUser In xUserIMG.ChildNodes
-                xMilloraUSER = xUser.SelectSingleNode("nombre")
-                If xMilloraUSER.InnerText = Nom Then
+                xNomUser = xUser.SelectSingleNode("nombre")
+                If xNomUser.InnerText = Nom Then
                     xREALUSER = xUser
                     Exit For
                 End If
             Next
-            xMilloraUSER = Nothing
+            xNomUser = Nothing
             xUser = Nothing
 
             ' Comprovar si s'ha trobat l'User requerim... No s'ha trobat Error
