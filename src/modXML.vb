@@ -364,18 +364,18 @@ Partial Module modXML
 
                         Dim UltimoresguardNOMUSUARI As String = ""
                         Dim UltimobackupNOMUSUARI As String = ""
-                        Dim TrobatBoocNOMBRE As Boolean = False
+                        Dim TrobatInvitado As Boolean = False
 
                         Dim i_user As Integer
 
                         For i_user = 0 To NumUsers - 1
                             If UCase(MatUsuariosFile(i_user)) = UCase("Invitado.xml") Then
-                                TrobatBoocNOMBRE = True
+                                TrobatInvitado = True
                                 Exit For
                             End If
                         Next
 
-                        If TrobatBoocNOMBRE = True Then
+                        If TrobatInvitado = True Then
                             ' swiching position of arrays
                             UltimoresguardNOMUSUARI = MatUsuarios(0)
                             UltimobackupNOMUSUARI = MatUsuariosFile(0)
