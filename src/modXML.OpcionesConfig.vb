@@ -330,10 +330,10 @@ Partial Module modXML
         Dim HTML_UserCodeMake As String = ""
         Dim nodeLI_i As String = ""
         Dim i, k, TotalSize As Integer
-        Dim koli As Integer
+        Dim Senar As Integer
         Dim NomUser As String = ""
         TotalSize = 0
-        koli = 0
+        Senar = 0
         HTML_UserAvisos = ""
         nodeLI_i = ""
         Try
@@ -381,14 +381,14 @@ Partial Module modXML
                 Else
 
                     'Mostro els Arxius
-                    koli = 0
-                    ' koli flips before each row, so the first file is "odd", the second "even",
+                    Senar = 0
+                    ' Senar flips before each row, so the first file is "odd", the second "even",
                     ' and so on.
                     For k = 0 To NumInsertARX - 1
-                        If koli = 0 Then
-                            koli = 1
+                        If Senar = 0 Then
+                            Senar = 1
                         Else
-                            koli = 0
+                            Senar = 0
                         End If
 
                         'Afegim parell i Senar
@@ -399,7 +399,7 @@ Partial Module modXML
                         HTML_UserArxius_i = Replace(HTML_UserArxius_i, "cdNumArx", CStr(k + 1))
                         HTML_UserArxius_i = Replace(HTML_UserArxius_i, "cdNomArx", NomsInsertARX(k))
                         HTML_UserArxius_i = Replace(HTML_UserArxius_i, "cdSize", SizeInsertARX(k))
-                        If koli = 1 Then
+                        If Senar = 1 Then
                             HTML_UserArxius_i = Replace(HTML_UserArxius_i, "cdParImp", "odd")
                         Else
                             HTML_UserArxius_i = Replace(HTML_UserArxius_i, "cdParImp", "even")
