@@ -43,7 +43,7 @@ Partial Public Class frmMain
     Private Sub AcercaDeToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles AcercaDeToolStripMenuItem.Click
         Visita_Credits()
     End Sub
-    Private Sub AtrásToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles AtrasToolStripMenuItem.Click
+    Private Sub AtrasToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles AtrasToolStripMenuItem.Click
         Try
             ctrlWEB.GoBack()
         Catch ex As Exception
