@@ -63,7 +63,7 @@ Public Class frmCajaRedondeada
     ''' The snippet is reset on load, so closing the window any way other than Button1 hands back an
     ''' empty string.
     ''' </summary>
-    Private Sub frmMarquee_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCajaRedondeada_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             TAGInsertarIMG = ""
 

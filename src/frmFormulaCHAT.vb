@@ -1,7 +1,7 @@
 Public Class frmFormulaCHAT
     Private ImgWidth As String = ""
     Private ImgHeight As String = ""
-    Private Sub frmGraficCHAT_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmFormulaCHAT_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Try
             Me.Button1.BringToFront()

@@ -9,7 +9,7 @@ Public Class frmGestionProbSuple
         Me.Close()
     End Sub
 
-    Private Sub frmWidgetCHAT_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmGestionProbSuple_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim mindexCursor As Integer = 0
         Dim NumMaxCursor As Integer = 0

@@ -110,7 +110,7 @@ Public Class frmInsertarTabla
 
     End Sub
 
-    Private Sub frmHR_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmInsertarTabla_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' ----------- aspecte gràfic
         Try
             ' Starts empty, so closing the window without Aceptar inserts nothing.
