@@ -841,8 +841,8 @@ Partial Public Class frmApuntes
         CTRL.SelectionStart = 0
         CTRL.SelectionLength = CTRL.TextLength
 
-        Dim strText23 As String
-        strText23 = CTRL.Text
+        Dim strText As String
+        strText = CTRL.Text
         Dim nInici As Integer
         Dim nfi As Integer
         Dim controlC As Integer
@@ -863,18 +863,18 @@ Partial Public Class frmApuntes
 Inici:
         'busca el primer "<"
         controlC = controlC + 1
-        nfi = InStr(nInici, strText23, "<")
+        nfi = InStr(nInici, strText, "<")
         If nfi = 0 Then
             Exit Sub
         End If
-        nFinalt = InStr(nInici, strText23, ">")
+        nFinalt = InStr(nInici, strText, ">")
         ' Stops when no ">" is left from the current position.
         If nFinalt < 1 Then Exit Sub
 
-        nFinal = InStr(nfi, strText23, ">")
+        nFinal = InStr(nfi, strText, ">")
         ' A "<" without a later ">" is coloured to the end of the text.
         If nFinal = 0 Then
-            nFinal = Len(strText23)
+            nFinal = Len(strText)
         End If
         ' Converts the 1-based InStr position to the 0-based SelectionStart. For "a<b>" nfi is 2,
         ' so the span starts at 1 with length 3.
@@ -893,7 +893,7 @@ Inici:
         nInici = nFinal
         ' Stops after more passes than the text has characters, plus 100, so the loop ends even if
         ' the positions stop advancing.
-        If controlC > Len(strText23) + 100 Then Exit Sub
+        If controlC > Len(strText) + 100 Then Exit Sub
         GoTo Inici
 CancelaTags:
     End Sub
