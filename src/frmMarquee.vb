@@ -1,6 +1,6 @@
 Public Class frmMarquee
 
-    Dim CorlorHTML As String = ""
+    Dim ColorHTML As String = ""
 
     Private Sub Afegir_Items()
         Try
@@ -27,8 +27,8 @@ Public Class frmMarquee
         Try
             ColorDialog1.FullOpen = True
             If ColorDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-                ' An empty CorlorHTML means no colour was chosen, and bgcolor is left out.
-                CorlorHTML = ColorTranslator.ToHtml(ColorDialog1.Color)
+                ' An empty ColorHTML means no colour was chosen, and bgcolor is left out.
+                ColorHTML = ColorTranslator.ToHtml(ColorDialog1.Color)
                 PictureBox1.BackColor = ColorDialog1.Color
                 PictureBox1.BorderStyle = BorderStyle.FixedSingle
             End If
@@ -39,7 +39,7 @@ Public Class frmMarquee
     Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
         Try
             ' Returns the swatch to its load state and drops bgcolor from the tag.
-            CorlorHTML = ""
+            ColorHTML = ""
             PictureBox1.BackColor = Color.Gray
             PictureBox1.BorderStyle = BorderStyle.None
         Catch ex As Exception
@@ -63,7 +63,7 @@ Public Class frmMarquee
             TAGInsertarIMG = "<marquee"
             If txtWidth.Text <> "" Then TAGInsertarIMG = TAGInsertarIMG & " width='" & txtWidth.Text & "'"
             If txtHeight.Text <> "" Then TAGInsertarIMG = TAGInsertarIMG & " height='" & txtHeight.Text & "'"
-            If CorlorHTML <> "" Then TAGInsertarIMG = TAGInsertarIMG & " bgcolor='" & CorlorHTML & "'"
+            If ColorHTML <> "" Then TAGInsertarIMG = TAGInsertarIMG & " bgcolor='" & ColorHTML & "'"
             If ComboDirection.Text <> "" Then TAGInsertarIMG = TAGInsertarIMG & " direction='" & ComboDirection.Text & "'"
             If ComboBehavior.Text <> "" Then TAGInsertarIMG = TAGInsertarIMG & " behavior='" & ComboBehavior.Text & "'"
             If txtScrollDelay.Text <> "" Then TAGInsertarIMG = TAGInsertarIMG & " scrolldelay='" & txtScrollDelay.Text & "'"

@@ -1,7 +1,7 @@
 Public Class frmSombra
 
 #Region "************************* MODULE LEVEL VARIABLES / CONSTANTS  ***********************************************************"
-    Private CorlorHTML As String = ""
+    Private ColorHTML As String = ""
 #End Region
 
 #Region "************************* CONTROLES DE FORMULARIO ***********************************************************"
@@ -23,7 +23,7 @@ Public Class frmSombra
         Try
             ColorDialog1.FullOpen = True
             If ColorDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                CorlorHTML = ColorTranslator.ToHtml(ColorDialog1.Color)
+                ColorHTML = ColorTranslator.ToHtml(ColorDialog1.Color)
                 picColorShadow.BackColor = ColorDialog1.Color
                 picColorShadow.BorderStyle = BorderStyle.FixedSingle
             End If
@@ -53,8 +53,8 @@ Public Class frmSombra
             TAGInsertarIMG = TAGInsertarIMG & " filter: progid:DXImageTransform.Microsoft.Shadow("
             TAGInsertarIMG = TAGInsertarIMG & "Direction=" & HScrollShadow.Value & ", "
             ' An empty colour means "Borrar" was chosen, so the Color clause is left out.
-            If CorlorHTML <> "" Then
-                TAGInsertarIMG = TAGInsertarIMG & "Color=" & CorlorHTML & ", "
+            If ColorHTML <> "" Then
+                TAGInsertarIMG = TAGInsertarIMG & "Color=" & ColorHTML & ", "
             End If
 
             TAGInsertarIMG = TAGInsertarIMG & "Strength=" & HScrollShadowb.Value & ")"
@@ -77,9 +77,9 @@ Public Class frmSombra
                 HScrollShadowb.Value = SombraFuerza
                 If SombraColor <> Color.Gray Then
                     picColorShadow.BackColor = SombraColor
-                    CorlorHTML = ColorTranslator.ToHtml(picColorShadow.BackColor)
+                    ColorHTML = ColorTranslator.ToHtml(picColorShadow.BackColor)
                 Else
-                    CorlorHTML = ""
+                    ColorHTML = ""
                 End If
             Catch ex As Exception
 
@@ -100,7 +100,7 @@ Public Class frmSombra
 
     Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
         Try
-            CorlorHTML = ""
+            ColorHTML = ""
             ' Gray with no border is the "no colour" look, the same one Load sets first.
             picColorShadow.BackColor = Color.Gray
             picColorShadow.BorderStyle = BorderStyle.None
