@@ -206,11 +206,7 @@ Partial Public Class frmMain
                     If tmpty = "selapartnone" Then
                         FormDudas.Apartado = "none"
                     Else
-                        Dim tmpty_RR As String
-                        tmpty_RR = ""
-                        tmpty_RR = tmpty
-                        tmpty_RR = Replace(tmpty_RR, "selapart", "")
-                        FormDudas.Apartado = tmpty_RR
+                        FormDudas.Apartado = Replace(tmpty, "selapart", "")
                     End If
                     Try
                         ' The raw option markup is kept for the full submit only.
