@@ -220,7 +220,7 @@ Partial Public Class frmMain
     Private Sub ProbarConexionesToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProbarConexionesToolStripMenuItem.Click
 
         Try
-            Dim temp As Integer = ProbaConnexions()
+            ProbaConnexions()
         Catch ex As Exception
 
         End Try
