@@ -420,12 +420,8 @@ ReentraComprovaConnexions:
 
     Private Sub TimerServer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerServer.Tick
 
-        Dim ClintstoReturn As Integer
-
         Try
-            ClintstoReturn = ProbaConnexions()
-
-            If ClintstoReturn = 1 Then
+            If ProbaConnexions() = 1 Then
                 ListUserstoAll()
             End If
 
