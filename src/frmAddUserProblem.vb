@@ -301,7 +301,6 @@ Public Class frmAddUserProblem
         Dim iselected As Integer = 0
         j = UBound(arrCaracters)
         iselected = 0
-        Dim bb As Boolean = False
         Generate_id = ""
         Try
             ' Randomize seeds from the system timer, so each call gives a new sequence.
