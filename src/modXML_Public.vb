@@ -55,7 +55,6 @@ Partial Module modXML
     ''' </summary>
     Public Sub Llegir_Problemes_Usuari(ByVal Nom As String)
 
-        Dim dummy As Integer = 0
         Dim attr As XmlAttribute
         Dim mynode As XmlNode = Nothing, xmlnodeUsers As XmlNode = Nothing, subnode As XmlNode = Nothing
         Dim nodeamunt As XmlNode = Nothing, nodecap As XmlNode = Nothing
@@ -545,7 +544,6 @@ Partial Module modXML
     ''' </summary>
     Public Function WidgetCHAT_Mostrar(ByVal Nom As String, ByVal Title As String, ByRef xERR As Integer) As String
 
-        Dim dummy As Integer = 0
         Dim xval As String = ""
         Dim attr As XmlAttribute
         Dim xmlnodeUsers As XmlNode = Nothing
@@ -651,7 +649,6 @@ Partial Module modXML
     ''' </summary>
     Public Function WidgetCHAT_NumItems(ByVal Nom As String) As Integer
 
-        Dim dummy As Integer = 0
         Dim attr As XmlAttribute
         Dim xmlnodeUsers As XmlNode = Nothing
         Dim nodeamunt As XmlNode = Nothing
@@ -734,7 +731,6 @@ Partial Module modXML
     ''' </summary>
     Public Function WidgetCHAT_TitelItemX(ByVal Nom As String, ByVal Num As Integer) As String
 
-        Dim dummy As Integer = 0
         Dim xval As String = ""
         Dim attr As XmlAttribute
         Dim xmlnodeUsers As XmlNode = Nothing
