@@ -53,7 +53,7 @@ Partial Public Class frmApuntes
             ' leaves it empty and nothing is inserted.
             TAGInsertarIMG = ""
             frmInsertarLink.StartPosition = FormStartPosition.CenterParent
-            frmInsertarLink.ShowDialog(CType(Me, System.Windows.Forms.IWin32Window))
+            frmInsertarLink.ShowDialog(Me)
             frmInsertarLink.Dispose()
         Catch ex As Exception
 
@@ -85,7 +85,7 @@ Partial Public Class frmApuntes
             ModeInsertarIMG = 1
             TAGInsertarIMG = ""
             frmInsertarIMG.StartPosition = FormStartPosition.CenterParent
-            frmInsertarIMG.ShowDialog(CType(Me, System.Windows.Forms.IWin32Window))
+            frmInsertarIMG.ShowDialog(Me)
             frmInsertarIMG.Dispose()
         Catch ex As Exception
 
@@ -298,7 +298,7 @@ Partial Public Class frmApuntes
             NomShowIMG = NomsInsertARX(Num - 1)
 
             frmShowIMGUser.StartPosition = FormStartPosition.CenterScreen
-            frmShowIMGUser.ShowDialog(CType(Me, System.Windows.Forms.IWin32Window))
+            frmShowIMGUser.ShowDialog(Me)
             frmShowIMGUser.Dispose()
 
             ' These shared values are cleared so a later dialog does not show this file again.
@@ -501,7 +501,7 @@ Partial Public Class frmApuntes
             ModeInsertarIMG = 2
             TAGInsertarIMG = ""
             frmInsertarIMG.StartPosition = FormStartPosition.CenterParent
-            frmInsertarIMG.ShowDialog(CType(Me, System.Windows.Forms.IWin32Window))
+            frmInsertarIMG.ShowDialog(Me)
             frmInsertarIMG.Dispose()
         Catch ex As Exception
 
