@@ -112,13 +112,13 @@ Public Class frmConnect
             If PORT_NUM_Server >= 1024 And PORT_NUM_Server <= 65535 Then
                 Me.TxTServerPort.Text = PORT_NUM_Server
             Else
-                Me.TxTServerPort.Text = 5507
+                Me.TxTServerPort.Text = PORT_NUM
             End If
 
             If PORT_NUM_Client >= 1024 And PORT_NUM_Client <= 65535 Then
                 Me.TxTClientPort.Text = PORT_NUM_Client
             Else
-                Me.TxTClientPort.Text = 5507
+                Me.TxTClientPort.Text = PORT_NUM
             End If
 
         Catch
@@ -195,20 +195,20 @@ Public Class frmConnect
                 If IsNumeric(CInt(TxTServerPort.Text)) And CInt(Me.TxTServerPort.Text) >= 1024 And CInt(Me.TxTServerPort.Text) <= 65535 Then
                     PORT_NUM_Server = CInt(Me.TxTServerPort.Text)
                 Else
-                    PORT_NUM_Server = 5507
+                    PORT_NUM_Server = PORT_NUM
                 End If
             Catch ex As Exception
-                PORT_NUM_Server = 5507
+                PORT_NUM_Server = PORT_NUM
             End Try
 
             Try
                 If IsNumeric(CInt(TxTClientPort.Text)) And CInt(Me.TxTClientPort.Text) >= 1024 And CInt(Me.TxTClientPort.Text) <= 65535 Then
                     PORT_NUM_Client = CInt(Me.TxTClientPort.Text)
                 Else
-                    PORT_NUM_Client = 5507
+                    PORT_NUM_Client = PORT_NUM
                 End If
             Catch ex As Exception
-                PORT_NUM_Client = 5507
+                PORT_NUM_Client = PORT_NUM
             End Try
         Catch
             'nothing

@@ -450,8 +450,8 @@ Partial Public Class frmMain
             Else
                 My.Settings.NETUserIP = ""
                 My.Settings.NETUserIPServ = ""
-                My.Settings.NetUserPortServer = 5507
-                My.Settings.NetUserPortClient = 5507
+                My.Settings.NetUserPortServer = PORT_NUM
+                My.Settings.NetUserPortClient = PORT_NUM
             End If
             My.Settings.UserFontBold = UserFontBold
             My.Settings.UserFontItalic = UserFontItalic

@@ -635,7 +635,7 @@ Module modMain
     Public NETUserName As String = My.Resources.Chat05 : Public NETUserPass As String = ""
     Public NETUserDesc As String = "" : Public NETUserIP As String = "" : Public NETUserIPServ As String = ""
     Public TutorName As String = ""
-    Public PORT_NUM_Server As Integer = 5507 : Public PORT_NUM_Client As Integer = 5507
+    Public PORT_NUM_Server As Integer = PORT_NUM : Public PORT_NUM_Client As Integer = PORT_NUM
     Public EstatConnexio As Integer = 0
     Public UsePassServer As Integer = 0 : Public txtPassServer As String = ""
     Public ConfirmarEntrades As Integer = 1
