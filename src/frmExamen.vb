@@ -41,7 +41,7 @@ Public Class frmExamen
                 If CheckBoxPComp.Checked = True And bProbX = True Then
                     ' A supplementary problem is passed with 5000 added to its 1-based index, so
                     ' the third one becomes 5003. A normal exam passes ProbX, which is 0.
-                    stmp = Prepara_Examen(5000 + ProbXAdd)
+                    stmp = Prepara_Examen(ValorGuiaProbAdd + ProbXAdd)
                 Else
                     stmp = Prepara_Examen(ProbX)
                 End If

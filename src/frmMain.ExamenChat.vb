@@ -51,7 +51,7 @@ Partial Public Class frmMain
                 If ProbXExamenCHATAdd = 0 Then
                     txtConsigna = Prepara_Examen(ProbXExamenCHAT)
                 Else
-                    txtConsigna = Prepara_Examen(5000 + ProbXExamenCHAT)
+                    txtConsigna = Prepara_Examen(ValorGuiaProbAdd + ProbXExamenCHAT)
                 End If
 
                 ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''' CAS INSERTAT
