@@ -54,13 +54,13 @@ Partial Public Class frmMain
 
                 If IndexStr >= 1 And IndexStr <= NumPagTeo Then 'Nomes fa el processat si es un numero de pagina valid, si no fa res...
                     Try
-                        If IndexPagHis < 100 Then
+                        If IndexPagHis < MaxPagHis Then
                             If MatHistorial(IndexPagHis).TipusPag <> 1 Or MatHistorial(IndexPagHis).NumPag <> Indexstr Then
                                 IndexPagHis = IndexPagHis + 1 : NumPagHis = IndexPagHis
                                 MatHistorial(IndexPagHis).TipusPag = 1
                                 MatHistorial(IndexPagHis).NumPag = IndexStr
                                 'Netejem elements posteriors:
-                                For i = IndexPagHis + 1 To 100
+                                For i = IndexPagHis + 1 To MaxPagHis
                                     MatHistorial(i).TipusPag = 0 : MatHistorial(i).NumPag = 0 : MatHistorial(i).sURL = ""
                                 Next
                             End If
@@ -71,7 +71,7 @@ Partial Public Class frmMain
                                     MatHistorial(i).NumPag = MatHistorial(i + 1).NumPag
                                     MatHistorial(i).sURL = MatHistorial(i + 1).sURL
                                 Next
-                                NumPagHis = 100
+                                NumPagHis = MaxPagHis
                                 IndexPagHis = NumPagHis
                                 MatHistorial(IndexPagHis).TipusPag = 1
                                 MatHistorial(IndexPagHis).NumPag = Indexstr
@@ -95,13 +95,13 @@ Partial Public Class frmMain
 
                 If IndexStr >= 1 And IndexStr <= NumTotalPag Then 'Nomes va bé si el num. de pag es correcte!
                     Try
-                        If IndexPagHis < 100 Then
+                        If IndexPagHis < MaxPagHis Then
                             If MatHistorial(IndexPagHis).TipusPag <> 7 Or MatHistorial(IndexPagHis).NumPag <> Indexstr Then
                                 IndexPagHis = IndexPagHis + 1 : NumPagHis = IndexPagHis
                                 MatHistorial(IndexPagHis).TipusPag = 7
                                 MatHistorial(IndexPagHis).NumPag = IndexStr
                                 'Netejem elements posteriors:
-                                For i = IndexPagHis + 1 To 100
+                                For i = IndexPagHis + 1 To MaxPagHis
                                     MatHistorial(i).TipusPag = 0 : MatHistorial(i).NumPag = 0 : MatHistorial(i).sURL = ""
                                 Next
                             End If
@@ -112,7 +112,7 @@ Partial Public Class frmMain
                                     MatHistorial(i).NumPag = MatHistorial(i + 1).NumPag
                                     MatHistorial(i).sURL = MatHistorial(i + 1).sURL
                                 Next
-                                NumPagHis = 100
+                                NumPagHis = MaxPagHis
                                 IndexPagHis = NumPagHis
                                 MatHistorial(IndexPagHis).TipusPag = 7
                                 MatHistorial(IndexPagHis).NumPag = Indexstr
@@ -201,13 +201,13 @@ Partial Public Class frmMain
                 For IndexStr = 1 To NumProblemes
                     If e.Url.AbsoluteUri = "http:\\www.valdavio_showprob" & IndexStr & "_valdavio.com\" Or e.Url.AbsoluteUri = "http://www.valdavio_showprob" & IndexStr & "_valdavio.com/" Then
                         Try
-                            If IndexPagHis < 100 Then
+                            If IndexPagHis < MaxPagHis Then
                                 If MatHistorial(IndexPagHis).TipusPag <> 4 Or MatHistorial(IndexPagHis).NumPag <> IndexStr Then
                                     IndexPagHis = IndexPagHis + 1 : NumPagHis = IndexPagHis
                                     MatHistorial(IndexPagHis).TipusPag = 4
                                     MatHistorial(IndexPagHis).NumPag = IndexStr
                                     'Netejem elements posteriors:
-                                    For i = IndexPagHis + 1 To 100
+                                    For i = IndexPagHis + 1 To MaxPagHis
                                         MatHistorial(i).TipusPag = 0 : MatHistorial(i).NumPag = 0 : MatHistorial(i).sURL = ""
                                     Next
                                 End If
@@ -218,7 +218,7 @@ Partial Public Class frmMain
                                         MatHistorial(i).NumPag = MatHistorial(i + 1).NumPag
                                         MatHistorial(i).sURL = MatHistorial(i + 1).sURL
                                     Next
-                                    NumPagHis = 100
+                                    NumPagHis = MaxPagHis
                                     IndexPagHis = NumPagHis
                                     MatHistorial(IndexPagHis).TipusPag = 4
                                     MatHistorial(IndexPagHis).NumPag = IndexStr
@@ -701,14 +701,14 @@ Partial Public Class frmMain
                     Else
                         'Guardem la nova pagina visitada al historial:
                         Try
-                            If IndexPagHis < 100 Then
+                            If IndexPagHis < MaxPagHis Then
                                 If MatHistorial(IndexPagHis).sURL <> e.Url.AbsoluteUri Then
                                     IndexPagHis = IndexPagHis + 1 : NumPagHis = IndexPagHis
                                     MatHistorial(IndexPagHis).TipusPag = 10
                                     MatHistorial(IndexPagHis).NumPag = 0
                                     MatHistorial(IndexPagHis).sURL = e.Url.AbsoluteUri
                                     'Netejem elements posteriors:
-                                    For i = IndexPagHis + 1 To 100
+                                    For i = IndexPagHis + 1 To MaxPagHis
                                         MatHistorial(i).TipusPag = 0 : MatHistorial(i).NumPag = 0 : MatHistorial(i).sURL = ""
                                     Next
                                 End If
@@ -719,7 +719,7 @@ Partial Public Class frmMain
                                         MatHistorial(i).NumPag = MatHistorial(i + 1).NumPag
                                         MatHistorial(i).sURL = MatHistorial(i + 1).sURL
                                     Next
-                                    NumPagHis = 100
+                                    NumPagHis = MaxPagHis
                                     IndexPagHis = NumPagHis
                                     MatHistorial(IndexPagHis).TipusPag = 10
                                     MatHistorial(IndexPagHis).NumPag = 0

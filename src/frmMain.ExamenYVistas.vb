@@ -329,7 +329,7 @@ Partial Public Class frmMain
                 ' The history uses slots 1 to 100. A page is added only if it differs from the
                 ' current entry. Below the limit it goes after the current position, and every
                 ' later slot is cleared, dropping forward history.
-                If IndexPagHis < 100 Then
+                If IndexPagHis < MaxPagHis Then
 
                     If MatHistorial(IndexPagHis).TipusPag <> 1 Or MatHistorial(IndexPagHis).NumPag <> 1 Then
 
@@ -338,7 +338,7 @@ Partial Public Class frmMain
                         MatHistorial(IndexPagHis).TipusPag = 1
                         MatHistorial(IndexPagHis).NumPag = 1
 
-                        For a = IndexPagHis + 1 To 100
+                        For a = IndexPagHis + 1 To MaxPagHis
                             MatHistorial(a).TipusPag = 0
                             MatHistorial(a).NumPag = 0
                         Next a
@@ -356,7 +356,7 @@ Partial Public Class frmMain
                             MatHistorial(a).NumPag = MatHistorial(a + 1).NumPag
                         Next a
 
-                        NumPagHis = 100
+                        NumPagHis = MaxPagHis
                         IndexPagHis = NumPagHis
 
                         MatHistorial(IndexPagHis).TipusPag = 1
@@ -411,7 +411,7 @@ Partial Public Class frmMain
 
             Try
 
-                If IndexPagHis < 100 Then
+                If IndexPagHis < MaxPagHis Then
 
                     If MatHistorial(IndexPagHis).TipusPag <> 1 Or MatHistorial(IndexPagHis).NumPag <> 2 Then
 
@@ -420,7 +420,7 @@ Partial Public Class frmMain
                         MatHistorial(IndexPagHis).TipusPag = 1
                         MatHistorial(IndexPagHis).NumPag = 2
 
-                        For a = IndexPagHis + 1 To 100
+                        For a = IndexPagHis + 1 To MaxPagHis
                             MatHistorial(a).TipusPag = 0
                             MatHistorial(a).NumPag = 0
                         Next a
@@ -436,7 +436,7 @@ Partial Public Class frmMain
                             MatHistorial(a).NumPag = MatHistorial(a + 1).NumPag
                         Next a
 
-                        NumPagHis = 100
+                        NumPagHis = MaxPagHis
                         IndexPagHis = NumPagHis
 
                         MatHistorial(IndexPagHis).TipusPag = 1

@@ -158,7 +158,7 @@ Partial Public Class frmMain
             If ExamenEnCurso = 1 And DinsExamenEnCurso = 1 Then Guarda_ExamenEnCurso()
             Try
                 If NoSavePagHis = 0 Then
-                If IndexPagHis < 100 Then
+                If IndexPagHis < MaxPagHis Then
                     ' A new entry is added only when the current slot is not already this page, so
                     ' repeated visits leave no duplicates.
                     If MatHistorial(IndexPagHis).TipusPag <> 8 Or MatHistorial(IndexPagHis).NumPag <> 1 Then
@@ -170,7 +170,7 @@ Partial Public Class frmMain
                         NumPagHis = IndexPagHis
                         MatHistorial(IndexPagHis).TipusPag = 8
                         MatHistorial(IndexPagHis).NumPag = 1
-                        For Index = IndexPagHis + 1 To 100
+                        For Index = IndexPagHis + 1 To MaxPagHis
                             MatHistorial(Index).TipusPag = 0
                             MatHistorial(Index).NumPag = 0
                         Next
@@ -183,7 +183,7 @@ Partial Public Class frmMain
                             MatHistorial(Index).TipusPag = MatHistorial(Index + 1).TipusPag
                             MatHistorial(Index).NumPag = MatHistorial(Index + 1).NumPag
                         Next
-                        NumPagHis = 100
+                        NumPagHis = MaxPagHis
                         IndexPagHis = NumPagHis
                         MatHistorial(IndexPagHis).TipusPag = 8
                         MatHistorial(IndexPagHis).NumPag = 1
@@ -243,7 +243,7 @@ Partial Public Class frmMain
     Private Sub EndavantHistorial()
         ' Forward needs a current slot from 1 to 99 that is still below NumPagHis, and a non-empty
         ' next slot. A type of 0 marks a slot cleared by a new visit.
-        If IndexPagHis < NumPagHis And IndexPagHis < 100 And IndexPagHis > 0 Then
+        If IndexPagHis < NumPagHis And IndexPagHis < MaxPagHis And IndexPagHis > 0 Then
             If MatHistorial(IndexPagHis + 1).TipusPag > 0 Then
                 Select Case MatHistorial(IndexPagHis + 1).TipusPag
                     Case 1 : 'Página de Teoría
@@ -284,7 +284,7 @@ Partial Public Class frmMain
     Private Sub EnreraHistorial()
         ' Back needs a current slot from 2 to 100. Slot 1 is the oldest entry, and NumPagHis is
         ' not touched, so forward entries survive.
-        If IndexPagHis <= 100 And IndexPagHis > 1 Then
+        If IndexPagHis <= MaxPagHis And IndexPagHis > 1 Then
             If MatHistorial(IndexPagHis - 1).TipusPag > 0 Then
                 Select Case MatHistorial(IndexPagHis - 1).TipusPag
                     Case 1 : 'Página de Teoría
@@ -382,14 +382,14 @@ Partial Public Class frmMain
             If ExamenEnCurso = 1 And DinsExamenEnCurso = 1 Then Guarda_ExamenEnCurso()
             Try
                 If NoSavePagHis = 0 Then
-                If IndexPagHis < 100 Then
+                If IndexPagHis < MaxPagHis Then
                     ' Nothing is added when the current slot already holds the credits page.
                     If MatHistorial(IndexPagHis).TipusPag <> 6 Or MatHistorial(IndexPagHis).NumPag <> 1 Then
                         IndexPagHis = IndexPagHis + 1
                         NumPagHis = IndexPagHis
                         MatHistorial(IndexPagHis).TipusPag = 6
                         MatHistorial(IndexPagHis).NumPag = 1
-                        For Index = IndexPagHis + 1 To 100
+                        For Index = IndexPagHis + 1 To MaxPagHis
                             MatHistorial(Index).TipusPag = 0
                             MatHistorial(Index).NumPag = 0
                         Next
@@ -400,7 +400,7 @@ Partial Public Class frmMain
                             MatHistorial(Index).TipusPag = MatHistorial(Index + 1).TipusPag
                             MatHistorial(Index).NumPag = MatHistorial(Index + 1).NumPag
                         Next
-                        NumPagHis = 100
+                        NumPagHis = MaxPagHis
                         IndexPagHis = NumPagHis
                         MatHistorial(IndexPagHis).TipusPag = 6
                         MatHistorial(IndexPagHis).NumPag = 1

@@ -426,7 +426,7 @@ Partial Public Class frmMain
                 ' page.
                 If NoSavePagHis = 0 Then
 
-                    If IndexPagHis < 100 Then
+                    If IndexPagHis < MaxPagHis Then
 
                         If MatHistorial(IndexPagHis).TipusPag <> 3 Or MatHistorial(IndexPagHis).NumPag <> 1 Then
 
@@ -437,7 +437,7 @@ Partial Public Class frmMain
 
                             ' Adding a page clears every later entry, so forward navigation ends
                             ' at the new page.
-                            For j = IndexPagHis + 1 To 100
+                            For j = IndexPagHis + 1 To MaxPagHis
 
                                 MatHistorial(j).TipusPag = 0
                                 MatHistorial(j).NumPag = 0
@@ -460,7 +460,7 @@ Partial Public Class frmMain
 
                             Next
 
-                            NumPagHis = 100
+                            NumPagHis = MaxPagHis
                             IndexPagHis = NumPagHis
                             MatHistorial(IndexPagHis).TipusPag = 3
                             MatHistorial(IndexPagHis).NumPag = 1

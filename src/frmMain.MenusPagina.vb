@@ -101,13 +101,13 @@ Partial Public Class frmMain
                     ' page goes in the next slot and every later slot is cleared, so any forward
                     ' history is dropped. For example, with IndexPagHis = 3 and page 7, slot 4
                     ' becomes (1, 7), slots 5 to 100 become (0, 0) and NumPagHis = 4.
-                    If IndexPagHis < 100 Then
+                    If IndexPagHis < MaxPagHis Then
                         If MatHistorial(IndexPagHis).TipusPag <> 1 Or MatHistorial(IndexPagHis).NumPag <> IndexPagAct Then
                             IndexPagHis = IndexPagHis + 1
                             NumPagHis = IndexPagHis
                             MatHistorial(IndexPagHis).TipusPag = 1
                             MatHistorial(IndexPagHis).NumPag = IndexPagAct
-                            For i = (IndexPagHis + 1) To 100
+                            For i = (IndexPagHis + 1) To MaxPagHis
                                 MatHistorial(i).TipusPag = 0
                                 MatHistorial(i).NumPag = 0
                             Next
@@ -120,7 +120,7 @@ Partial Public Class frmMain
                                 MatHistorial(i).TipusPag = MatHistorial(i + 1).TipusPag
                                 MatHistorial(i).NumPag = MatHistorial(i + 1).NumPag
                             Next
-                            NumPagHis = 100
+                            NumPagHis = MaxPagHis
                             IndexPagHis = NumPagHis
                             MatHistorial(IndexPagHis).TipusPag = 1
                             MatHistorial(IndexPagHis).NumPag = IndexPagAct
@@ -169,13 +169,13 @@ Partial Public Class frmMain
                 IndexPagAct = IndexPagAnt
 
                 Try
-                    If IndexPagHis < 100 Then
+                    If IndexPagHis < MaxPagHis Then
                         If MatHistorial(IndexPagHis).TipusPag <> 1 Or MatHistorial(IndexPagHis).NumPag <> IndexPagAct Then
                             IndexPagHis = IndexPagHis + 1
                             NumPagHis = IndexPagHis
                             MatHistorial(IndexPagHis).TipusPag = 1
                             MatHistorial(IndexPagHis).NumPag = IndexPagAct
-                            For i = (IndexPagHis + 1) To 100
+                            For i = (IndexPagHis + 1) To MaxPagHis
                                 MatHistorial(i).TipusPag = 0
                                 MatHistorial(i).NumPag = 0
                             Next
@@ -186,7 +186,7 @@ Partial Public Class frmMain
                                 MatHistorial(i).TipusPag = MatHistorial(i + 1).TipusPag
                                 MatHistorial(i).NumPag = MatHistorial(i + 1).NumPag
                             Next
-                            NumPagHis = 100
+                            NumPagHis = MaxPagHis
                             IndexPagHis = NumPagHis
                             MatHistorial(IndexPagHis).TipusPag = 1
                             MatHistorial(IndexPagHis).NumPag = IndexPagAct

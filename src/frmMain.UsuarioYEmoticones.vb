@@ -386,7 +386,7 @@ Partial Public Class frmMain
             End If
             ReDim Preserve MatHistorial(1)
             MatHistorial(0) = Nothing
-            ReDim Preserve MatHistorial(100)
+            ReDim Preserve MatHistorial(MaxPagHis)
             NumPagHis = 1
             IndexPagHis = 1
         Catch ex As Exception
