@@ -264,7 +264,7 @@ Partial Public Class frmEditorEstilosCSS
             Dim iEfectosAplicados As Integer = 0
 
             'Contamos cuantos efectos han sido los que hemos utilizado.
-            For iContador = 0 To 16
+            For iContador = 0 To NumEfectos
                 If MatEstiloVB(NumItem).bAplicarEfecto(iContador) Then
                     iNumEfectos = iNumEfectos + 1
                 End If
@@ -284,7 +284,7 @@ Partial Public Class frmEditorEstilosCSS
 
 
             '******INICIO DEL CODIGO CSS PARA EL USO DE EFECTOS EN NUESTROS ESTILOS*******
-            For iContador = 0 To 16
+            For iContador = 0 To NumEfectos
                 If MatEstiloVB(NumItem).bAplicarEfecto(iContador) Then
                     iEfectosAplicados = iEfectosAplicados + 1 ' Vamos contando los efectos que vamos aplicando.
 

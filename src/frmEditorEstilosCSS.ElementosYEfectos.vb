@@ -16,7 +16,7 @@ Partial Public Class frmEditorEstilosCSS
         For i = 0 To iNumElementoTot
             ' There are 17 flags, one per item in listEfectos, indexed by the item's position in
             ' that list.
-            ReDim MatEstiloVB(i).bAplicarEfecto(16)
+            ReDim MatEstiloVB(i).bAplicarEfecto(NumEfectos)
             ReDim MatEstiloVB(i).iIndiceAlpha(6)
             ReDim MatEstiloVB(i).iIndiceWave(3)
             ReDim MatEstiloVB(i).iIndiceShadow(1)
@@ -45,7 +45,7 @@ Partial Public Class frmEditorEstilosCSS
             MatEstiloVB(i).sColorCaja = ""
             MatEstiloVB(i).sZoomCaja = ""
 
-            For k = 0 To 16
+            For k = 0 To NumEfectos
                 MatEstiloVB(i).bAplicarEfecto(k) = False
             Next
             ' These seven values equal the SelectedIndex defaults set on comboAlpha to comboAlphag

@@ -302,7 +302,7 @@ noerrors:
             ' The style index runs 1 to 23 and addresses MatEstiloVB(0) to MatEstiloVB(22).
             For iGlobal = 1 To 23
 
-                For iLocal = 0 To 16
+                For iLocal = 0 To NumEfectos
                     objWriter.WriteLine(MatEstiloVB(iGlobal - 1).bAplicarEfecto(iLocal))
                 Next
 
@@ -416,7 +416,7 @@ noerrors:
 
             For iGlobal = 1 To 23
 
-                For iLocal = 0 To 16
+                For iLocal = 0 To NumEfectos
                     MatEstiloVB(iGlobal - 1).bAplicarEfecto(iLocal) = CType(objReader.ReadLine(), Boolean)
                 Next
 

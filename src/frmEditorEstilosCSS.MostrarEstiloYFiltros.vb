@@ -234,7 +234,7 @@ Partial Public Class frmEditorEstilosCSS
 
         '===============================
 
-        For i As Integer = 0 To 16
+        For i As Integer = 0 To NumEfectos
             If MatEstiloVB(iNumElementoAct).bAplicarEfecto(i) Then
                 listEfectos.SetItemChecked(i, True)
             Else
