@@ -1,5 +1,3 @@
-Imports SelveRen.ClasesWebControls
-
 Partial Public Class frmApuntes
     Inherits System.Windows.Forms.Form
 
