@@ -463,20 +463,24 @@ Public Class ApuntesTests
 
     ' ---------- notes data kept in the profile ----------
 
-    ''' <summary>A note whose text holds "]]>" (plain code in a note) is saved whole.</summary>
+    ''' <summary>A note whose text holds "]]>" (plain code in a note) is saved whole, and an
+    ''' emptied note is saved empty.</summary>
     <Fact>
     Public Sub NotaConCorchetesDeCierreSeGuardaEntera()
         Inicia()
         Tanca()
-        Dim texto As String = "<p>Si v[i[0]]>0 el cuerpo sube.</p>"
-        UI(Sub()
-               IndexPagAct = 5 : ApuntesDefaultUser = 1
-               Ventana.IntroducirApunteToolStripMenuItem1.PerformClick()
-           End Sub, Amb(Of frmApuntes)(Sub(ap)
-                                           ap.txtCodi.Text = texto
-                                           ap.btnAceptar.PerformClick()
-                                       End Sub))
-        Assert.Equal(texto, Mostrar_Apunte(Usuari, 5))
+        Dim guarda = Sub(texto As String)
+                         UI(Sub()
+                                IndexPagAct = 5 : ApuntesDefaultUser = 1
+                                Ventana.IntroducirApunteToolStripMenuItem1.PerformClick()
+                            End Sub, Amb(Of frmApuntes)(Sub(ap)
+                                                            ap.txtCodi.Text = texto
+                                                            ap.btnAceptar.PerformClick()
+                                                        End Sub))
+                         Assert.Equal(texto, Mostrar_Apunte(Usuari, 5))
+                     End Sub
+        guarda("<p>Si v[i[0]]>0 el cuerpo sube.</p>")
+        guarda("")
         UI(Sub() Borrar_Apunte(Usuari, 5))
     End Sub
 

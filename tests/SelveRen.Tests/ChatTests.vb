@@ -115,6 +115,10 @@ Public Class ChatTests
         UI(Sub()
                If ModeClient = 0 And EstatConnexio <> 0 Then Crida(Ventana, "ProbaConnexions")
                If EstatConnexio <> 0 Then Ventana.Desconnectar()
+               ' Desconnectar stops at a student whose connection died after the check above; the
+               ' program's own routine then leaves the connected state, so the next test starts
+               ' with its connect dialog open to both sides.
+               If EstatConnexio <> 0 Then Crida(Ventana, "Entrar_a_NO_Connectat")
                TancaXat()
            End Sub)
     End Sub
