@@ -245,13 +245,15 @@ Partial Public Class frmEditorEstilosCSS
         '===============================
 
         'nivell d'apliació de l'alpha
-        comboAlpha.SelectedIndex = MatEstiloVB(iNumElementoAct).iIndiceAlpha(0)
-        comboAlphab.SelectedIndex = MatEstiloVB(iNumElementoAct).iIndiceAlpha(1)
-        comboAlphac.SelectedIndex = MatEstiloVB(iNumElementoAct).iIndiceAlpha(2)
-        comboAlphad.SelectedIndex = MatEstiloVB(iNumElementoAct).iIndiceAlpha(3)
-        comboAlphae.SelectedIndex = MatEstiloVB(iNumElementoAct).iIndiceAlpha(4)
-        comboAlphaf.SelectedIndex = MatEstiloVB(iNumElementoAct).iIndiceAlpha(5)
-        comboAlphag.SelectedIndex = MatEstiloVB(iNumElementoAct).iIndiceAlpha(6)
+        ' Each combo's change handler stores all seven combos, so the values are read from a copy.
+        Dim iAlpha() As Integer = MatEstiloVB(iNumElementoAct).iIndiceAlpha.Clone()
+        comboAlpha.SelectedIndex = iAlpha(0)
+        comboAlphab.SelectedIndex = iAlpha(1)
+        comboAlphac.SelectedIndex = iAlpha(2)
+        comboAlphad.SelectedIndex = iAlpha(3)
+        comboAlphae.SelectedIndex = iAlpha(4)
+        comboAlphaf.SelectedIndex = iAlpha(5)
+        comboAlphag.SelectedIndex = iAlpha(6)
 
         '===============================
 

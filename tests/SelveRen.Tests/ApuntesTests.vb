@@ -708,6 +708,26 @@ Public Class ApuntesTests
         Assert.Contains("filter: progid:DXImageTransform.Microsoft.BasicImage(mirror=1)  progid:DXImageTransform.Microsoft.BasicImage(grayscale=1); }", t)
     End Sub
 
+    ' ---------- the style editor: another element shows its own alpha levels ----------
+
+    <Fact>
+    Public Sub EditorDeEstilos_OtroElementoMuestraSuPropioAlpha()
+        Inicia()
+        Tanca()
+        Dim vistos As String = ""
+        UI(Sub()
+               IndexPagAct = 3 : ApuntesDefaultUser = 1
+               Ventana.CrearUnEstiloParaLosApuntesToolStripMenuItem.PerformClick()
+           End Sub, Amb(Of frmEditorEstilosCSS)(Sub(d)
+                                                   d.comboAlpha.SelectedIndex = 2
+                                                   d.comboAlphab.SelectedIndex = 1
+                                                   d.comboElemento.SelectedIndex = 1
+                                                   vistos = d.comboAlpha.SelectedIndex & " " & d.comboAlphab.SelectedIndex
+                                                   d.cmdCancelar.PerformClick()
+                                               End Sub))
+        Assert.Equal("1 4", vistos)
+    End Sub
+
     ' ---------- insert image: a file that is not an image does not keep the previous image's size ----------
 
     <Fact>
