@@ -5,8 +5,8 @@ Partial Module modXML
 #Region "WidgetsCHAT"
     ''' <summary>
     ''' Removes the first widget titled Title for user Nom. xERR: 0 removed and saved, 666 load
-    ''' failed, 667 no such user, 1 user has no widgets element, 2 no matching widget. Exceptions
-    ''' are swallowed, leaving xERR at its last value.
+    ''' failed, 667 no such user, 1 user has no widgets element, 2 no matching widget. An exception
+    ''' while removing or saving (a file that can't be written) also gives 2.
     ''' </summary>
     Public Sub WidgetCHAT_Eliminar(ByVal Nom As String, ByVal Title As String, ByRef xERR As Integer)
         Dim root As XmlNode = Nothing
@@ -98,6 +98,7 @@ Partial Module modXML
 
         Catch ex As Exception
             '*** N/A, de moment....
+            xERR = 2
         End Try
 
     End Sub
@@ -614,6 +615,7 @@ Partial Module modXML
 
         Catch ex As Exception
             '*** N/A, de moment....
+            xERR = 2
         End Try
 
     End Sub

@@ -330,6 +330,28 @@ Public Class ApuntesTests
         Dim t = Edita("", 0, 0, Sub(a) a.InsertarWidgetToolStripMenuItem.PerformClick(), Amb(Of frmWidgetCHAT)(elige))
         Assert.Equal(Usuari, elegido)
         Assert.Contains("<b>mi widget</b>", t)
+        ' A profile file that can't be written (immutable, which binds root too): the delete is
+        ' reported as failed. Where chattr is missing or refused the case can't be set up.
+        Dim ruta As String = Path.GetFullPath(ArxiuXML.Replace("\", "/"))
+        Dim chattr = Function(modo As String)
+                         Try
+                             Using p = Diagnostics.Process.Start("chattr", modo & " " & ruta)
+                                 p.WaitForExit()
+                                 Return p.ExitCode = 0
+                             End Using
+                         Catch ex As ComponentModel.Win32Exception
+                             Return False
+                         End Try
+                     End Function
+        If chattr("+i") Then
+            Try
+                Edita("", 0, 0, Sub(a) a.EliminarWidgetToolStripMenuItem.PerformClick(), Amb(Of frmWidgetCHAT)(elige))
+            Finally
+                chattr("-i")
+            End Try
+            Assert.Contains(Dialogs, Function(d) d.Contains("No se ha podido eliminar el widget W1"))
+            Assert.Equal(n + 1, WidgetCHAT_NumItems(Usuari))
+        End If
         Edita("", 0, 0, Sub(a) a.EliminarWidgetToolStripMenuItem.PerformClick(), Amb(Of frmWidgetCHAT)(elige))
         Assert.Equal(n, WidgetCHAT_NumItems(Usuari))
     End Sub
