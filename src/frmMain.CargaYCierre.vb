@@ -231,7 +231,7 @@ Partial Public Class frmMain
 
             End Try
             Try
-                NETUserPass = My.Settings.NETUserPass
+                NETUserPass = DesprotegeixClau(My.Settings.NETUserPass)
                 NETUserDesc = My.Settings.NETUserDesc
                 NETUserIP = My.Settings.NETUserIP
                 NETUserIPServ = My.Settings.NETUserIPServ
@@ -241,7 +241,7 @@ Partial Public Class frmMain
                 UserFontItalic = My.Settings.UserFontItalic
                 UserFontUnderLine = My.Settings.UserFontUnderLine
                 UsePassServer = My.Settings.UsePassServer
-                txtPassServer = My.Settings.txtPassServer
+                txtPassServer = DesprotegeixClau(My.Settings.txtPassServer)
                 ConfirmarEntrades = My.Settings.ConfirmarEntrades
                 btnConnect.Text = My.Resources.Chat73
                 txtTutorName.Text = My.Resources.Chat25
@@ -439,7 +439,7 @@ Partial Public Class frmMain
             My.Settings.UserFontColor = UserFontColor
 
             My.Settings.NETUserName = NETUserName
-            My.Settings.NETUserPass = NETUserPass
+            My.Settings.NETUserPass = ProtegeixClau(NETUserPass)
             My.Settings.NETUserDesc = NETUserDesc
             ' When SaveIPs is not 1, the addresses are blanked and both ports reset to 5507.
             If SaveIPs = 1 Then
@@ -457,7 +457,7 @@ Partial Public Class frmMain
             My.Settings.UserFontItalic = UserFontItalic
             My.Settings.UserFontUnderLine = UserFontUnderLine
             My.Settings.UsePassServer = UsePassServer
-            My.Settings.txtPassServer = txtPassServer
+            My.Settings.txtPassServer = ProtegeixClau(txtPassServer)
             My.Settings.ConfirmarEntrades = ConfirmarEntrades
             My.Settings.FontEditorApuntes = FontEditorApuntes
             My.Settings.FontEditorApuntesACC = FontEditorApuntesACC

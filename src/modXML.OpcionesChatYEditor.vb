@@ -88,7 +88,7 @@ Partial Module modXML
             If xNodeN Is Nothing Then
                 Exit Sub
             End If
-            NETUserPass = xNodeN.InnerText
+            NETUserPass = DesprotegeixClau(xNodeN.InnerText)
         Catch ex As Exception
 
         End Try
@@ -144,7 +144,7 @@ Partial Module modXML
             If xNodeN Is Nothing Then
                 Exit Sub
             End If
-            txtPassServer = xNodeN.InnerText
+            txtPassServer = DesprotegeixClau(xNodeN.InnerText)
         Catch ex As Exception
 
         End Try

@@ -10,6 +10,23 @@ Partial Module modXML
     End Function
 
     ''' <summary>
+    ''' The chat passwords are stored encrypted for the current Windows account (DPAPI), as Base64,
+    ''' in the profile and in My.Settings. DesprotegeixClau gives back a value that isn't one, such
+    ''' as a password saved in clear text before, as it is.
+    ''' </summary>
+    Public Function ProtegeixClau(ByVal Clau As String) As String
+        Return Convert.ToBase64String(System.Security.Cryptography.ProtectedData.Protect(System.Text.Encoding.UTF8.GetBytes(If(Clau, "")), Nothing, System.Security.Cryptography.DataProtectionScope.CurrentUser))
+    End Function
+
+    Public Function DesprotegeixClau(ByVal Valor As String) As String
+        Try
+            Return System.Text.Encoding.UTF8.GetString(System.Security.Cryptography.ProtectedData.Unprotect(Convert.FromBase64String(Valor), Nothing, System.Security.Cryptography.DataProtectionScope.CurrentUser))
+        Catch ex As Exception
+            Return Valor
+        End Try
+    End Function
+
+    ''' <summary>
     ''' Stores the notes-window state under usuarios/&lt;user&gt;/frmapun as max, left, top, width
     ''' and height, creating any element that is missing. Existing values are overwritten.
     ''' </summary>
@@ -578,8 +595,8 @@ Partial Module modXML
             NodV = NodClientes.SelectSingleNode("chat/NETUserPass")
 
             If (Not NodV Is Nothing) Then
-                ' The password is written the same way as the user name, as CDATA text.
-                NodV.InnerXml = SeccioCData(NETUserPass)
+                ' The password is written encrypted, as CDATA text like the user name.
+                NodV.InnerXml = SeccioCData(ProtegeixClau(NETUserPass))
                 xDoc.Save(ArxiuXML)
             Else
                 '¡Node obligatori!
@@ -776,9 +793,9 @@ Partial Module modXML
             NodV = NodClientes.SelectSingleNode("chat/txtPassServer")
 
             If (Not NodV Is Nothing) Then
-                ' The server password is stored as CDATA like NETUserPass. Only UsePassServer, not
+                ' The server password is stored encrypted like NETUserPass. Only UsePassServer, not
                 ' this element, records whether it is used.
-                NodV.InnerXml = SeccioCData(txtPassServer)
+                NodV.InnerXml = SeccioCData(ProtegeixClau(txtPassServer))
                 xDoc.Save(ArxiuXML)
             Else
                 '¡Node obligatori!

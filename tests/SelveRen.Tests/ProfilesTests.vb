@@ -268,6 +268,38 @@ Public Class ProfilesTests
            End Sub)
     End Sub
 
+    ''' <summary>The chat passwords typed in the connect window are stored encrypted in the
+    ''' profile, its backup and the program's settings, and come back when the profile loads.</summary>
+    <Fact>
+    Public Sub LasContrasenasDelChatSeGuardanCifradas()
+        Dim obert As Boolean = (ModeChat = 0)
+        UI(Sub()
+               NoPermitirChat = 0
+               If obert Then Ventana.ChatToolStripMenuItem.PerformClick()
+               Ventana.btnConnect.PerformClick()
+           End Sub, Sub(f) f.BeginInvoke(New MethodInvoker(Sub()
+                                                               Dim c = CType(f, frmConnect)
+                                                               c.chkPassword.Checked = True
+                                                               c.txtPassword.Text = "Tu70"
+                                                               c.MaskedTextBox1.Text = "Al55"
+                                                               c.Button1.PerformClick()
+                                                           End Sub)))
+        UI(Sub() Crida(Ventana, "frmMain_FormClosing", Ventana, New FormClosingEventArgs(CloseReason.UserClosing, False)))
+        Dim guardado As String = File.ReadAllText(ArxiuXML.Replace("\", "/")) & File.ReadAllText(ArxiuXML_BackUp.Replace("\", "/")) &
+                                 Global.SelveRen.My.MySettings.Default.NETUserPass & Global.SelveRen.My.MySettings.Default.txtPassServer
+        Assert.DoesNotContain("Tu70", guardado)
+        Assert.DoesNotContain("Al55", guardado)
+        UI(Sub()
+               NETUserPass = "" : txtPassServer = ""
+               Ventana.Carga_Valors_Usuari(UserActual)
+           End Sub)
+        Assert.Equal({"Al55", "Tu70"}, {NETUserPass, txtPassServer})
+        UI(Sub()
+               txtPassServer = "" : UsePassServer = 0 : NETUserPass = ""
+               If obert And ModeChat = 1 Then Ventana.ChatToolStripMenuItem.PerformClick()
+           End Sub)
+    End Sub
+
     <Fact>
     Public Sub LaLicenciaSeMuestraAlPrimerInicioYDesdeElEnlace()
         Dim config As String = ConfigXML.Replace("\", "/")
