@@ -179,7 +179,7 @@ Public Class frmConnect
             NETUserName = Replace(NETUserName, "|", "")
             NETUserDesc = Me.txtPresentacion.Text
             NETUserDesc = Replace(NETUserDesc, "|", "")
-            ' An empty student password is stored as the literal "blank". Load maps it back to
+            ' An empty student password is kept as the literal "blank". Load maps it back to
             ' empty, so a typed password of "blank" also reappears empty.
             If Me.MaskedTextBox1.Text = "" Then
                 NETUserPass = "blank"
